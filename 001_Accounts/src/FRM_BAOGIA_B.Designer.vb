@@ -1,0 +1,53 @@
+Partial Class FRM_BAOGIA_B
+    Inherits Accounts.frm_base
+
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colMasp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTensp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColKhyuenmai As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDongia As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSTT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSoluong As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colThanhtien As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVAT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents RepositoryItemLookUpEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents RepositoryItemLookUpEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents RepositoryItemLookUpEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemLookUpEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents dtpNgayhieuluc As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents CmbNVBH As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbLoaithue As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmbLoaitiente As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnXoa As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtSophieuBGgoc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txttinhtrangbaogia As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txttongthanhtien As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtchiphivanchuyen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtgiaohang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtghichu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtxuatxu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
+    Friend WithEvents SqlSelectCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlInsertCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlUpdateCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlDeleteCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlConnection1 As System.Data.SqlClient.SqlConnection
+    Friend WithEvents DataSet_BAOGIA1 As Accounts.DataSet_BAOGIA
+    Friend WithEvents LabTendv As System.Windows.Forms.Label
+    Friend WithEvents txtTienhang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents cmbchienluoc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnsuamoi As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ErrPro As System.Windows.Forms.ErrorProvider
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmBarcode
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridControl2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents rdoMaVach As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoBarcode As System.Windows.Forms.RadioButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtThanhTien As System.Windows.Forms.TextBox
+    Friend WithEvents txtKhoiLuong As System.Windows.Forms.TextBox
+    Friend WithEvents txtDonGia As System.Windows.Forms.TextBox
+    Friend WithEvents txtTenSp As System.Windows.Forms.TextBox
+    Friend WithEvents txtMaSp As System.Windows.Forms.TextBox
+    Friend WithEvents Cmbcao As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Cobtyle As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Cmbrong As System.Windows.Forms.ComboBox
+    Friend WithEvents txttenDN As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBoxDN As System.Windows.Forms.CheckBox
+    Friend WithEvents tabpg108 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmbLoaiMaVach As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lnkHuongDan As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDiaChi As System.Windows.Forms.Label
+    Friend WithEvents lblDienThoai As System.Windows.Forms.Label
+    Friend WithEvents txtDiaChi As System.Windows.Forms.TextBox
+    Friend WithEvents txtDienThoai As System.Windows.Forms.TextBox
+    Friend WithEvents txtSoPhieu As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxgia As System.Windows.Forms.CheckBox
+    Friend WithEvents txtGiua2Temp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLeTren As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLeTrai As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtDong2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtDong1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnLuuCaiDat As System.Windows.Forms.Button
+    Friend WithEvents chk_nhom As System.Windows.Forms.CheckBox
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,54 @@
+Partial Public Class frmPhieuXN
+    Inherits frm_base
+
+    Friend WithEvents colMasp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTensp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSoluong As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDongia As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVAT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColKhyuenmai As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colThanhtien As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grdDinh_khoan As DevExpress.XtraGrid.GridControl
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnBoxoa As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TxtGhichuBH As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents RadioBHCT As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioBHKH As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBH As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btninsrl As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnsuaBH As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbNgayTT As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents SqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
+    Friend WithEvents SqlConnection2 As System.Data.SqlClient.SqlConnection
+    Friend WithEvents Grid_ghichu As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnIndaily As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents RepositoryItemLookUpEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents btnInVat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GROUMAVACH As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtMaVach_Solg As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtMaVach_Masp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtMaVach_Tensp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtMaVach_dongia As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtMavach As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtTienkhachdua As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTientralai As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SqlSelectCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlInsertCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlUpdateCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlDeleteCommand1 As System.Data.SqlClient.SqlCommand
+    Friend WithEvents SqlConnection4 As System.Data.SqlClient.SqlConnection
+    Friend WithEvents DtsCtxn11 As Accounts.DtsCtxn1
+    Friend WithEvents ColLumMa As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemLookUpEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents Columchietkhau As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnbarcode As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TxtDienthoainhan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Txtdiachinhan As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,448 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FRM_TKTONKHOBANHANG
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.Date_denngay = New DevExpress.XtraEditors.DateEdit
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Date_tungay = New DevExpress.XtraEditors.DateEdit
+        Me.btnthoat = New DevExpress.XtraEditors.SimpleButton
+        Me.GridColumn14 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn13 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.btnXem = New DevExpress.XtraEditors.SimpleButton
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.CheckEdit2 = New DevExpress.XtraEditors.CheckEdit
+        Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cmbkho = New DevExpress.XtraEditors.LookUpEdit
+        Me.cmbnhom = New DevExpress.XtraEditors.LookUpEdit
+        Me.btnin = New DevExpress.XtraEditors.SimpleButton
+        Me.DataGrid1 = New DevExpress.XtraGrid.GridControl
+        Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn3 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn4 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn5 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn6 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.GridColumn9 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.btnExport = New DevExpress.XtraEditors.SimpleButton
+        CType(Me.Date_denngay.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Date_denngay.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Date_tungay.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Date_tungay.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.CheckEdit2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cmbkho.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cmbnhom.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Date_denngay
+        '
+        Me.Date_denngay.EditValue = New Date(2005, 4, 5, 0, 0, 0, 0)
+        Me.Date_denngay.Location = New System.Drawing.Point(244, 24)
+        Me.Date_denngay.Name = "Date_denngay"
+        Me.Date_denngay.Properties.AutoHeight = False
+        Me.Date_denngay.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Date_denngay.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.Date_denngay.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.Date_denngay.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.Date_denngay.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.Date_denngay.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.Date_denngay.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.Date_denngay.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.Date_denngay.Size = New System.Drawing.Size(90, 24)
+        Me.Date_denngay.TabIndex = 3
+        Me.Date_denngay.Tag = ""
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label7.Location = New System.Drawing.Point(176, 28)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(62, 16)
+        Me.Label7.TabIndex = 2
+        Me.Label7.Text = "Đến ngày"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label2.Location = New System.Drawing.Point(19, 28)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(55, 16)
+        Me.Label2.TabIndex = 0
+        Me.Label2.Text = "Từ ngày"
+        '
+        'Date_tungay
+        '
+        Me.Date_tungay.EditValue = New Date(2005, 4, 5, 0, 0, 0, 0)
+        Me.Date_tungay.Location = New System.Drawing.Point(80, 24)
+        Me.Date_tungay.Name = "Date_tungay"
+        Me.Date_tungay.Properties.AutoHeight = False
+        Me.Date_tungay.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Date_tungay.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.Date_tungay.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.Date_tungay.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.Date_tungay.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.Date_tungay.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.Date_tungay.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.Date_tungay.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.Date_tungay.Size = New System.Drawing.Size(90, 24)
+        Me.Date_tungay.TabIndex = 1
+        Me.Date_tungay.Tag = ""
+        '
+        'btnthoat
+        '
+        Me.btnthoat.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnthoat.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnthoat.Image = My.Resources.Resources.Exit11
+        Me.btnthoat.Location = New System.Drawing.Point(842, 566)
+        Me.btnthoat.Name = "btnthoat"
+        Me.btnthoat.Size = New System.Drawing.Size(80, 34)
+        Me.btnthoat.TabIndex = 5
+        Me.btnthoat.Text = "&Thoát"
+        '
+        'GridColumn14
+        '
+        Me.GridColumn14.Caption = "BHTT"
+        Me.GridColumn14.DisplayFormat.FormatString = "###,###"
+        Me.GridColumn14.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn14.FieldName = "BHTT"
+        Me.GridColumn14.Name = "GridColumn14"
+        Me.GridColumn14.Visible = True
+        Me.GridColumn14.VisibleIndex = 11
+        Me.GridColumn14.Width = 100
+        '
+        'GridColumn13
+        '
+        Me.GridColumn13.Caption = "BN Trả"
+        Me.GridColumn13.DisplayFormat.FormatString = "###,###"
+        Me.GridColumn13.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn13.FieldName = "BNTRA"
+        Me.GridColumn13.Name = "GridColumn13"
+        Me.GridColumn13.Visible = True
+        Me.GridColumn13.VisibleIndex = 10
+        Me.GridColumn13.Width = 72
+        '
+        'btnXem
+        '
+        Me.btnXem.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnXem.Image = My.Resources.Resources.magnifier_zoom
+        Me.btnXem.Location = New System.Drawing.Point(756, 566)
+        Me.btnXem.Name = "btnXem"
+        Me.btnXem.Size = New System.Drawing.Size(80, 34)
+        Me.btnXem.TabIndex = 3
+        Me.btnXem.Text = "&Xem"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.GroupBox1.Controls.Add(Me.CheckEdit2)
+        Me.GroupBox1.Controls.Add(Me.CheckEdit1)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.cmbkho)
+        Me.GroupBox1.Controls.Add(Me.cmbnhom)
+        Me.GroupBox1.Controls.Add(Me.Date_tungay)
+        Me.GroupBox1.Controls.Add(Me.Date_denngay)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(910, 84)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Điều kiện thống kê"
+        '
+        'CheckEdit2
+        '
+        Me.CheckEdit2.Location = New System.Drawing.Point(694, 53)
+        Me.CheckEdit2.Name = "CheckEdit2"
+        Me.CheckEdit2.Properties.Caption = "Giá TB"
+        Me.CheckEdit2.Properties.CheckStyle = CType(-1, DevExpress.XtraEditors.Controls.CheckStyles)
+        Me.CheckEdit2.Properties.RadioGroupIndex = 1
+        Me.CheckEdit2.Size = New System.Drawing.Size(75, 19)
+        Me.CheckEdit2.TabIndex = 10
+        Me.CheckEdit2.TabStop = False
+        Me.CheckEdit2.Visible = False
+        '
+        'CheckEdit1
+        '
+        Me.CheckEdit1.EditValue = True
+        Me.CheckEdit1.Location = New System.Drawing.Point(694, 22)
+        Me.CheckEdit1.Name = "CheckEdit1"
+        Me.CheckEdit1.Properties.Caption = "Giá mới"
+        Me.CheckEdit1.Properties.CheckStyle = CType(-1, DevExpress.XtraEditors.Controls.CheckStyles)
+        Me.CheckEdit1.Properties.RadioGroupIndex = 1
+        Me.CheckEdit1.Size = New System.Drawing.Size(75, 19)
+        Me.CheckEdit1.TabIndex = 10
+        Me.CheckEdit1.Visible = False
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Black
+        Me.Label3.Location = New System.Drawing.Point(348, 56)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(60, 16)
+        Me.Label3.TabIndex = 8
+        Me.Label3.Text = "Nhóm SP"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label4.Location = New System.Drawing.Point(348, 28)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(29, 16)
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "Kho"
+        '
+        'cmbkho
+        '
+        Me.cmbkho.EditValue = ""
+        Me.cmbkho.Location = New System.Drawing.Point(422, 24)
+        Me.cmbkho.Name = "cmbkho"
+        Me.cmbkho.Properties.AutoHeight = False
+        Me.cmbkho.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cmbkho.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard
+        Me.cmbkho.Size = New System.Drawing.Size(208, 24)
+        Me.cmbkho.TabIndex = 7
+        '
+        'cmbnhom
+        '
+        Me.cmbnhom.EditValue = ""
+        Me.cmbnhom.Location = New System.Drawing.Point(422, 52)
+        Me.cmbnhom.Name = "cmbnhom"
+        Me.cmbnhom.Properties.AutoHeight = False
+        Me.cmbnhom.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cmbnhom.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("manhom", 70, "Mã nhóm"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Tennhom", 150, "Tên nhóm")})
+        Me.cmbnhom.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard
+        Me.cmbnhom.Size = New System.Drawing.Size(208, 24)
+        Me.cmbnhom.TabIndex = 9
+        '
+        'btnin
+        '
+        Me.btnin.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnin.Image = My.Resources.Resources.printer
+        Me.btnin.Location = New System.Drawing.Point(397, 566)
+        Me.btnin.Name = "btnin"
+        Me.btnin.Size = New System.Drawing.Size(80, 34)
+        Me.btnin.TabIndex = 4
+        Me.btnin.Text = "Nhập giá"
+        Me.btnin.Visible = False
+        '
+        'DataGrid1
+        '
+        Me.DataGrid1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DataGrid1.Location = New System.Drawing.Point(12, 102)
+        Me.DataGrid1.MainView = Me.GridView1
+        Me.DataGrid1.Name = "DataGrid1"
+        Me.DataGrid1.Size = New System.Drawing.Size(910, 458)
+        Me.DataGrid1.TabIndex = 2
+        Me.DataGrid1.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView1})
+        '
+        'GridView1
+        '
+        Me.GridView1.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.GridColumn1, Me.GridColumn2, Me.GridColumn3, Me.GridColumn4, Me.GridColumn5, Me.GridColumn6, Me.GridColumn9})
+        Me.GridView1.GridControl = Me.DataGrid1
+        Me.GridView1.GroupCount = 1
+        Me.GridView1.GroupSummary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridGroupSummaryItem(DevExpress.Data.SummaryItemType.Sum, "toncuoi", Nothing, "(Tồn cuối={0:###,###}"), New DevExpress.XtraGrid.GridGroupSummaryItem(DevExpress.Data.SummaryItemType.Sum, "tiencuoi", Nothing, "Tồn vốn={0:###,###})")})
+        Me.GridView1.Name = "GridView1"
+        Me.GridView1.OptionsBehavior.AutoExpandAllGroups = True
+        Me.GridView1.OptionsView.ShowAutoFilterRow = True
+        Me.GridView1.OptionsView.ShowFooter = True
+        Me.GridView1.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.GridColumn9, DevExpress.Data.ColumnSortOrder.Ascending)})
+        '
+        'GridColumn1
+        '
+        Me.GridColumn1.Caption = "Mã SP"
+        Me.GridColumn1.FieldName = "Masp"
+        Me.GridColumn1.Name = "GridColumn1"
+        Me.GridColumn1.OptionsColumn.AllowEdit = False
+        Me.GridColumn1.OptionsColumn.AllowFocus = False
+        Me.GridColumn1.SummaryItem.DisplayFormat = "{0:###,###}"
+        Me.GridColumn1.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
+        Me.GridColumn1.Visible = True
+        Me.GridColumn1.VisibleIndex = 0
+        Me.GridColumn1.Width = 72
+        '
+        'GridColumn2
+        '
+        Me.GridColumn2.Caption = "Tên sản phẩm"
+        Me.GridColumn2.FieldName = "Tensp"
+        Me.GridColumn2.Name = "GridColumn2"
+        Me.GridColumn2.OptionsColumn.AllowEdit = False
+        Me.GridColumn2.OptionsColumn.AllowFocus = False
+        Me.GridColumn2.Visible = True
+        Me.GridColumn2.VisibleIndex = 1
+        Me.GridColumn2.Width = 303
+        '
+        'GridColumn3
+        '
+        Me.GridColumn3.Caption = "Tồn đầu"
+        Me.GridColumn3.DisplayFormat.FormatString = "###,###.##"
+        Me.GridColumn3.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn3.FieldName = "tondauky"
+        Me.GridColumn3.Name = "GridColumn3"
+        Me.GridColumn3.OptionsColumn.AllowEdit = False
+        Me.GridColumn3.OptionsColumn.AllowFocus = False
+        Me.GridColumn3.SummaryItem.DisplayFormat = "{0:###,###}"
+        Me.GridColumn3.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Me.GridColumn3.Visible = True
+        Me.GridColumn3.VisibleIndex = 2
+        Me.GridColumn3.Width = 79
+        '
+        'GridColumn4
+        '
+        Me.GridColumn4.Caption = "SL nhập"
+        Me.GridColumn4.DisplayFormat.FormatString = "###,###.##"
+        Me.GridColumn4.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn4.FieldName = "soluongn"
+        Me.GridColumn4.Name = "GridColumn4"
+        Me.GridColumn4.OptionsColumn.AllowEdit = False
+        Me.GridColumn4.OptionsColumn.AllowFocus = False
+        Me.GridColumn4.SummaryItem.DisplayFormat = "{0:###,###}"
+        Me.GridColumn4.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Me.GridColumn4.Visible = True
+        Me.GridColumn4.VisibleIndex = 3
+        Me.GridColumn4.Width = 79
+        '
+        'GridColumn5
+        '
+        Me.GridColumn5.Caption = "SL xuất"
+        Me.GridColumn5.DisplayFormat.FormatString = "###,###.##"
+        Me.GridColumn5.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn5.FieldName = "soluongx"
+        Me.GridColumn5.Name = "GridColumn5"
+        Me.GridColumn5.OptionsColumn.AllowEdit = False
+        Me.GridColumn5.OptionsColumn.AllowFocus = False
+        Me.GridColumn5.SummaryItem.DisplayFormat = "{0:###,###}"
+        Me.GridColumn5.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Me.GridColumn5.Visible = True
+        Me.GridColumn5.VisibleIndex = 4
+        Me.GridColumn5.Width = 79
+        '
+        'GridColumn6
+        '
+        Me.GridColumn6.Caption = "Tồn cuối"
+        Me.GridColumn6.DisplayFormat.FormatString = "###,###.##"
+        Me.GridColumn6.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn6.FieldName = "toncuoi"
+        Me.GridColumn6.Name = "GridColumn6"
+        Me.GridColumn6.OptionsColumn.AllowEdit = False
+        Me.GridColumn6.OptionsColumn.AllowFocus = False
+        Me.GridColumn6.SummaryItem.DisplayFormat = "{0:###,###}"
+        Me.GridColumn6.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Me.GridColumn6.Visible = True
+        Me.GridColumn6.VisibleIndex = 5
+        Me.GridColumn6.Width = 79
+        '
+        'GridColumn9
+        '
+        Me.GridColumn9.Caption = "Nhóm SP"
+        Me.GridColumn9.FieldName = "Tennhom"
+        Me.GridColumn9.Name = "GridColumn9"
+        '
+        'btnExport
+        '
+        Me.btnExport.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnExport.Image = My.Resources.Resources.forward
+        Me.btnExport.Location = New System.Drawing.Point(645, 566)
+        Me.btnExport.Name = "btnExport"
+        Me.btnExport.Size = New System.Drawing.Size(105, 34)
+        Me.btnExport.TabIndex = 6
+        Me.btnExport.Text = "&Xuất dữ liệu"
+        '
+        'Appearance
+        '
+        Me.Appearance.BackColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.Appearance.Options.UseBackColor = True
+        '
+        'FRM_TKTONKHOBANHANG
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.ClientSize = New System.Drawing.Size(934, 612)
+        Me.Controls.Add(Me.btnExport)
+        Me.Controls.Add(Me.DataGrid1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.btnthoat)
+        Me.Controls.Add(Me.btnin)
+        Me.Controls.Add(Me.btnXem)
+        Me.KeyPreview = True
+        Me.Name = "FRM_TKTONKHOBANHANG"
+        Me.Text = "THỐNG KÊ TỒN KHO BÁN HÀNG"
+        CType(Me.Date_denngay.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Date_denngay.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Date_tungay.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Date_tungay.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.CheckEdit2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cmbkho.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cmbnhom.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Date_denngay As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Date_tungay As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents btnthoat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnXem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbkho As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmbnhom As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btnin As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DataGrid1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnExport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CheckEdit2 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+End Class
