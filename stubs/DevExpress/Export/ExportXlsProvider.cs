@@ -1,14 +1,11 @@
 // Stand-in for DevExpress WinForms: DevExpress.XtraExport. ExportXlsProvider writes an Excel 97-2003 workbook (.xls)
 // with NPOI (HSSF): the column captions, then the rows as the grid shows them (group rows as text), then the footer.
-// The project defines DX_NPOI when it references the NPOI package.
 using System;
 using System.IO;
 using DevExpress.XtraPrinting;
-#if DX_NPOI
 using NPOI.HSSF.UserModel;
 using NPOI.SS.UserModel;
 using NPOI.SS.Util;
-#endif
 
 namespace DevExpress.XtraExport
 {
@@ -25,9 +22,6 @@ namespace DevExpress.XtraExport
 
         internal void Export(PrintTable table)
         {
-#if !DX_NPOI
-            throw new NotSupportedException("Export to .xls needs the NPOI package (DX_NPOI).");
-#else
             var wb = new HSSFWorkbook();
             var sheet = wb.CreateSheet("Sheet1");
             var bold = wb.CreateFont();
@@ -100,7 +94,6 @@ namespace DevExpress.XtraExport
                 }
             }
             using (var fs = new FileStream(FileName, FileMode.Create, FileAccess.Write)) wb.Write(fs);
-#endif
         }
 
         private static bool IsNumber(object v) =>

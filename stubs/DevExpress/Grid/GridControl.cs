@@ -139,6 +139,12 @@ namespace DevExpress.XtraGrid
 
         protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); RequestUI(true, false, false); }
 
+        protected override void OnGotFocus(EventArgs e)
+        {
+            base.OnGotFocus(e);
+            if (!grid.Focused && activeEditor == null) grid.Focus();
+        }
+
         // ---- called by the views ----
 
         internal void OnViewChanged(bool rowsChanged)
@@ -220,6 +226,9 @@ namespace DevExpress.XtraGrid
             if (gv != null && gv.Appearance.Row.HasBackColor) grid.DefaultCellStyle.BackColor = gv.Appearance.Row.BackColor;
             if (gv != null && gv.Appearance.Row.HasForeColor) grid.DefaultCellStyle.ForeColor = gv.Appearance.Row.ForeColor;
             grid.ColumnHeadersDefaultCellStyle.Font = gv != null && gv.Appearance.HeaderPanel.HasFont ? gv.Appearance.HeaderPanel.Font : Font;
+            grid.RowTemplate.Height = Math.Max(20, grid.DefaultCellStyle.Font.Height + 6);
+            grid.ColumnHeadersHeight = Math.Max(22, grid.ColumnHeadersDefaultCellStyle.Font.Height + 8);
+            filterPanel.Height = grid.RowTemplate.Height + 2;
             grid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
             var sorts = view?.SortInfo.ToList() ?? new List<GridColumnSortInfo>();
             foreach (var c in shownColumns)
@@ -502,10 +511,11 @@ namespace DevExpress.XtraGrid
         {
             var row = RowAt(e.RowIndex);
             var view = View;
-            if (row == null || view == null || e.Button != MouseButtons.Left) return;
-            if (row.IsGroup) { view.ToggleGroup(row.Group); return; }
+            if (row == null || view == null) return;
+            if (row.IsGroup) { if (e.Button == MouseButtons.Left) view.ToggleGroup(row.Group); return; }
             var p = PointToClient(grid.PointToScreen(grid.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, false).Location + new Size(e.X, e.Y)));
             GView?.RaiseRowClick(new RowClickEventArgs(new MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, 0), row.Handle));
+            if (e.Button != MouseButtons.Left) return;
             var col = ColumnAt(e.ColumnIndex);
             if (col == null || !view.IsColumnEditable(col) || !AllowCellEditing) return;
             if (grid.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)

@@ -43,9 +43,6 @@ namespace DevExpress.XtraEditors.Repository
             else view.SetDataSource(DataSource, null);
         }
 
-        /// <summary>Index of the row with this value in DataSource (also its row handle in an unfiltered View).</summary>
-        public override int GetIndexByKeyValue(object keyValue) => base.GetIndexByKeyValue(keyValue);
-
         protected override BaseEdit CreateEditorInstance() => new SearchLookUpEdit();
     }
 
@@ -181,7 +178,7 @@ namespace DevExpress.XtraEditors.Popup
 
         private void View_RowClick(object sender, RowClickEventArgs e)
         {
-            if (e.RowHandle >= 0 && OwnerEdit.IsPopupOpen) BeginInvoke((Action)OwnerEdit.ClosePopup);
+            if (e.Button == MouseButtons.Left && e.RowHandle >= 0 && OwnerEdit.IsPopupOpen) BeginInvoke((Action)OwnerEdit.ClosePopup);
         }
 
         internal virtual void SetFindText(string text) => UpdateDisplayFilter(text);

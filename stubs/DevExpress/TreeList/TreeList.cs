@@ -133,6 +133,12 @@ namespace DevExpress.XtraTreeList
 
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); RefreshData(); }
 
+        protected override void OnGotFocus(EventArgs e)
+        {
+            base.OnGotFocus(e);
+            if (!grid.Focused) grid.Focus();
+        }
+
         private void BuildNow()
         {
             if (!needsBuild) return;
