@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports Accounts.DungChung
 
 Public Class DanhMucCongViec
     Dim _dtThongKe As New DataTable

@@ -250,7 +250,7 @@ Public Class Ean13_plus
     ''' Draws one upright label at pt. The product text goes 3 mm above pt.Y, the right digits and
     ''' price sit under the bars, and the shop name runs vertically down the left edge.
     ''' </summary>
-    Public Sub DrawEan13Barcode(ByVal g As Graphics, ByVal pt As Point, ByVal Giasp As String, ByVal sp As String, ByVal tenDN As String, ByVal letrai As Integer, ByVal letren As Integer, ByVal giua2tem As Integer)
+    Public Sub DrawEan13Barcode(ByVal g As Graphics, ByVal pt As Point, ByVal Giasp As String, ByVal sp As String, ByVal tenDN As String, Optional ByVal letrai As Integer = 0, Optional ByVal letren As Integer = 0, Optional ByVal giua2tem As Integer = 0)
         Dim nWidth As Single
         Dim nHeight As Single
         Dim nRatio As Single

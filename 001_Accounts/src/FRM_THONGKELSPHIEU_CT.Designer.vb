@@ -21,7 +21,6 @@ Partial Class FRM_THONGKELSPHIEU_CT
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRM_THONGKELSPHIEU_CT))
         Me.lbllai1 = New System.Windows.Forms.Label
         Me.lbllai = New System.Windows.Forms.Label
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
         Me.LblDS1 = New System.Windows.Forms.Label
         Me.LblDS = New System.Windows.Forms.Label
         Me.lblVon = New System.Windows.Forms.Label
@@ -158,10 +157,6 @@ Partial Class FRM_THONGKELSPHIEU_CT
         Me.lbllai.TabIndex = 61
         Me.lbllai.Text = "Lãi:"
         Me.lbllai.Visible = False
-        '
-        'OleDbConnection1
-        '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'LblDS1
         '

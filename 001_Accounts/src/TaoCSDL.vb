@@ -10,8 +10,9 @@ Partial Public Class TaoCSDL
     ''' </summary>
     Public Function Tao_Database()
         ' InputBox returns an empty string both for a blank entry and for Cancel, so either one
-        ' falls back to the local default instance.
-        ServerNameVar = InputBox("Nhập vào tên máy chủ chứa cơ sở dữ liệu:")
+        ' falls back to the local default instance. It asks only when no server is set yet
+        ' (TaoMoi sets it).
+        If ServerNameVar = "" Then ServerNameVar = InputBox("Nhập vào tên máy chủ chứa cơ sở dữ liệu:")
         If ServerNameVar = "" Then
             ServerNameVar = "(local)"
         End If

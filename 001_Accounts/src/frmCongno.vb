@@ -405,7 +405,7 @@ Public Class frmCongno
     ''' <summary>
     ''' Quoting the typed text makes the search treat it as one phrase instead of separate words.
     ''' </summary>
-    Private Sub scbodvi_UpdateDisplayFilter(ByVal sender As Object, ByVal e As DisplayFilterEventArgs) Handles scbodvi.UpdateDisplayFilter
+    Private Sub scbodvi_UpdateDisplayFilter(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.DisplayFilterEventArgs) Handles scbodvi.UpdateDisplayFilter
         If e.FilterText <> String.Empty Then
             e.FilterText = Chr(34) + e.FilterText + Chr(34)
         End If

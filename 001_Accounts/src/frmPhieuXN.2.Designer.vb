@@ -13,7 +13,6 @@ Partial Public Class frmPhieuXN
         Me.btngiamoi = New DevExpress.XtraEditors.SimpleButton
         Me.lbllai1 = New System.Windows.Forms.Label
         Me.lbllai = New System.Windows.Forms.Label
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
         Me.LblDS1 = New System.Windows.Forms.Label
         Me.LblDS = New System.Windows.Forms.Label
         Me.lblVon = New System.Windows.Forms.Label
@@ -268,10 +267,6 @@ Partial Public Class frmPhieuXN
         Me.lbllai.TabIndex = 61
         Me.lbllai.Text = "Lãi:"
         Me.lbllai.Visible = False
-        '
-        'OleDbConnection1
-        '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'LblDS1
         '

@@ -268,7 +268,7 @@ Partial Public Class frmPhieuXN
         Dim count As Int32 = 0
         Dim _money As Double = 0
         For i As Int32 = 0 To GridView1.RowCount - 2
-            Dim row As Data.DataRowView = GridView1.GetRow(i)
+            Dim row As DataRowView = GridView1.GetRow(i)
             If row("KhuyenMai") = True Then
                 count += 1
             End If

@@ -8,7 +8,6 @@ Imports DevExpress.XtraPrinting
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.IO.StreamReader
-Imports System.Text.Encoding
 
 Partial Public Class frmPhieuXN
     Inherits frm_base

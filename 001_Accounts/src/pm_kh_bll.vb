@@ -42,11 +42,11 @@ Public Class PM_KH_Bll
     End Function
 
     ''' <summary>
-    ''' Removes a row by id alone; the record type here is PhanMemDto, not Pm_Kh_dto.
+    ''' Removes a row by id alone.
     ''' </summary>
-    Public Function Delete(ByVal dto As PhanMemDto) As Integer
+    Public Function Delete(ByVal dto As Pm_Kh_dto) As Integer
         Dim cmd As New SqlClient.SqlCommand
-        cmd.Parameters.Add("@Id", SqlDbType.Int) : cmd.Parameters("@Id").Value = dto._Id
+        cmd.Parameters.Add("@Id", SqlDbType.Int) : cmd.Parameters("@Id").Value = dto.Id
         cmd.Parameters.Add("@Return", SqlDbType.Int) : cmd.Parameters("@Return").Direction = ParameterDirection.Output
         Return CType(DataAccessLayer.ExecuteCommand(CnnKetoan, cmd, "PhanMem_KhachHangDelete", "@Return"), Integer)
     End Function
