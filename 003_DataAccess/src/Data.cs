@@ -15,7 +15,7 @@ namespace DataAccess
     {
         public static string ConnectionString { get; set; }
 
-        public static string connectionString { get { return ConnectionString; } }
+        internal static string connectionString { get { return ConnectionString; } }
 
         public static DbParameter CreateParameter(string name, object value)
         {
