@@ -4,7 +4,7 @@ Imports System.Globalization
 
 ' The program's start: dates, the server setting, the connection (the database is created on a
 ' server without it), the registration check, the login, the options, then the main window.
-Module Program
+Public Module Program
     Sub Main()
         Dim culture As New CultureInfo("en-US")
         culture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
@@ -44,7 +44,7 @@ Module Program
     ''' Without a saved registration, or when its date check fails, frmTen_menu_Baocao asks for it;
     ''' the program goes on only if the screen reports it registered and did not end the program.
     ''' </summary>
-    Private Function DaDangKy() As Boolean
+    Public Function DaDangKy() As Boolean
         Dim f As New frmTen_menu_Baocao
         If Load_DataTable("SELECT * FROM Ten_menu_Baocao", CnnKetoan).Rows.Count > 0 Then
             ' Loading the screen fills the abbreviation that its date check reads.

@@ -4,119 +4,119 @@
 
 -- 1. ID columns that every INSERT leaves out become IDENTITY: the table, still empty, is made again
 --    as TaoCSDL makes it, with IDENTITY (1,1) on ID.
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Phong_Ban'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Phong_Ban)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Phong_Ban') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Phong_Ban)
 BEGIN
     DROP TABLE dbo.Phong_Ban
     CREATE TABLE dbo.[Phong_Ban]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[MaPhong][nvarchar](10) NULL,[TenPhong][nvarchar](50) NULL,[GhiChu][nvarchar](100) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.No_Ban_Dau'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.No_Ban_Dau)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.No_Ban_Dau') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.No_Ban_Dau)
 BEGIN
     DROP TABLE dbo.No_Ban_Dau
     CREATE TABLE dbo.[No_Ban_Dau]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Ngay][Datetime] NULL,[Madv][nvarchar](30) NULL,[Makh][nvarchar](50) NULL,[NoBanDau][FLoat] NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Nhom_Sp'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Nhom_Sp)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Nhom_Sp') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Nhom_Sp)
 BEGIN
     DROP TABLE dbo.Nhom_Sp
     CREATE TABLE dbo.[Nhom_Sp]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[MaNhom][nvarchar](30) NULL,[TenNhom][nvarchar](50) NULL,[Mota][nvarchar](200) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Nhom_Quyen'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Nhom_Quyen)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Nhom_Quyen') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Nhom_Quyen)
 BEGIN
     DROP TABLE dbo.Nhom_Quyen
     CREATE TABLE dbo.[Nhom_Quyen]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Ma_nhom][nvarchar](30) NULL,[Ma_Cn][nvarchar](30) NULL,[Quyen_Form][nvarchar](10) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Nhom_NSD'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Nhom_NSD)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Nhom_NSD') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Nhom_NSD)
 BEGIN
     DROP TABLE dbo.Nhom_NSD
     CREATE TABLE dbo.[Nhom_NSD]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Ma_nhom][nvarchar](30) NULL,[Ten_nhom][nvarchar](50) NULL,[Quyen][nvarchar](2000) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Nguoi_Su_Dung'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Nguoi_Su_Dung)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Nguoi_Su_Dung') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Nguoi_Su_Dung)
 BEGIN
     DROP TABLE dbo.Nguoi_Su_Dung
     CREATE TABLE dbo.[Nguoi_Su_Dung]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Hoten][nvarchar](50) NULL,[Username][nvarchar](30) NULL,[Password][nvarchar](100) NULL,[MaPhong][nvarchar](30) NULL,[MaNhom][nvarchar](30) NULL,[GhiChu][nvarchar](50) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.kho_Hang'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.kho_Hang)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.kho_Hang') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.kho_Hang)
 BEGIN
     DROP TABLE dbo.kho_Hang
     CREATE TABLE dbo.[kho_Hang]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Makho][nvarchar](30) NULL,[TenKho][nvarchar](50) NULL,[DiaChi][nvarchar](50) NULL,[TenThuKho][nvarchar](50) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Khach_Hang'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Khach_Hang)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Khach_Hang') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Khach_Hang)
 BEGIN
     DROP TABLE dbo.Khach_Hang
     CREATE TABLE dbo.[Khach_Hang]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[MaKh][nvarchar](30) NULL,[TenKh][nvarchar](50) NULL,[Dia_chi][nvarchar](200) NULL,[Madv][nvarchar](50) NULL,[Tel][nvarchar](30) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Hach_toan_von_DN'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Hach_toan_von_DN)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Hach_toan_von_DN') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Hach_toan_von_DN)
 BEGIN
     DROP TABLE dbo.Hach_toan_von_DN
     CREATE TABLE dbo.[Hach_toan_von_DN]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Ngay][Datetime]NULL,[Vonbangtien][FLoat] NULL,[Vonhangton][FLoat] NULL,[Vonduno][FLoat] NULL,[Voncodinh][FLoat] NULL,[Tygia][FLoat] NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Gia_moi'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Gia_moi)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Gia_moi') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Gia_moi)
 BEGIN
     DROP TABLE dbo.Gia_moi
     CREATE TABLE dbo.[Gia_moi]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Masp][nvarchar](30) NULL,[Gianhap][FLoat] NULL,[Ngay][Datetime]NULL,[VAT][FLoat] NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Don_Vi'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Don_Vi)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Don_Vi') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Don_Vi)
 BEGIN
     DROP TABLE dbo.Don_Vi
     CREATE TABLE dbo.[Don_Vi]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Madv][nvarchar](30) NULL,[tenvt][nvarchar](30) NULL,[TenDv][nvarchar](50) NULL,[Diachi][nvarchar](100) NULL,[Tel][nvarchar](20) NULL,[Fax][nvarchar](20) NULL,[Email][nvarchar](50) NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.DM_Xuat_Nhap'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.DM_Xuat_Nhap)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.DM_Xuat_Nhap') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.DM_Xuat_Nhap)
 BEGIN
     DROP TABLE dbo.DM_Xuat_Nhap
     CREATE TABLE dbo.[DM_Xuat_Nhap]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[MaXN][nvarchar](10) NULL,[TenLoai][nvarchar](50) NULL,[Loai][bit]NULL,[Tinhgiamoi][bit]NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.DM_Thu_Chi'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.DM_Thu_Chi)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.DM_Thu_Chi') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.DM_Thu_Chi)
 BEGIN
     DROP TABLE dbo.DM_Thu_Chi
     CREATE TABLE dbo.[DM_Thu_Chi]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[MaTC][nvarchar](30) NULL,[TenLoaiTC][nvarchar](50) NULL,[Loai][bit]NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.ChitietKH'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.ChitietKH)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.ChitietKH') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.ChitietKH)
 BEGIN
     DROP TABLE dbo.ChitietKH
     CREATE TABLE dbo.[ChitietKH]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Mats][nvarchar](30) NULL,[GTkhauhao][Numeric] NULL,[Ngaytrich][Datetime]NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Chi_tiet_PXN'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Chi_tiet_PXN)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Chi_tiet_PXN') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Chi_tiet_PXN)
 BEGIN
     DROP TABLE dbo.Chi_tiet_PXN
     CREATE TABLE dbo.[Chi_tiet_PXN]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[IDSophieu][bigint]NULL,[Masp][nvarchar](30) NULL,[Soluong][bigint] NULL,[Dongia][Float] NULL,[VAT][Float] NULL,[KhuyenMai][bit]NULL,[Thanhtien][float]NULL,[Giathanh][float]NULL,[STT][int]NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Bangtam_Congno1'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Bangtam_Congno1)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Bangtam_Congno1') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Bangtam_Congno1)
 BEGIN
     DROP TABLE dbo.Bangtam_Congno1
     CREATE TABLE dbo.[Bangtam_Congno1]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[IDphieu][int]NULL,[ParentID][int]NULL,[Ngay][nvarchar](50) NULL,[Chitiet][nvarchar](50) NULL,[SL][int] NULL,[Dongia][Float] NULL,[VAT][Float] NULL,[PSNo][Float]NULL,[PSCo][float]NULL,[Loaiphieu][bit]NULL,[Ngay1][Datetime]NULL,[Makh][nvarchar](50)NULL,[Lydo][nvarchar](50)NULL)
 END
 GO
 
-IF COLUMNPROPERTY(OBJECT_ID(N'dbo.Bangtam_Congno'), 'ID', 'IsIdentity') = 0 AND NOT EXISTS (SELECT * FROM dbo.Bangtam_Congno)
+IF EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'dbo.Bangtam_Congno') AND name = N'ID' AND is_identity = 0) AND NOT EXISTS (SELECT * FROM dbo.Bangtam_Congno)
 BEGIN
     DROP TABLE dbo.Bangtam_Congno
     CREATE TABLE dbo.[Bangtam_Congno]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[ParentID][int]NULL,[TenKH][nvarchar](50) NULL,[ID1][char](10) NULL,[Makh][nvarchar](10) NULL,[Ngay][Datetime]NULL,[Maphieu][nvarchar](10)NULL,[lydo][nvarchar](10)NULL,[Loaiphieu][int]NULL,[PSCo][Float]NULL,[PSNo][Float]NULL)

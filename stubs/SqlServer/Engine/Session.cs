@@ -154,6 +154,8 @@ namespace SqlServerStandIn.Engine
                     int status;
                     try { status = CallProc(BaseName(procName), args, true); }
                     catch (TsqlError e) { Report(e, null); return Out; }
+                    catch (SqliteException e) { Report(Map(e, null), null); return Out; }
+                    catch (Exception e) when (!(e is OutOfMemoryException)) { Report(new TsqlError(50000, e.Message, 16, true), null); return Out; }
                     Out.Add(new ReturnStatusEvent { Value = status });
                     for (int i = 0; i < args.Count; i++)
                         if (args[i].IsOutput)
@@ -201,6 +203,8 @@ namespace SqlServerStandIn.Engine
         {
             try { ExecList(stmts); }
             catch (TsqlError e) { Report(e, null); }
+            catch (SqliteException e) { Report(Map(e, null), null); }
+            catch (Exception e) when (!(e is OutOfMemoryException)) { Report(new TsqlError(50000, e.Message, 16, true), null); }
         }
 
         void Report(TsqlError e, TSqlStatement st)
@@ -414,6 +418,7 @@ namespace SqlServerStandIn.Engine
                     e.Procedure = e.Procedure ?? cur.ProcName;
                     throw;
                 }
+                if (!(st is BeginEndBlockStatement || st is IfStatement || st is WhileStatement || st is TryCatchStatement)) error = 0;
                 if (f != Flow.Next) return f;
             }
             return Flow.Next;

@@ -114,15 +114,17 @@ namespace SqlServerStandIn.Engine
         {
             foreach (var o in triggers)
             {
+                if (cur.TriggerTable == t) continue;   // RECURSIVE_TRIGGERS is OFF
                 var trg = Parsed<TriggerStatementBody>(o);
                 if (trg.TriggerType == TriggerType.InsteadOf) throw new TsqlError(102, "INSTEAD OF triggers are not supported.", 16, true);
                 var f = new Frame { ProcName = o.Name, Nest = cur.Nest + 1, TriggerTable = t, InsertedSql = ins, DeletedSql = del, UpdatedColumns = updated };
                 if (f.Nest > 32) throw new TsqlError(217, "Maximum stored procedure, function, trigger, or view nesting level exceeded (limit 32).", 16, true);
                 var saved = cur;
+                bool savedNocount = nocount;
                 cur = f;
                 rowcount = count;
                 try { ExecList(trg.StatementList.Statements); }
-                finally { EndFrame(f); cur = saved; }
+                finally { EndFrame(f); cur = saved; nocount = savedNocount; }
             }
             TryRaw("DROP TABLE IF EXISTS " + ins);
             TryRaw("DROP TABLE IF EXISTS " + del);
@@ -177,6 +179,8 @@ namespace SqlServerStandIn.Engine
                         var rows = new List<string>();
                         foreach (var rv in vs.RowValues)
                         {
+                            if (rv.ColumnValues.Count != cols.Count && spec.Columns.Count == 0)
+                                throw new TsqlError(213, "Column name or number of supplied values does not match table definition.", 16, true);
                             if (rv.ColumnValues.Count != cols.Count)
                                 throw new TsqlError(rv.ColumnValues.Count > cols.Count ? 110 : 109, rv.ColumnValues.Count > cols.Count
                                     ? "There are more columns in the INSERT statement than values specified in the VALUES clause. The number of values in the VALUES clause must match the number of columns specified in the INSERT statement."
@@ -190,6 +194,8 @@ namespace SqlServerStandIn.Engine
                 case SelectInsertSource ss:
                     {
                         var q = tr.Query(ss.Select, null, with);
+                        if (q.Cols.Count != cols.Count && spec.Columns.Count == 0)
+                            throw new TsqlError(213, "Column name or number of supplied values does not match table definition.", 16, true);
                         if (q.Cols.Count != cols.Count)
                             throw new TsqlError(120, "The select list for the INSERT statement contains " + (q.Cols.Count > cols.Count ? "more" : "fewer") + " items than the insert list. The number of SELECT values must match the number of INSERT columns.", 15, true);
                         string src = tr.Conform(q, cols.Select(c => c.Type).ToList(), cols.Select((c, i) => "i" + i).ToList());

@@ -266,7 +266,6 @@ namespace SqlServerStandIn.Engine
                 return new Ex($"tsql_dateadd('millisecond', round(({ns}) * 86400000.0), {d.Sql})", d.T);
             }
             var t = TType.Higher(a.T, b.T);
-            if (t.IsString) t = TType.Int.Precedence > 0 && (a.T.IsNumeric || b.T.IsNumeric) ? t : t;
             if (!t.IsNumeric)
             {
                 if (t.IsNullType) return new Ex("NULL", TType.Int) { IsLit = true };
@@ -289,8 +288,6 @@ namespace SqlServerStandIn.Engine
                 case BinaryExpressionType.Subtract: sop = "-"; break;
                 case BinaryExpressionType.Multiply: sop = "*"; break;
                 case BinaryExpressionType.Divide:
-                    if (!t.IsInteger && a.T.IsInteger && b.T.IsInteger) sop = "/";
-                    else sop = "/";
                     if (!t.IsInteger && !a.T.IsApprox && !b.T.IsApprox && a.T.IsInteger) a = new Ex("CAST(" + a.Sql + " AS REAL)", a.T);
                     return new Ex($"(CASE WHEN {b.Sql} = 0 THEN tsql_div0() ELSE {a.Sql} / {b.Sql} END)", t);
                 case BinaryExpressionType.Modulo:
@@ -439,7 +436,7 @@ namespace SqlServerStandIn.Engine
                 case "STRING_AGG":
                     return new Ex($"group_concat({AsString(x).Sql}, {AsString(X(fc.Parameters[1], sc)).Sql})", TType.Str(x.T.IsUnicode, -1));
                 default:
-                    return new Ex($"tsql_math('SQRT', 0)", TType.Float);
+                    throw Err(195, $"'{fc.FunctionName.Value}' is not supported by the stand-in.");
             }
         }
 
@@ -791,7 +788,7 @@ namespace SqlServerStandIn.Engine
             var q = Query(qe, sc, null, forXml: true);
             var parts = q.Cols.Select(c =>
             {
-                string v = "tsql_xml(" + (c.Type.IsString ? "" : "") + "q." + Q(c.SqlName) + ")";
+                string v = "tsql_xml(q." + Q(c.SqlName) + ")";
                 if (!c.Type.IsString) v = $"tsql_xml(tsql_conv(q.{Q(c.SqlName)}, '{c.Type.Code}', 'nvarchar(max)', 126))";
                 return string.IsNullOrEmpty(c.Name) || c.Name == "*" || c.Name.StartsWith("data()") ? v : $"('<{c.Name}>' || {v} || '</{c.Name}>')";
             }).ToList();
@@ -943,7 +940,7 @@ namespace SqlServerStandIn.Engine
                     g is ExpressionGroupingSpecification eg ? Sortable(X(eg.Expression, sc)) : throw Err(102, "Only plain GROUP BY is supported."))));
             if (qs.HavingClause != null)
             {
-                if (qs.GroupByClause == null) sb.Append(" GROUP BY ()".Replace("()", "NULL"));
+                if (qs.GroupByClause == null) sb.Append(" GROUP BY NULL");
                 sb.Append(" HAVING ").Append(B(qs.HavingClause.SearchCondition, sc));
             }
             sc.Out = res.Cols;
