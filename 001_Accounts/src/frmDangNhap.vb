@@ -34,6 +34,10 @@ Public Class frmDangNhap
         log.ExecuteNonQuery()
         IDLogin = log.Parameters("@IDGiothoat").Value
         DocCaiDat()
+        ' The same session for the C# warranty screens.
+        Global.Common.CommonLib.manv = clsLoginObj.strUsername
+        Global.Common.CommonLib.currentdate = NgaySVr().Date
+        Global.Common.CommonLib._TenNhom_TenSp = _TenNhom_TenSp
         Return True
     End Function
 

@@ -25,7 +25,7 @@ namespace Braterel.Baohanh
 		private DevExpress.XtraEditors.LabelControl labelControl5;
 		private DevExpress.XtraEditors.TextEdit txtCustomerName;
 		private DevExpress.XtraEditors.LabelControl labelControl4;
-		private DevExpress.XtraEditors.GroupControl groupControl4;
+		protected DevExpress.XtraEditors.GroupControl groupControl4;
 		private DevExpress.XtraEditors.GroupControl groupControl3;
 		private DevExpress.XtraEditors.LabelControl lblCtyAdd;
 		private DevExpress.XtraEditors.LabelControl lblCty;
@@ -44,7 +44,7 @@ namespace Braterel.Baohanh
 		private DevExpress.XtraEditors.CheckEdit checkEditService_type;
 		private DevExpress.XtraEditors.LabelControl lbltongtien;
 		private DevExpress.XtraEditors.SpinEdit spinEdittongtien;
-		private DevExpress.XtraEditors.LabelControl labelControl18;
+		protected DevExpress.XtraEditors.LabelControl labelControl18;
 		private DevExpress.XtraEditors.MemoEdit txtError_Description;
 		private DevExpress.XtraEditors.DateEdit dateEditR_date;
 		private DevExpress.XtraEditors.LabelControl labelControl7;
@@ -93,11 +93,29 @@ namespace Braterel.Baohanh
         private DevExpress.XtraGrid.Columns.GridColumn gridColumn1;
         private string _KhoIn=string.Empty;
 
+		#region Loai phieu
+		// The slip kind of this screen. baohanh1UI, baohanh2UI and baohanh3UI override these for
+		// the slips "IC", "OS" and "IS" and reuse the rest of the screen.
+		protected virtual string RefType { get { return "OC"; } }
+		protected virtual string RefPrefix { get { return "P4"; } }
+		protected virtual string SlipTitle { get { return "PHIẾU XUẤT TRẢ BẢO HÀNH"; } }
+		protected virtual string TitleColumn { get { return "Title4"; } }
+		// Slips with a due date store R_date from its date editor; the others store C_date.
+		protected virtual bool HasReturnDate { get { return false; } }
+		protected virtual string ReportName(string khoIn)
+		{
+			return khoIn == "A5" ? "rptPhieuXuatBaoHanhKh_A5" : "rptPhieuXuatBaoHanhKh";
+		}
+		#endregion
+
 		#region Khoi tao
 		private System.ComponentModel.IContainer components = null;
 		public baohanh4UI()
 		{
 			InitializeComponent();
+			this.lblTitle.Text=SlipTitle;
+			this.dateEditR_date.Visible=HasReturnDate;
+			this.labelControl7.Visible=HasReturnDate;
 			#region Gan ten CTY va Title
 			// Company name, address, phone, website and title are read encrypted from
 			// XMLCatalog.xml. The labels keep their designer text when the Company table is
@@ -107,7 +125,8 @@ namespace Braterel.Baohanh
 			DataTable tb=ds.Tables["Company"];
 			if(tb!=null && tb.Rows.Count>0)
 			{
-				this.lblTitle.Text=CryptorEngine.Decrypt((string)tb.Rows[0]["Title4"],true);
+				if(tb.Columns.Contains(TitleColumn))
+					this.lblTitle.Text=CryptorEngine.Decrypt((string)tb.Rows[0][TitleColumn],true);
 				this.lblCty.Text=CryptorEngine.Decrypt((string)tb.Rows[0]["Name"],true);
 				this.lblCtyAdd.Text=CryptorEngine.Decrypt((string)tb.Rows[0]["Add"],true);
 				this.lblCtyTel.Text="Tel: " +CryptorEngine.Decrypt((string)tb.Rows[0]["Tel"],true);
@@ -117,6 +136,7 @@ namespace Braterel.Baohanh
 			// Entries from the Error table become the choices for the error-code combo in the
 			// grid.
 			tb=ds.Tables["Error"];
+			if(tb!=null)
 			foreach(DataRow dr in tb.Rows)
 			{
                 this.repositoryItemComboBox1.Items.Add((string)dr["Name"]);
@@ -140,7 +160,7 @@ namespace Braterel.Baohanh
             if (_robanhang != null && _robanhang.Rows.Count > 0) lookUpEditkhohang.EditValue = _robanhang.Rows[0]["khohang"];
             else lookUpEditkhohang.EditValue = null;
 
-            DataTable _spbhIn = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH("OC", CommonLib._TenNhom_TenSp).Tables[0];
+            DataTable _spbhIn = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH(RefType, CommonLib._TenNhom_TenSp).Tables[0];
             // When _TenNhom_TenSp is set, the product name is prefixed with its group name.
             // tensp_vn is an extra column computed by fLocDauTiengViet.
             DataTable _sanpham = Data.getTable("select *,dbo.fLocDauTiengViet(sanpham)tensp_vn from (select san_pham.masp,san_pham.mahanghoa," + 
@@ -187,9 +207,9 @@ namespace Braterel.Baohanh
 			obj.nhanvien2=(this.lookUpEditnhanvien2.EditValue==null?string.Empty:(string)this.lookUpEditnhanvien2.EditValue);
 			obj.Notes=this.txtNotes.Text;
 			obj.Payment=false;
-			obj.R_date=(DateTime)this.dateEditC_date.EditValue;
+			obj.R_date=(DateTime)(HasReturnDate?this.dateEditR_date.EditValue:this.dateEditC_date.EditValue);
 			obj.Ref_Status=0;
-			obj.Ref_type="OC";
+			obj.Ref_type=RefType;
 			obj.RefNo=this.txtRefNo.Text.Trim();
 			obj.Service_type=this.checkEditService_type.Checked;
 			obj.tongtien=this.spinEdittongtien.Value;
@@ -224,9 +244,9 @@ namespace Braterel.Baohanh
 			obj.nhanvien2=(this.lookUpEditnhanvien2.EditValue==null?string.Empty:(string)this.lookUpEditnhanvien2.EditValue);
 			obj.Notes=this.txtNotes.Text;
 			obj.Payment=false;
-			obj.R_date=(DateTime)this.dateEditC_date.EditValue;
+			obj.R_date=(DateTime)(HasReturnDate?this.dateEditR_date.EditValue:this.dateEditC_date.EditValue);
 			obj.Ref_Status=0;
-			obj.Ref_type="OC";
+			obj.Ref_type=RefType;
 			obj.RefNo=this.txtRefNo.Text.Trim();
 			obj.Service_type=this.checkEditService_type.Checked;
 			obj.tongtien=this.spinEdittongtien.Value;
@@ -242,9 +262,9 @@ namespace Braterel.Baohanh
 		{
 			try
 			{
-				// The new number is built from "BH", "P4" and the year and month of the current
+				// The new number is built from "BH", RefPrefix and the year and month of the current
 				// date. For March 2024 the date part is "2403".
-				this.txtRefNo.Text=BrateRelDatabaseFacade.GettbbaohanhBL().GetNewRefNo("BH","P4",string.Format("{0:yyMM}",CommonLib.currentdate));
+				this.txtRefNo.Text=BrateRelDatabaseFacade.GettbbaohanhBL().GetNewRefNo("BH",RefPrefix,string.Format("{0:yyMM}",CommonLib.currentdate));
 			}
 			catch
 			{
@@ -537,7 +557,7 @@ namespace Braterel.Baohanh
 		{
 			if(e.KeyCode==Keys.Return)
 			{
-                DataTable tb = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH("OC", CommonLib._TenNhom_TenSp).Tables[0];
+                DataTable tb = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH(RefType, CommonLib._TenNhom_TenSp).Tables[0];
 				// Single quotes are doubled, so a serial that contains one does not break the
 				// DataTable.Select filter.
 				DataRow[] Row=tb.Select("Serial='" + this.txtSerial.Text.Trim().Replace("'", "''") + "'");
@@ -588,7 +608,7 @@ namespace Braterel.Baohanh
 			if(e.Column==colSerial)
 			{
 				DataRow Row=this.gridView1.GetDataRow(e.RowHandle);
-                DataTable tb = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH("OC", CommonLib._TenNhom_TenSp).Tables[0];
+                DataTable tb = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH(RefType, CommonLib._TenNhom_TenSp).Tables[0];
 				DataRow r=null;
 				// Refills the line from the warranty record whose stt matches this row. If no
 				// record matches, the row is left unchanged.
@@ -611,9 +631,8 @@ namespace Braterel.Baohanh
 			// A slip not yet saved has no stored lines, so there is nothing to preview.
 			if(isAddNew) return;
 			frmShowReport frm=null;
-		    string _rpt = "rptPhieuXuatBaoHanhKh";
 		    // An A5 paper setting selects the A5 layout. Any other value uses the default report.
-		    if (_KhoIn == "A5") _rpt = "rptPhieuXuatBaoHanhKh_A5";
+		    string _rpt = ReportName(_KhoIn);
             frm = new frmShowReport(_rpt, null);
 			frm.AddParam(this.lblTitle.Text,"Title");
 			frm.AddParam(this.lblCty.Text,"Cty");
@@ -630,8 +649,7 @@ namespace Braterel.Baohanh
 		}
 		protected override void Print()
 		{
-		    string _rpt = "rptPhieuXuatBaoHanhKh";
-		    if (_KhoIn == "A5") _rpt = "rptPhieuXuatBaoHanhKh_A5";
+		    string _rpt = ReportName(_KhoIn);
             frmShowReport frm = null;
             frm = new frmShowReport(_rpt, null);
 			// The values must stay in the same order as the parameter names in the first array.
