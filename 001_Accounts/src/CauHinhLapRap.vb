@@ -8,7 +8,8 @@ Public Class CauHinhLapRap
     Public MaSanPham As String
 
     Private Sub CauHinhLapRap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        cmbSanPham.Properties.ReadOnly = True
+        ' Opened without a product (from the menu), the user picks it here.
+        cmbSanPham.Properties.ReadOnly = MaSanPham <> ""
         LookUpEditNhanVien.Properties.ReadOnly = True
         Call Form_Initial()
         Call Load_Data()
@@ -155,6 +156,12 @@ Public Class CauHinhLapRap
                                         New List(Of Object)(New Object() {cmbSanPham.EditValue, row("IdLinhKien"), row("SoLuong"), row("GhiChu"), row("BaoHanh"), LookUpEditNhanVien.EditValue, row("Id")}))
     End Sub
 #End Region
+
+    Private Sub cmbSanPham_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSanPham.EditValueChanged
+        If cmbSanPham.Properties.ReadOnly OrElse cmbSanPham.EditValue Is Nothing OrElse cmbSanPham.EditValue.ToString = "" Then Exit Sub
+        MaSanPham = cmbSanPham.EditValue.ToString
+        Load_Data()
+    End Sub
 
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
         Me.Close()

@@ -2,7 +2,7 @@ Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Accounts.MdlCommon
-Public Class Cls_BH_Themmoi_tonkho
+Public Class ClsThem_moi_Ton_Kho
     Public Function AddNew(ByVal masp As String, _
                            ByVal tondau As Double, _
                            ByVal toncuoi As Double, _
@@ -14,7 +14,7 @@ Public Class Cls_BH_Themmoi_tonkho
         cmd.Connection = CnnKetoan
         cmd.CommandType = CommandType.StoredProcedure
 
-        cmd.CommandText = "Pro_BH_TinhTonkho2"
+        cmd.CommandText = "Pro_TinhTonkho2"
 
         Dim objPMasp As New SqlParameter
         objPMasp.ParameterName = "@Masp"
@@ -67,7 +67,7 @@ Public Class Cls_BH_Themmoi_tonkho
         cmd.Connection = CnnKetoan
         cmd.CommandType = CommandType.StoredProcedure
 
-        cmd.CommandText = "Pro_BH_TinhTonkho2"
+        cmd.CommandText = "Pro_TinhTonkho2"
 
         Dim objPMasp As New SqlParameter
         objPMasp.ParameterName = "@Masp"

@@ -197,9 +197,9 @@ Public Class DanhMucCongViec
                 End If
             Else
                 Dim pId As Integer = 0
-                ' Update builds its record from the focused grid row, not from the editor
-                ' controls.
-                pId = Ql.Update(New DanhMucCongViecDto(GridView1.GetDataRow(GridView1.FocusedRowHandle)))
+                ' The editors are bound with Never, so the edits are read from them, not from the
+                ' grid row.
+                pId = Ql.Update(New DanhMucCongViecDto(CInt(txtId.Text), txtMaCv.Text, cmbNvLap.EditValue, dtNgayLap.DateTime, dtTuNgay.DateTime, dtDenNgay.DateTime, txtTieuDe.Text, ricNoiDung.Text, False, chkKetThuc.Checked))
                 If pId > 0 Then
                     ThongBao.CapNhatThanhCong("")
                     _bmg.EndCurrentEdit()

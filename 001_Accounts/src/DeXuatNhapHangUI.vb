@@ -206,7 +206,7 @@ Public Class DeXuatNhapHangUI
         ' order.
         Dim params As New List(Of String)({"sophieu", "ngay", "nhacungcap", "idnhanvien", "ghichu", "thanhtoan", "tongtien", "idChiNhanh"})
         Dim values As New List(Of Object)({txtSoPhieu.Text, DateEditNgayLap.EditValue, cmbNhaCungCap.EditValue, LookUpEditNhanVien.EditValue, txtGhichu.Text, checkBoxThanhToan.Checked, spinThanhTien.Value, ""})
-        Dim k As Integer = DataAccess.Data.ExecuteNonQuery(query, CommandType.Text, params, values)
+        Dim k As Integer = DataAccess.Data.ExecuteNonQuery(query, CommandType.Text, params, values, "Id", Id)
         ' Detail lines are written only when the header statement reports an affected row.
         If k > 0 Then
             SaveEntry()
@@ -293,7 +293,7 @@ Public Class DeXuatNhapHangUI
 
         Dim id_a As Integer
 
-        DataAccess.Data.ExecuteNonQuery(query, CommandType.Text, params, values)
+        DataAccess.Data.ExecuteNonQuery(query, CommandType.Text, params, values, "Id", id_a)
         row("Id") = id_a
 
     End Sub

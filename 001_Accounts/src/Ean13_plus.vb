@@ -14,6 +14,12 @@ Public Class Ean13_plus
     Private _fFontSize As Single = 8
     Private _fScale As Single = 1.0F
     ''' <summary>
+    ''' Millimetres per point. The drawing works in millimetres through the world transform, not
+    ''' PageUnit, because Mono's libgdiplus places and measures text in device pixels whatever the
+    ''' PageUnit; fonts are therefore given in world units.
+    ''' </summary>
+    Private Const MmMoiPt As Single = 25.4F / 72
+    ''' <summary>
     ''' Seven-module patterns indexed by digit, where 1 is a bar. _aRight is the bitwise complement
     ''' of _aOddLeft, and _aEvenLeft is _aRight reversed, so keep that relation if a table is
     ''' edited.
@@ -100,8 +106,8 @@ Public Class Ean13_plus
 
         'Save the Current state for graphics object
         state = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        g.PageScale = 1
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         ' Set brush for the barcode text
         Dim oBrush As New SolidBrush(Color.Black)
 
@@ -115,12 +121,12 @@ Public Class Ean13_plus
         Dim startY As Single = pt.Y
         Dim nY As Single = 0
         nX = startX
-        ' Font sizes stay in points whatever PageUnit is, and only Scale changes them.
-        fontsp = New Font("Arial", _fFontSize * Me.Scale)
-        fontgiasp = New Font("Arial", 7 * Me.Scale)
-        FontsizeTuyChon = New Font("Arial", 7.5F * Me.Scale, FontStyle.Bold)
-        FontSizeGiasp = New Font("Arial", 8 * Me.Scale, FontStyle.Bold)
-        FontSizeTenDn = New Font("Arial", 7.5F * Me.Scale, FontStyle.Regular)
+        ' Font sizes are points (MmMoiPt mm each) in the millimetre world units, and only Scale changes them.
+        fontsp = New Font("Arial", (_fFontSize * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontgiasp = New Font("Arial", (7 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        FontsizeTuyChon = New Font("Arial", (7.5F * Me.Scale) * MmMoiPt, FontStyle.Bold, GraphicsUnit.World)
+        FontSizeGiasp = New Font("Arial", (8 * Me.Scale) * MmMoiPt, FontStyle.Bold, GraphicsUnit.World)
+        FontSizeTenDn = New Font("Arial", (7.5F * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
 
 
         ' Every Draw method recomputes the digit, so a check digit passed to the four-argument
@@ -223,6 +229,7 @@ Public Class Ean13_plus
         ' This returns to the plain page, so the shop name and note are drawn upright. giua2tem
         ' does not move them.
         g.ResetTransform()
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         g.TranslateTransform(0, 0)
         g.RotateTransform(0)
         If tenDN <> "" Then
@@ -272,8 +279,8 @@ Public Class Ean13_plus
 
         'Save the Current state for graphics object
         state = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        g.PageScale = 1
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         ' Set brush for the barcode text
         Dim oBrush As New SolidBrush(Color.Black)
 
@@ -287,8 +294,8 @@ Public Class Ean13_plus
         Dim startY As Single = pt.Y
         Dim nY As Single = 0
         nX = startX
-        fontsp = New Font("Arial", _fFontSize * Me.Scale)
-        fontgiasp = New Font("Arial", 7 * Me.Scale)
+        fontsp = New Font("Arial", (_fFontSize * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontgiasp = New Font("Arial", (7 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
 
 
         CalculateChecksumDigit()
@@ -400,8 +407,8 @@ Public Class Ean13_plus
 
         'Save the Current state for graphics object
         state = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        g.PageScale = 1
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         ' Set brush for the barcode text
         Dim oBrush As New SolidBrush(Color.Black)
 
@@ -415,12 +422,12 @@ Public Class Ean13_plus
         Dim startY As Single = pt.Y
         Dim nY As Single = 0
         nX = startX
-        fontsp = New Font("Arial", _fFontSize * Me.Scale)
-        fontgiasp = New Font("Arial", 7 * Me.Scale)
-        fontKhoiLuong = New Font("Arial", 8 * Me.Scale)
-        fontDonGia = New Font("Arial", 10 * Me.Scale)
-        fontThanhTien = New Font("Arial", 14 * Me.Scale)
-        fontTenDn = New Font("Arial", 10 * Me.Scale, FontStyle.Bold)
+        fontsp = New Font("Arial", (_fFontSize * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontgiasp = New Font("Arial", (7 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontKhoiLuong = New Font("Arial", (8 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontDonGia = New Font("Arial", (10 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontThanhTien = New Font("Arial", (14 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontTenDn = New Font("Arial", (10 * Me.Scale) * MmMoiPt, FontStyle.Bold, GraphicsUnit.World)
 
         CalculateChecksumDigit()
 
@@ -509,6 +516,7 @@ Public Class Ean13_plus
         g.DrawString(sMiddle.Substring(1, 1) + "  " + sMiddle.Substring(1, 6) + "  " + sMiddle.Substring(7, 5) + "  " + sMiddle.Substring(12, 1), fontsp, oBrush, New PointF(pt.X + CInt(nWidth / 2) - 2, startY + 19.5), sfNummay)
 
         g.ResetTransform()
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         g.TranslateTransform(0, 0)
         g.RotateTransform(0)
         ' col is 30 or 80 here. At 80 the text block starts at pt.X + 17, otherwise at pt.X + 5.
@@ -560,8 +568,8 @@ Public Class Ean13_plus
 
         'Save the Current state for graphics object
         state = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        g.PageScale = 1
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         ' Set brush for the barcode text
         Dim oBrush As New SolidBrush(Color.Black)
 
@@ -575,8 +583,8 @@ Public Class Ean13_plus
         Dim startY As Single = pt.Y
         Dim nY As Single = 0
         nX = startX
-        fontsp = New Font("Arial", _fFontSize * Me.Scale)
-        fontgiasp = New Font("Arial", 8 * Me.Scale)
+        fontsp = New Font("Arial", (_fFontSize * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontgiasp = New Font("Arial", (8 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
 
         CalculateChecksumDigit()
 
@@ -682,8 +690,8 @@ Public Class Ean13_plus
 
         'Save the Current state for graphics object
         state = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        g.PageScale = 1
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         ' Set brush for the barcode text
         Dim oBrush As New SolidBrush(Color.Black)
 
@@ -697,9 +705,9 @@ Public Class Ean13_plus
         Dim startY As Single = pt.Y
         Dim nY As Single = 0
         nX = startX
-        fontsp = New Font("Arial", _fFontSize * Me.Scale)
-        fontgiasp = New Font("Arial", 7 * Me.Scale)
-        fontGhiChu = New Font("Arial", 8 * Me.Scale)
+        fontsp = New Font("Arial", (_fFontSize * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontgiasp = New Font("Arial", (7 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
+        fontGhiChu = New Font("Arial", (8 * Me.Scale) * MmMoiPt, FontStyle.Regular, GraphicsUnit.World)
 
         CalculateChecksumDigit()
 
@@ -781,6 +789,7 @@ Public Class Ean13_plus
             g.DrawString(Giasp, fontsp, oBrush, New PointF(AF + CInt(nWidth / 5), startY + 19), sfNummay)
         End If
         g.ResetTransform()
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
         g.TranslateTransform(0, 0)
         g.RotateTransform(0)
         If tenDN <> "" Then

@@ -248,7 +248,6 @@ Public Class FRM_MAVACH
             COLUMN += 1
         Loop
 
-        ev.Graphics.Dispose()
 
     End Sub
 

@@ -136,7 +136,6 @@ Public Class FRM_MAVACH2
             End If
         Next
         txtmaKT.Text = objEan13.ChecksumDigit
-        ev.Graphics.Dispose()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -537,7 +536,6 @@ thoatvonglap2:
             Next
         Loop
 thoatvonglap:
-        ev.Graphics.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

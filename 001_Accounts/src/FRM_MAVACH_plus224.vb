@@ -254,7 +254,6 @@ Public Class FRM_MAVACH_plus224
             ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(j * ((CInt(ean13_plus.Width * ean13_plus.Scale)) + 4) + 1, i * ((CInt((ean13_plus.Height * ean13_plus.Scale)) + 3)) + 3 + 5.5), Giasp, sp, TenDN)
             j += 1
         End While
-        ev.Graphics.Dispose()
     End Sub
 #End Region
 

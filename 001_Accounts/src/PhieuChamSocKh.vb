@@ -56,6 +56,8 @@ Public Class PhieuChamSocKh
         End If
         Return 0
     End Function
+    ' "Text" is spelled as the property is: Mono finds the TextChanged event that writes each change
+    ' into the row only by that exact name.
     Function BindingData() As Integer
         cmbNvLap.DataBindings.Clear()
         cmbNvLap.DataBindings.Add("EditValue", _dtPhieuChamSocKh, "NvChamSoc", False, DataSourceUpdateMode.OnPropertyChanged)
@@ -66,17 +68,17 @@ Public Class PhieuChamSocKh
         cmbCongViec.DataBindings.Clear()
         cmbCongViec.DataBindings.Add("EditValue", _dtPhieuChamSocKh, "MaCongViec", False, DataSourceUpdateMode.OnPropertyChanged)
         txtSoPhieu.DataBindings.Clear()
-        txtSoPhieu.DataBindings.Add("text", _dtPhieuChamSocKh, "MaPhieuChamSocKh", False, DataSourceUpdateMode.OnPropertyChanged)
+        txtSoPhieu.DataBindings.Add("Text", _dtPhieuChamSocKh, "MaPhieuChamSocKh", False, DataSourceUpdateMode.OnPropertyChanged)
         dtNgayLap.DataBindings.Clear()
         dtNgayLap.DataBindings.Add("DateTime", _dtPhieuChamSocKh, "NgayLap", False, DataSourceUpdateMode.OnPropertyChanged)
         dtNgayCsoc.DataBindings.Clear()
         dtNgayCsoc.DataBindings.Add("DateTime", _dtPhieuChamSocKh, "NgayChamSoc", False, DataSourceUpdateMode.OnPropertyChanged)
         txtHoanThanh.DataBindings.Clear()
-        txtHoanThanh.DataBindings.Add("text", _dtPhieuChamSocKh, "HoanThanh", False, DataSourceUpdateMode.OnPropertyChanged)
+        txtHoanThanh.DataBindings.Add("Text", _dtPhieuChamSocKh, "HoanThanh", False, DataSourceUpdateMode.OnPropertyChanged)
         ricNoiDung.DataBindings.Clear()
-        ricNoiDung.DataBindings.Add("text", _dtPhieuChamSocKh, "NoiDung", False, DataSourceUpdateMode.OnPropertyChanged)
+        ricNoiDung.DataBindings.Add("Text", _dtPhieuChamSocKh, "NoiDung", False, DataSourceUpdateMode.OnPropertyChanged)
         ricKetQua.DataBindings.Clear()
-        ricKetQua.DataBindings.Add("text", _dtPhieuChamSocKh, "KetQua", False, DataSourceUpdateMode.OnPropertyChanged)
+        ricKetQua.DataBindings.Add("Text", _dtPhieuChamSocKh, "KetQua", False, DataSourceUpdateMode.OnPropertyChanged)
         Return 0
     End Function
     Function KiemTra() As Integer
@@ -207,6 +209,7 @@ Public Class PhieuChamSocKh
         ' The next save becomes an Insert.
         _PhieuMoi = True
         _SoPhieu = PhieuChamSocKhBll.LaySoPhieu
+        txtSoPhieu.Text = _SoPhieu
         dtNgayLap.DateTime = Date.Now
         dtNgayCsoc.DateTime = dtNgayLap.DateTime
         txtHoanThanh.Text = ""

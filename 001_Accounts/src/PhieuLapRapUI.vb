@@ -340,12 +340,15 @@ Public Class PhieuLapRapUI
     Private Sub RepositoryItemButtonSerial_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemButtonSerial.ButtonClick
         Dim drFocus As DataRow = GridView1.GetDataRow(GridView1.FocusedRowHandle)
         If drFocus IsNot Nothing Then
-            Dim ser As New SerialUI
+            ' Received serials of the component are picked as for an issue, under the slip's Id
+            ' negated so that they never meet a stock voucher's.
+            Dim ser As New frm_nhapserial
             ser.StartPosition = FormStartPosition.CenterScreen
-            ser.MaSabPham = drFocus("IdLinhKien").ToString
+            ser.IDPhieuxuat = -Id
+            ser.Masp = drFocus("IdLinhKien").ToString
             ' The quantity must hold a whole number before the picker opens; CInt fails on an
             ' empty cell.
-            ser.Soluong = CInt(drFocus("SoLuong").ToString)
+            ser.soluong = CInt(drFocus("SoLuong").ToString)
 
             ser.ShowDialog()
             ' An empty result leaves the row's Serial as it was.

@@ -155,7 +155,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " Declare @Makho nvarchar(30) set @check=0 Declare CurKho Cursor For SELECT Makho FROM Kho_hang Open CurKho Fetch next From Curkho into @Makho"
         StrSQL = StrSQL & " While @@FETCH_STATUS = 0 BEGIN if  @kieu=1 Begin insert into ton_kho(makho,masp,tondau,toncuoi) values(@makho,@masp,0,0) "
         StrSQL = StrSQL & " insert into ton_khoBackup(makho,masp,tondau,toncuoi) values(@makho,@masp,0,0) End Else Begin"
-        StrSQL = StrSQL & " delete from ton_kho where ID=(select max( id)  from ton_kho where (masp=@masp) and (makho=@makho)) delete from ton_khoBackup where ID=(select max( id)  from ton_kho where (masp=@masp) and (makho=@makho))"
+        StrSQL = StrSQL & " delete from ton_kho where ID=(select max( id)  from ton_kho where (masp=@masp) and (makho=@makho)) delete from ton_khoBackup where ID=(select max( id)  from ton_khoBackup where (masp=@masp) and (makho=@makho))"
         StrSQL = StrSQL & " End Fetch next From Curkho into @Makho End Deallocate CurKho"
         cmdInsert.CommandText = StrSQL
         conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="

@@ -170,40 +170,12 @@ Partial Public Class TaoCSDL
 
         Dim ins_Sql As New SqlCommand
         Dim strSQL As String
-        strSQL = "CREATE PROCEDURE Pro_taisancodinh_VDN  @Ngayketthuc Datetime as Declare @Ngayketchuyen Datetime Declare @Ngaybatdau Datetime Declare @Songay int"
-        strSQL = strSQL & " Declare @i int Declare @Maquy Nvarchar(30) Declare @ToncuoiUSD float Declare @TondauUSD float Declare @ChiUSD float	Declare @ThuUSD float	"
-        strSQL = strSQL & " Declare @ToncuoiVND float Declare @TondauVND float Declare @ChiVND float Declare @ThuVND float Declare  recCTQuy Cursor For SELECT Maquy FROM CTQuy"
-        ' The last closing is the Ket_chuyen row with the highest ID, not the latest date.
-        strSQL = strSQL & " Set @i=1 SET @Ngayketchuyen=(SELECT Ngayketchuyen FROM Ket_chuyen WHERE ID=(SELECT Max(ID)FROM Ket_chuyen)) SET @Ngaybatdau=@Ngayketchuyen"
-        ' For example, a closing on the 1st and an end on the 4th give @Songay=3 and rows for the
-        ' 2nd, 3rd and 4th. If @Songay is zero or negative, Ton_quy is still emptied and nothing
-        ' is inserted.
-        strSQL = strSQL & " Set @Songay= datediff(day,@Ngaybatdau,@Ngayketthuc) DELETE Ton_Quy While @i<=@Songay BEGIN Open recCTQuy fetch next from recCTQuy into @Maquy"
-        strSQL = strSQL & " While @@fetch_status=0 BEGIN Set @ToncuoiUSD=0 Set @ThuUSD=0 Set @ChiUSD=0 Set @ToncuoiVND=0 Set @ThuVND=0 Set @ChiVND=0 If @i=1 Begin"
-        ' The first day's opening comes from Ton_quyBackup at the closing date. Each later day
-        ' opens with the closing of the row just inserted for the day before.
-        strSQL = strSQL & " SELECT @TondauUSD=ToncuoiUSD,@TondauVND=ToncuoiVND FROM Ton_quyBackup WHERE  Maquy=@Maquy and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),@Ngayketchuyen,103)"
-        strSQL = strSQL & " End Else BEGIN SELECT @TondauUSD=ToncuoiUSD,@TondauVND=ToncuoiVND FROM Ton_quy WHERE Maquy=@Maquy and  convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),@Ngaybatdau,103)End"
-        ' A null opening balance becomes 0 so the closing sum is not null.
-        strSQL = strSQL & " IF @TondauUSD is null Begin Set @TondauUSD=0 End IF @TondauVND is null Begin Set @TondauVND=0 End Print @TondauVND"
-
-        ' The EXISTS guard keeps the total at 0, because Sum over no rows returns null. Cancelled
-        ' vouchers (Huy=1) are left out.
-        strSQL = strSQL & " IF Exists(SELECT * FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=1 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) Begin"
-        strSQL = strSQL & " SET @ThuUSD=(SELECT Sum(SotienUSD)FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=1 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0 ) End"
-        strSQL = strSQL & " If Exists(SELECT * FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=0 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) Begin"
-        strSQL = strSQL & " SET @ChiUSD=(SELECT Sum(SotienUSD)FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=0 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) End"
-
-        ' For example, an opening of 1,000, receipts of 300 and payments of 200 give a closing of
-        ' 1,100, which becomes the next day's opening.
-        strSQL = strSQL & " Set @ToncuoiUSD=@TondauUSD+@ThuUSD-@ChiUSD If Exists (SELECT * FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=1 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) Begin"
-        strSQL = strSQL & " SET @ThuVND=(SELECT Sum(SotienVND)FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=1 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) End"
-        strSQL = strSQL & " If Exists(SELECT * FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=0 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) Begin"
-        strSQL = strSQL & " SET @ChiVND=(SELECT Sum(SotienVND)FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=0 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0) End"
-
-        strSQL = strSQL & " Set @ToncuoiVND=@TondauVND+@ThuVND-@ChiVND INSERT INTO Ton_quy(Maquy,TondauUSD,ThuUSD,ChiUSD,ToncuoiUSD,TondauVND,ThuVND,ChiVND,ToncuoiVND,Ngay)Values(@Maquy,@TondauUSD,@ThuUSD,@ChiUSD,@ToncuoiUSD,@TondauVND,@ThuVND,@ChiVND,@ToncuoiVND,dateadd(day,1,@Ngaybatdau))  "
-        ' The fund cursor is closed each day so the next Open starts again at the first fund.
-        strSQL = strSQL & " fetch next from recCTQuy into @Maquy End SET @Ngaybatdau= dateadd(day,1,@Ngaybatdau) close recCTQuy Set @i=@i+1 End Deallocate recCTQuy"
+        ' Fixed capital of each day from @Ngaybatdau to @Ngayketthuc: the remaining value of every asset
+        ' bought by then, as frmVonCDDN shows it (cost times quantity less the latest depreciation dated
+        ' up to that day, 0 once less than one period's charge is left).
+        strSQL = "CREATE PROCEDURE Pro_taisancodinh_VDN @Ngaybatdau Datetime, @Ngayketthuc Datetime as Declare @Voncodinh float While @Ngaybatdau <= @Ngayketthuc BEGIN"
+        strSQL = strSQL & " SELECT @Voncodinh = SUM(Case When a.Nguyengia*a.Soluong - k.GTkhauhao < a.Nguyengia*a.Soluong*a.TyleKH/100 then 0 else a.Nguyengia*a.Soluong - k.GTkhauhao end) FROM Tai_san_co_dinh a INNER JOIN ChitietKH k ON k.ID = (SELECT MAX(ID) FROM ChitietKH b WHERE b.Mats = a.MaTS AND b.Ngaytrich <= @Ngaybatdau)"
+        strSQL = strSQL & " Update Hach_toan_von_DN SET Voncodinh = isnull(@Voncodinh,0) WHERE convert(char(10),Ngay,101) = convert(char(10),@Ngaybatdau,101) SET @Ngaybatdau = dateadd(day,1,@Ngaybatdau) End"
         ins_Sql.CommandText = strSQL
         sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
         sqlConnect.Open()

@@ -57,10 +57,10 @@ Partial Public Class TaoCSDL
         Dim Conn As New SqlConnection
         Dim Comm As New SqlCommand
         Dim StrCreateProce As String
-        StrCreateProce = "CREATE PROCEDURE Pro_sanpham @Masp nvarchar(30)=null, @Manhom nvarchar(30)=null,@Tensp nvarchar(50)=null,@DonVT nvarchar(30)=null,@Mota  nvarchar(100)=null," & _
+        StrCreateProce = "CREATE PROCEDURE Pro_sanpham @Masp nvarchar(30)=null, @Manhom nvarchar(30)=null,@Tensp nvarchar(50)=null,@DonVT nvarchar(30)=null,@Mota  nvarchar(100)=null,@BH nvarchar(20)=null,@Mahanghoa nvarchar(50)=null,@Mavach nvarchar(50)=null,@SL_Toithieu float=null," & _
                              " @ID int=null,@kieu tinyint,@check bit Output AS set @check=0 if @Kieu=1 BEGIN if not exists(SELECT * from  San_pham where Masp=@Masp) Begin" & _
-                             " insert into san_pham(Masp,Manhom,tensp,DonVT,Mota)  values(@Masp,@Manhom,@tensp,@DonVT,@Mota)End Else Begin SEt @check=1 End End Else  If @kieu=2 " & _
-                             " Begin if not exists(Select * from san_pham  Where Masp=@Masp and ID<>@ID) Begin Update san_pham set Masp=@Masp,Manhom=@Manhom,Tensp=@Tensp,DonVT=@DonVT,Mota=@Mota where ID=@ID" & _
+                             " insert into san_pham(Masp,Manhom,tensp,DonVT,Mota,BH,Mahanghoa,Barcode,SL_Toithieu)  values(@Masp,@Manhom,@tensp,@DonVT,@Mota,@BH,@Mahanghoa,@Mavach,@SL_Toithieu)End Else Begin SEt @check=1 End End Else  If @kieu=2 " & _
+                             " Begin if not exists(Select * from san_pham  Where Masp=@Masp and ID<>@ID) Begin Update san_pham set Masp=@Masp,Manhom=@Manhom,Tensp=@Tensp,DonVT=@DonVT,Mota=@Mota,BH=@BH,Mahanghoa=@Mahanghoa,Barcode=@Mavach,SL_Toithieu=@SL_Toithieu where ID=@ID" & _
                              " Set @check=0 End Else Begin Set @check=1 End End Else Begin Delete from san_pham Where Masp=@Masp End"
 
         Comm.CommandText = StrCreateProce
@@ -111,12 +111,12 @@ Partial Public Class TaoCSDL
         Dim Comm As New SqlCommand
         'Tạo một chuỗi chứa nội dung câu lệnh Create PROC
         Dim Str_CreateProc As String
-        Str_CreateProc = "CREATE PROCEDURE Pro_Nobandau @MaKh nvarchar(30),@ID int=null,@Ngay Datetime,@Madv nvarchar(30)=null,@Nobandau float=null,@Kieu tinyint,@Check bit Output" & _
+        Str_CreateProc = "CREATE PROCEDURE Pro_Nobandau @MaKh nvarchar(30),@ID int=null,@Ngay Datetime=null,@Madv nvarchar(30)=null,@Nobandau float=null,@Kieu tinyint,@Check bit Output" & _
                                 " AS SET  @Check=0 IF @Kieu=1 BEGIN If Not Exists(SELECT * FROM No_Ban_Dau  WHERE MaKh=@MaKh  AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),@Ngay,101))" & _
                                 " BEGIN INSERT INTO No_Ban_Dau VALUES(@Ngay,@Madv,@Makh,@NoBanDau) End Else BEGIN SET @Check=1 End End ELSE IF  @Kieu=2 BEGIN" & _
-                                " IF NOT EXISTS(SELECT * FROM No_Ban_Dau WHERE     MaKh=@MaKh and  ID<>@ID AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),@Ngay,101)) BEGIN" & _
-                                " UPDATE No_Ban_Dau SET MaKh= @MaKh, Ngay=@Ngay, Madv=@Madv, NoBanDau =@NoBanDau  WHERE ID=@ID AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),@Ngay,101)" & vbTab & "SET @Check=0" & vbTab & vbTab & _
-                                " End Else BEGIN SET @Check=1" & vbTab & "End End ELSE BEGIN DELETE FROM No_Ban_Dau WHERE MaKh=@MaKh AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),@Ngay,101) End"
+                                " IF NOT EXISTS(SELECT * FROM No_Ban_Dau WHERE     MaKh=@MaKh and  ID<>@ID AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),ISNULL(@Ngay,Ngay),101)) BEGIN" & _
+                                " UPDATE No_Ban_Dau SET MaKh= @MaKh, Ngay=ISNULL(@Ngay,Ngay), Madv=@Madv, NoBanDau =@NoBanDau  WHERE ID=@ID AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),ISNULL(@Ngay,Ngay),101)" & vbTab & "SET @Check=0" & vbTab & vbTab & _
+                                " End Else BEGIN SET @Check=1" & vbTab & "End End ELSE BEGIN DELETE FROM No_Ban_Dau WHERE MaKh=@MaKh AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),ISNULL(@Ngay,Ngay),101) End"
         Comm.CommandText = Str_CreateProc
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
         Conn.Open()
@@ -226,11 +226,11 @@ Partial Public Class TaoCSDL
         ' @kieu:=1 là các tham số nằm trong chế độ thêm
         ' @kieu:=2 là các tham số nằm trong chế độ sửa
         ' @kieu:=3 là các tham số nằm trong chế độ xóa
-        Str_CreateProc = "CREATE PROCEDURE Pro_Khachhang  @MaKh nvarchar(30),@TenKh nvarchar(50)= null,@ID int=null,@Dia_Chi nvarchar(100)=null,@Madv nvarchar(30)=null," & _
-                            " @Tel nvarchar(20)=null, @Kieu tinyint,@Check bit Output AS SET  @Check=0 IF @Kieu=1 BEGIN If Not Exists(SELECT * FROM Khach_hang  WHERE MaKh=@MaKh)" & _
-                            " BEGIN INSERT INTO Khach_hang VALUES(@MaKh,@TenKh,@Dia_Chi,@Madv,@Tel) End Else BEGIN SET @Check=1 End End ELSE IF @Kieu=2 BEGIN" & _
+        Str_CreateProc = "CREATE PROCEDURE Pro_Khachhang  @MaKh nvarchar(30),@TenKh nvarchar(50)= null,@ID bigint=null,@Dia_Chi nvarchar(100)=null,@Madv nvarchar(30)=null," & _
+                            " @Tel nvarchar(20)=null,@Ngaysinh datetime=null, @Kieu tinyint,@Check bit Output AS SET  @Check=0 IF @Kieu=1 BEGIN If Not Exists(SELECT * FROM Khach_hang  WHERE MaKh=@MaKh)" & _
+                            " BEGIN INSERT INTO Khach_hang(MaKh,TenKh,Dia_Chi,Madv,Tel,Ngaysinh) VALUES(@MaKh,@TenKh,@Dia_Chi,@Madv,@Tel,@Ngaysinh) End Else BEGIN SET @Check=1 End End ELSE IF @Kieu=2 BEGIN" & _
                             " IF NOT EXISTS(SELECT * FROM Khach_hang WHERE     MaKh=@MaKh and  ID<>@ID) BEGIN" & _
-                            " UPDATE Khach_hang SET MaKh= @MaKh, TenKh=@TenKh, Dia_Chi=@Dia_Chi, Madv=@Madv, Tel =@Tel  WHERE ID=@ID SET @Check=0" & _
+                            " UPDATE Khach_hang SET MaKh= @MaKh, TenKh=@TenKh, Dia_Chi=@Dia_Chi, Madv=@Madv, Tel =@Tel, Ngaysinh=@Ngaysinh  WHERE ID=@ID SET @Check=0" & _
                             " End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Khach_hang WHERE MaKh=@MaKh End"
         Comm.CommandText = Str_CreateProc
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
@@ -250,11 +250,11 @@ Partial Public Class TaoCSDL
         Dim Str_CreateProc As String
         Str_CreateProc = "CREATE PROCEDURE Pro_DonVi  @MaDV nvarchar(30),@Tenvt nvarchar(30)=null,@TenDV nvarchar(50)= null," & _
                               " @ID int=null,@DiaChi nvarchar(100)=null,@Tel nvarchar(20)=null,@Fax nvarchar(50)=null," & _
-                              " @Email nvarchar(30)=null,@Kieu tinyint,@Check bit Output AS SET  @Check=0 IF @Kieu=1" & _
-                              " BEGIN If Not Exists(SELECT * FROM Don_Vi  WHERE MaDV=@MaDV) BEGIN" & _
-                              " INSERT INTO Don_Vi  VALUES(@MaDV,@Tenvt,@TenDV,@DiaChi,@Tel,@Fax,@Email) End Else BEGIN SET @Check=1" & _
-                              " End End ELSE IF @Kieu=2 BEGIN IF NOT EXISTS(SELECT * FROM Don_Vi WHERE  MaDV=@MaDV and  ID<>@ID)" & _
-                              " BEGIN UPDATE Don_Vi SET MaDV= @MaDV, Tenvt=@Tenvt,TenDV=@TenDV, DiaChi=@DiaChi, Tel = @Tel, Fax = @Fax, Email = @Email  WHERE ID=@ID" & _
+                              " @Email nvarchar(30)=null,@Khoano bit=null,@Capkh int=null,@Hanmucno float=null,@Kieu tinyint,@Check bit Output AS SET  @Check=0 IF @Kieu=1" & _
+                              " BEGIN If Not Exists(SELECT * FROM Don_Vi  WHERE MaDV=@MaDV OR Tenvt=@Tenvt) BEGIN" & _
+                              " INSERT INTO Don_Vi(MaDV,Tenvt,TenDV,DiaChi,Tel,Fax,Email,Khoano,Capkh,Hanmucno) VALUES(@MaDV,@Tenvt,@TenDV,@DiaChi,@Tel,@Fax,@Email,@Khoano,@Capkh,@Hanmucno) End Else BEGIN SET @Check=1" & _
+                              " End End ELSE IF @Kieu=2 BEGIN IF NOT EXISTS(SELECT * FROM Don_Vi WHERE  (MaDV=@MaDV OR Tenvt=@Tenvt) and  ID<>@ID)" & _
+                              " BEGIN UPDATE Don_Vi SET MaDV= @MaDV, Tenvt=@Tenvt,TenDV=@TenDV, DiaChi=@DiaChi, Tel = @Tel, Fax = @Fax, Email = @Email, Khoano=@Khoano, Capkh=@Capkh, Hanmucno=@Hanmucno  WHERE ID=@ID" & _
                               " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Don_Vi WHERE MaDV=@MaDV End"
         Comm.CommandText = Str_CreateProc
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="

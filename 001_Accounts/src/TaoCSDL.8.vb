@@ -15,7 +15,7 @@ Partial Public Class TaoCSDL
         Dim Sqlstr As String = "CREATE PROCEDURE Pro_DMThuChi  " & _
                         "@MaTC nvarchar(30)," & _
                          "@TenloaiTC nvarchar(50)= null," & _
-                        "@loai bit=null," & _
+                        "@loai bit=null,@Maloai nvarchar(30)=null,@Congno bit=null,@BH bit=null," & _
                         "@ID int=null," & _
                         "@Kieu tinyint," & _
                         "@Check bit Output" & _
@@ -24,12 +24,12 @@ Partial Public Class TaoCSDL
                         "BEGIN " & _
                         "If Not Exists(SELECT * FROM DM_Thu_Chi WHERE MaTC=@MaTC)" & _
                         " BEGIN " & _
-                        "INSERT INTO DM_Thu_Chi VALUES(@MaTC,@TenloaiTC,@Loai)" & _
+                        "INSERT INTO DM_Thu_Chi(MaTC,TenloaiTC,Loai,Kieu,Congno,BH) VALUES(@MaTC,@TenloaiTC,@Loai,@Maloai,@Congno,@BH)" & _
                          " End Else BEGIN SET @Check=1 End End" & _
                         " ELSE IF @Kieu=2 " & _
                         "BEGIN IF NOT EXISTS(SELECT * FROM DM_Thu_Chi WHERE MaTC=@MaTC and  ID<>@ID)" & _
                          " BEGIN " & _
-                        "UPDATE DM_Thu_Chi SET MaTC= @MaTC, TenloaiTC=@TenloaiTC WHERE ID=@ID" & _
+                        "UPDATE DM_Thu_Chi SET MaTC= @MaTC, TenloaiTC=@TenloaiTC, Loai=@Loai, Kieu=@Maloai, Congno=@Congno, BH=@BH WHERE ID=@ID" & _
                         " SET @Check=0 " & _
                         "End" & _
                         " Else BEGIN SET @Check=1 End End" & _

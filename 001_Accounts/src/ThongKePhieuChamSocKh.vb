@@ -92,6 +92,7 @@ Public Class ThongKePhieuChamSocKh
 
     Private Sub btnIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIn.Click
         Dim frm As New frmShowReport
+        frm.strBC = frmShowReport.TenBc.ChamsocKh
         frm.Tngay = dtTuNgay.DateTime.Date
         frm.Dngay = dtDenNgay.DateTime.Date
         If cmbNvLap.EditValue Is Nothing Then

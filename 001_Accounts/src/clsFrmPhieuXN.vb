@@ -137,6 +137,7 @@ Public Class clsFrmPhieuXN
             ' the text has no dot.
             Bangchu = Split(tien, ".", -1, CompareMethod.Text)
             frmReport.strBC = frmShowReport.TenBc.PhieuXN_Daily
+            frmReport.KhoIn = IIf(frmXN.blnLoaiphieu, "N_A5", "X_A5")
             Dim Dt As DataTable = MdlCommon.Load_DataTable("Select * from Ten_menu_baocao", MdlCommon.CnnKetoan)
             ' The first row of Ten_menu_baocao supplies the company header. If the table is empty,
             ' those report fields are left unset.

@@ -91,7 +91,7 @@ Partial Public Class frmBarcode
                 ' highest Giabankhachle over the product's stock rows. Without a voucher, each
                 ' product defaults to one label.
                 sql = "select s.Masp," & IIf(Me.chk_nhom.Checked = True, "Tennhom", "Tensp") & " as Tensp,Mavach,Barcode,SoLuong=1,Chon=cast(0 as bit),Max(t.Giabankhachle)[Dongia] from San_pham as s inner join ton_kho as t on s.masp=t.masp inner join nhom_sp n on s.manhom=n.manhom group by s.Masp,Tensp,Mavach,Barcode,Tennhom"
-            Else : sql = "select s.Masp," & IIf(Me.chk_nhom.Checked = True, "Tennhom", "Tensp") & " as Tensp,Mavach,SoLuong=1,Chon=cast(0 as bit),Max(t.Giabankhachle)[Dongia] from San_pham as s inner join ton_kho as t on s.masp=t.masp inner join nhom_sp n on s.manhom=n.manhom where n.Manhom='" & Me.cmbnhomsp2.EditValue.ToString.Replace("'", "''") & "' group by s.Masp,Tensp,Mavach,Barcode,Tennhom"
+            Else : sql = "select s.Masp," & IIf(Me.chk_nhom.Checked = True, "Tennhom", "Tensp") & " as Tensp,Mavach,Barcode,SoLuong=1,Chon=cast(0 as bit),Max(t.Giabankhachle)[Dongia] from San_pham as s inner join ton_kho as t on s.masp=t.masp inner join nhom_sp n on s.manhom=n.manhom where n.Manhom='" & Me.cmbnhomsp2.EditValue.ToString.Replace("'", "''") & "' group by s.Masp,Tensp,Mavach,Barcode,Tennhom"
             End If
         Else
             If Me.cmbnhomsp2.EditValue = "" Then
@@ -356,7 +356,6 @@ Partial Public Class frmBarcode
             col += 1
         End While
 
-        ev.Graphics.Dispose()
 
 
     End Sub
@@ -447,7 +446,6 @@ Partial Public Class frmBarcode
 
         End While
 
-        ev.Graphics.Dispose()
     End Sub
 #End Region
 #Region ""

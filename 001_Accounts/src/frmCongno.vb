@@ -241,11 +241,10 @@ Public Class frmCongno
         System.Windows.Forms.Application.CurrentCulture = usCulture
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern() = "MM/dd/yyyy"
         ' us culture.
-        Dim frm As New frmCongnoKH
+        Dim frm As New frmcongno_TH_Donvi
         frm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         frm.Top = 50
         frm.Left = 215
-        frm.ncc = Rad_dv.Checked
         Dim dataR As DataRowView
         dataR = GridView1.GetRow(GridView1.FocusedRowHandle)
         If Not dataR Is Nothing Then
@@ -254,6 +253,7 @@ Public Class frmCongno
                 If Not dataR.IsNew Then
                     frm.strMadv = dataR("Madv")
                     frm.Ngay = dtpNgay.DateTime
+                    frm.TuNgay = New Date(dtpNgay.DateTime.Year, dtpNgay.DateTime.Month, 1)
                 End If
             End If
 

@@ -75,6 +75,13 @@ Public Class frmHTVonDN
         Stype = True
         loadreports()
     End Sub
+    ''' <summary>
+    ''' The reports print their header from the one row of rpt_loadreports, which the company
+    ''' information screen fills; the row is made when it is missing.
+    ''' </summary>
+    Private Sub loadreports()
+        Command_Exc("IF NOT EXISTS (SELECT * FROM rpt_loadreports) INSERT INTO rpt_loadreports (vt) VALUES (NULL)", CnnKetoan)
+    End Sub
     Private Sub LoadData()
         Dim cmd As New SqlClient.SqlCommand
         cmd.CommandText = "sp_HachToanVon"

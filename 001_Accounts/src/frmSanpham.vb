@@ -124,7 +124,6 @@ Public Class frmSanpham
     Private Sub btnxoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoa.Click
         Dim sano As New clssanpham
         Dim sanoTk As New ClsThem_moi_Ton_Kho
-        Dim slthu As New Cls_BH_Themmoi_tonkho
         If kiemtrasp() = False Then
             If MsgBox(" Bạn có muốn xoá thật không?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The product row is deleted first, then its stock rows.

@@ -161,7 +161,7 @@ Public Class frmShowReport
     Private Sub Load_CnnInfor(ByVal BC As TenBc)
         Dim oRD As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim crDatabase As CrystalDecisions.CrystalReports.Engine.Database
-        If BC = TenBc.PhieuXN Then
+        If BC = TenBc.PhieuXN Or BC = TenBc.PhieuXN_Daily Then
             ' KhoIn picks the layout for this report. An empty KhoIn loads the same A5 file as
             ' N_A5, and any value not listed here falls through to the bill layout.
             If KhoIn = "N_A4" Then
@@ -240,6 +240,14 @@ Public Class frmShowReport
             ' bangkeSerial send b1 under the same parameter name.
             oRD.SetParameterValue("TenNhom_TenSp", _TenNhom_TenSp)
             crDatabase = oRD.Database
+        ElseIf BC = TenBc.ChamsocKh Then
+            ' The customer-care slips listed by ThongKePhieuChamSocKh, for the period and staff.
+            oRD.Load(_rptPath & "rptTkChamSocKh.rpt")
+            oRD.SetDataSource(dtb)
+            oRD.SetParameterValue("Tngay", Tngay)
+            oRD.SetParameterValue("Dngay", Dngay)
+            oRD.SetParameterValue("NhanVien", Paraval1)
+            crDatabase = oRD.Database
         ElseIf BC = TenBc.Lichgap Then
 
 
@@ -252,9 +260,6 @@ Public Class frmShowReport
 
             oRD.SetParameterValue("Khachhang", strMakh)
             crDatabase = oRD.Database
-        ElseIf BC = TenBc.PhieuXN_Daily Then
-
-
         ElseIf BC = TenBc.PhieuXN_Khachle Then
 
 
@@ -585,6 +590,9 @@ Public Class frmShowReport
             oRD.SetParameterValue("NguoiGD", strMakh)
             crDatabase = oRD.Database
         ElseIf BC = TenBc.baogiatonghop Then
+            oRD.Load(_rptPath & "rptBaoGiaTongHop.rpt")
+            oRD.SetDataSource(dtb)
+            crDatabase = oRD.Database
         ElseIf BC = TenBc.tonkhongay Then
             oRD.Load(_rptPath & "rptTkTonKhoQuanLy.rpt")
             oRD.SetDataSource(dtb)

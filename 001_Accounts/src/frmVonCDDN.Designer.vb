@@ -276,7 +276,7 @@ Partial Class frmVonCDDN
         'GridColumn9
         '
         Me.GridColumn9.Caption = "Ngày KH hết"
-        Me.GridColumn9.FieldName = "Friend"
+        Me.GridColumn9.FieldName = "Ngaykhhet"
         Me.GridColumn9.Name = "GridColumn9"
         Me.GridColumn9.Visible = True
         Me.GridColumn9.VisibleIndex = 8

@@ -82,14 +82,13 @@ Public Class frmVonCDDN
             .strBC = frmShowReport.TenBc.TaisanCD
             .dtb = dtbTscd
             Dim dtb As DataTable
-            dtb = Load_DataTable("select * from ten_menu_baocao ", CnnKetoan)
-            ' Company details come from the first row of ten_menu_baocao, so an empty table throws
-            ' here.
-            .strMadv = dtb.Rows(0)("Tenct")
-            .strMakh = dtb.Rows(0)("diachi")
+            ' The report header: the plain company details of rpt_loadreports (one row).
+            dtb = Load_DataTable("select * from rpt_loadreports ", CnnKetoan)
+            .strMadv = dtb.Rows(0)("Tenct") & ""
+            .strMakh = dtb.Rows(0)("diachi") & ""
 
-            .Paraval1 = dtb.Rows(0)("Tel")
-            .Paraval2 = dtb.Rows(0)("Web")
+            .Paraval1 = dtb.Rows(0)("Tel") & ""
+            .Paraval2 = dtb.Rows(0)("Web") & ""
 
             .DoanhSo = Tongbandau
             .TienLai = TongConlai
@@ -116,15 +115,15 @@ Public Class frmVonCDDN
             frm.txtKhauhao.EditValue = Val(tem) * 100
             frm.id1 = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ID")
             frm.dtpNgaymua.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ngay")
-            frm.Ngay = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Friend")
-            frm.txtMats.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ngay")
-            frm.cmbPhongban.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ngay")
+            frm.Ngay = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Ngay")
+            frm.txtMats.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mats")
+            frm.cmbPhongban.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Noisudung")
             ' A value of 0 means no month count, so the rate is shown. Otherwise the month count
             ' replaces the rate.
-            If (GridView1.GetDataRow(GridView1.FocusedRowHandle)("Ngaykhhet") = 0) Then
+            If (GridView1.GetDataRow(GridView1.FocusedRowHandle)("Sonamsd") = 0) Then
                 frm.txtsothang.EditValue = ""
             Else
-                frm.txtsothang.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Ngaykhhet")
+                frm.txtsothang.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Sonamsd")
                 frm.txtKhauhao.EditValue = ""
             End If
 

@@ -55,7 +55,7 @@ Partial Public Class frmBarcode
             _sp = _myBarcode.Productname
             For j = 0 To 0 + _myBarcode.Productnumber - 1
                 If _Col < 5 Then
-                    ean13.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, _Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + 12), _Giasp, _sp, _TenDN, 1, _LeTrai, _LeTren, j Mod 5 * _LeGiuaHaiTemp)
+                    ean13.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, _Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + 12), _Giasp, _sp, _TenDN, 1, _LeTrai, _LeTren, (j Mod 5) * _LeGiuaHaiTemp)
                     _Col += 1
                 Else
                     ' The label that does not fit in the current row is drawn at column 0 of
@@ -108,14 +108,13 @@ Partial Public Class frmBarcode
                             _h = 12
                     End Select
 
-                    ean13.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, _Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + 12), _Giasp, _sp, _TenDN, 1, _LeTrai, _LeTren, j Mod 5 * _LeGiuaHaiTemp)
+                    ean13.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, _Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + 12), _Giasp, _sp, _TenDN, 1, _LeTrai, _LeTren, (j Mod 5) * _LeGiuaHaiTemp)
                     _Col += 1
                     _OldRow = _Row
                 End If
             Next
         End While
 Thoat:
-        ev.Graphics.Dispose()
     End Sub
     ''' <summary>
     ''' Two-across layout. Each page draws at most two labels from _stack_new; labels left on
@@ -154,11 +153,10 @@ Thoat:
             Call Create_Ean13_TichHop(_myBarcode)
 
 
-            ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, _Col Mod 2 * _LeGiuaHaiTemp)
+            ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 2) * _LeGiuaHaiTemp)
             _Col += 1
 
         End While
-        ev.Graphics.Dispose()
     End Sub
     ''' <summary>
     ''' Same two-across layout as pd_PrintPage_2Temp, but it builds and draws the codes through
@@ -197,11 +195,10 @@ Thoat:
             Call Create_Ean13_2temkl(_myBarcode)
 
 
-            ean13_plus.DrawEan13_2temkl(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, _Col Mod 2 * _LeGiuaHaiTemp)
+            ean13_plus.DrawEan13_2temkl(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 2) * _LeGiuaHaiTemp)
             _Col += 1
 
         End While
-        ev.Graphics.Dispose()
     End Sub
     ''' <summary>
     ''' Three-across layout. It draws at most three labels per page, with a 4-pixel gap between
@@ -240,11 +237,10 @@ Thoat:
             Call Create_Ean13_TichHop(_myBarcode)
 
 
-            ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 4) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, _Col Mod 3 * _LeGiuaHaiTemp)
+            ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 4) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 3) * _LeGiuaHaiTemp)
             _Col += 1
 
         End While
-        ev.Graphics.Dispose()
     End Sub
     ''' <summary>
     ''' Two-across layout that also prints the phone number and the address, separated by a
@@ -287,7 +283,6 @@ Thoat:
             _Col += 1
 
         End While
-        ev.Graphics.Dispose()
     End Sub
     ''' <summary>
     ''' Fills txtBarcode from the "Barcode" or "Mavach" column of the product whose Masp matches
@@ -518,7 +513,7 @@ Thoat:
 
                     ' The y position adds one extra pixel per row and one more for every
                     ' fourth row.
-                    ean13.DrawEan13Barcode(g2, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, CInt(_Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + _Row + Math.Floor(_Row / 4) + 2)), _Giasp, _sp, _TenDN, 0, _LeTrai, _LeTren, p2 Mod 5 * _LeGiuaHaiTemp)
+                    ean13.DrawEan13Barcode(g2, New Point(_Col * (CInt(ean13.Width * ean13.Scale) + 8) + 3 + _m, CInt(_Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + _Row + Math.Floor(_Row / 4) + 2)), _Giasp, _sp, _TenDN, 0, _LeTrai, _LeTren, (p2 Mod 5) * _LeGiuaHaiTemp)
                     _Col += 1
                 Else
 
@@ -528,7 +523,7 @@ Thoat:
                                            New Point(_Col *
                                                      (CInt(ean13.Width *
                                                      ean13.Scale) + 8) + 3 + _m, CInt(_Row * (CInt(ean13.Height * ean13.Scale) + _l) + _h + _Row + Math.Floor(_Row / 4) + 2)), _
-                                                    _Giasp, _sp, _TenDN, 0, _LeTrai, _LeTren, p2 Mod 5 * _LeGiuaHaiTemp)
+                                                    _Giasp, _sp, _TenDN, 0, _LeTrai, _LeTren, (p2 Mod 5) * _LeGiuaHaiTemp)
                     _Col += 1
                     _OldRow = _Row
                 End If

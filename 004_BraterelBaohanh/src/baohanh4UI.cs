@@ -157,7 +157,8 @@ namespace Braterel.Baohanh
             // The warehouse defaults to the one stored on the current user's record. Quotes in the
             // user name are doubled for the SQL text.
             DataTable _robanhang = Data.getTable(string.Format("select khohang from nguoi_su_dung where [UserName]='{0}'", (CommonLib.manv ?? string.Empty).Replace("'", "''")));
-            if (_robanhang != null && _robanhang.Rows.Count > 0) lookUpEditkhohang.EditValue = _robanhang.Rows[0]["khohang"];
+            // A user without one (NULL) starts with none: DBNull would fail the (string) casts of Add and Edit.
+            if (_robanhang != null && _robanhang.Rows.Count > 0) lookUpEditkhohang.EditValue = _robanhang.Rows[0]["khohang"] as string;
             else lookUpEditkhohang.EditValue = null;
 
             DataTable _spbhIn = BrateRelDatabaseFacade.GettbbaohanhctBL().GetsanphamBH(RefType, CommonLib._TenNhom_TenSp).Tables[0];
@@ -541,6 +542,7 @@ namespace Braterel.Baohanh
 				r["CustomerName"]=Row["CustomerName"];
 				r["RefNo"]=this.txtRefNo.Text.Trim();
 				r["ID"]=0;				
+				r["stt"]=Row["stt"];
 				this.txtSerial.EditValue = Row["Serial"];
 				// Picking a product also fills the unit, customer and contact fields from that
 				// warranty record.
@@ -589,6 +591,7 @@ namespace Braterel.Baohanh
 					row["CustomerName"]=r["CustomerName"];
 					row["RefNo"]=this.txtRefNo.Text.Trim();
 					row["ID"]=0;				
+					row["stt"]=r["stt"];
 					this.txtSerial.EditValue = r["Serial"];
 					this.lookUpEditCustomer.EditValue=(string)r["CustomerId"].ToString();
 					this.txtCustomerName.Text=r["CustomerName"].ToString();
@@ -612,7 +615,7 @@ namespace Braterel.Baohanh
 				DataRow r=null;
 				// Refills the line from the warranty record whose stt matches this row. If no
 				// record matches, the row is left unchanged.
-				DataRow[] arr=tb.Select("stt=" + Row["stt"].ToString());
+				DataRow[] arr=tb.Select("stt='" + Row["stt"].ToString() + "'");
 				if(arr.Length>0)r=arr[0];
 				if(r==null) return;
 				Row["Error_code"]=r["Error_code"];

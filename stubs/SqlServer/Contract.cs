@@ -67,6 +67,9 @@ namespace SqlServerStandIn
         public ColumnInfo Type = new ColumnInfo();
         public object Value;
         public bool IsOutput;
+        /// <summary>Sent with the default-value flag (SqlClient does so for a parameter whose Value is null):
+        /// the procedure's default applies.</summary>
+        public bool IsDefault;
     }
 
     public interface IEngine

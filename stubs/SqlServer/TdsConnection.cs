@@ -216,7 +216,9 @@ namespace SqlServerStandIn
                     while (!r.AtEnd && r.Data[r.Pos] != 0xFF && r.Data[r.Pos] != 0xFE)
                     {
                         var p = new RpcParameter { Name = r.BVarChar() };
-                        p.IsOutput = (r.Byte() & 0x01) != 0;
+                        byte status = r.Byte();
+                        p.IsOutput = (status & 0x01) != 0;
+                        p.IsDefault = (status & 0x02) != 0;
                         var wire = TdsType.ReadTypeInfo(r, p.Type);
                         p.Value = TdsType.ReadValue(r, wire);
                         parameters.Add(p);

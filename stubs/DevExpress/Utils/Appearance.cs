@@ -108,7 +108,8 @@ namespace DevExpress.Utils
         public string FormatString { get => formatString; set { formatString = value ?? ""; Changed?.Invoke(this, EventArgs.Empty); } }
         public bool IsEmpty => formatType == FormatType.None || formatString.Length == 0;
 
-        /// <summary>The text of <paramref name="value"/> under this format; plain ToString() when no format applies.</summary>
+        /// <summary>The text of <paramref name="value"/> under this format; plain ToString() when no format applies.
+        /// The format works on the value's own type: a string value (e.g. "1100" as EditValue) shows as it is.</summary>
         public string GetDisplayText(object value)
         {
             if (value == null || value is DBNull) return "";
@@ -116,8 +117,6 @@ namespace DevExpress.Utils
             {
                 try
                 {
-                    if (formatType == FormatType.Numeric && !(value is IFormattable) && decimal.TryParse(value.ToString(), out var d)) value = d;
-                    if (formatType == FormatType.DateTime && value is string s && DateTime.TryParse(s, out var dt)) value = dt;
                     return formatString.Contains("{") ? string.Format(formatString, value)
                         : value is IFormattable f ? f.ToString(formatString, null) : value.ToString();
                 }

@@ -17,6 +17,7 @@ namespace SqlServerStandIn.Engine
         public static void Register(SqliteConnection c, Session s)
         {
             c.CreateCollation("TSQL", Conv.Compare);
+            c.CreateCollation("TSQL_CS", (a, b) => string.Compare(a.TrimEnd(' '), b.TrimEnd(' '), CultureInfo.InvariantCulture, CompareOptions.None));
             c.CreateFunction("like", (string pat, object v) => Like(v, pat, null), true);
             c.CreateFunction("like", (string pat, object v, string esc) => Like(v, pat, esc), true);
             c.CreateFunction("tsql_conv", (object v, string from, string to, long style) =>
@@ -45,12 +46,12 @@ namespace SqlServerStandIn.Engine
                 start = Math.Max(start, 1); end = Math.Min(end, x.Length + 1);
                 return end <= start ? "" : x.Substring((int)start - 1, (int)(end - start));
             }, true);
-            c.CreateFunction("tsql_charindex", (string f, string x, object st) =>
+            c.CreateFunction("tsql_charindex", (string f, string x, object st, long cs) =>
             {
                 if (f == null || x == null) return (object)null;
                 int start = st == null ? 0 : (int)Math.Max(0, ToLong(st) - 1);
                 if (start >= x.Length) return 0L;
-                return (long)(CultureInfo.InvariantCulture.CompareInfo.IndexOf(x, f, start, CompareOptions.IgnoreCase) + 1);
+                return (long)(CultureInfo.InvariantCulture.CompareInfo.IndexOf(x, f, start, cs != 0 ? CompareOptions.None : CompareOptions.IgnoreCase) + 1);
             }, true);
             c.CreateFunction("tsql_space", (object n) => n == null ? null : new string(' ', (int)Math.Max(0, ToLong(n))), true);
             c.CreateFunction("tsql_char", (object n) => n == null ? null : ((char)ToLong(n)).ToString(), true);
@@ -59,10 +60,11 @@ namespace SqlServerStandIn.Engine
             c.CreateFunction("tsql_rtrim", (string x) => x?.TrimEnd(' '), true);
             c.CreateFunction("tsql_upper", (string x) => x?.ToUpperInvariant(), true);
             c.CreateFunction("tsql_lower", (string x) => x?.ToLowerInvariant(), true);
-            c.CreateFunction("tsql_replace", (string x, string f, string r) =>
+            c.CreateFunction("tsql_replace", (string x, string f, string r, long cs) =>
             {
                 if (x == null || f == null || r == null) return null;
                 if (f.Length == 0) return x;
+                if (cs != 0) return x.Replace(f, r, StringComparison.Ordinal);
                 return Regex.Replace(x, Regex.Escape(f), r.Replace("$", "$$"), RegexOptions.IgnoreCase | RegexOptions.CultureInvariant);
             }, true);
             c.CreateFunction("tsql_replicate", (string x, object n) => x == null || n == null ? null : string.Concat(Enumerable.Repeat(x, (int)Math.Max(0, ToLong(n)))), true);
@@ -139,8 +141,13 @@ namespace SqlServerStandIn.Engine
             c.CreateFunction("tsql_object_id", (string name, string type) => s.ObjectId(name, type));
             c.CreateFunction("tsql_db_id", (string name) => s.Engine.DbId(name));
             c.CreateFunction("tsql_session", (string what) => s.SessionValue(what));
+            c.CreateFunction("tsql_var", (string name) => s.VarValue(name));
+            c.CreateFunction("tsql_setvar", (string name, object v) => Wrap(() => s.SetVarValue(name, v)));
+            c.CreateFunction("tsql_colprop", (object id, string col, string prop) => s.ColumnProperty(id, col, prop));
             c.CreateFunction("tsql_ident", (string key) => Wrap(() => s.NextIdentity(key)));
             c.CreateFunction("tsql_udf", (object[] args) => s.CallFunction((string)args[0], args.Skip(1).ToArray()));
+            c.CreateFunction("tsql_fit", (object v, long size) => Wrap(() => Fit(v, (int)size)), true);
+            c.CreateFunction("tsql_err512", () => Wrap<object>(() => throw new TsqlError(512, "Subquery returned more than 1 value. This is not permitted when the subquery follows =, !=, <, <= , >, >= or when the subquery is used as an expression.")));
             c.CreateFunction("tsql_div0", () => Wrap<object>(() => throw new TsqlError(8134, "Divide by zero error encountered.")));
         }
 
@@ -149,6 +156,18 @@ namespace SqlServerStandIn.Engine
         {
             try { return f(); }
             catch (TsqlError e) { throw new Exception("TSQLERR|" + e.Number + "|" + (e.AbortsBatch ? 1 : 0) + "|" + e.Message); }
+        }
+
+        /// <summary>A string or binary value for a column of that size; longer is error 8152 (trailing spaces are dropped).</summary>
+        public static object Fit(object v, int size)
+        {
+            if (v is string s && s.Length > size)
+            {
+                if (s.TrimEnd(' ').Length > size) throw new TsqlError(8152, "String or binary data would be truncated.");
+                return s.Substring(0, size);
+            }
+            if (v is byte[] b && b.Length > size) throw new TsqlError(8152, "String or binary data would be truncated.");
+            return v;
         }
 
         public static long ToLong(object v) => v is long l ? l : v is double d ? (long)d : long.Parse(v.ToString().Trim(), Inv);

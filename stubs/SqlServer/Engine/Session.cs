@@ -149,7 +149,7 @@ namespace SqlServerStandIn.Engine
                     cur = new Frame();
                     var args = parameters.Select(p => new Arg
                     {
-                        Name = p.Name ?? "", Type = TType.FromColumnInfo(p.Type), Value = Conv.FromNet(p.Value), IsOutput = p.IsOutput
+                        Name = p.Name ?? "", Type = TType.FromColumnInfo(p.Type), Value = Conv.FromNet(p.Value), IsOutput = p.IsOutput, IsDefault = p.IsDefault
                     }).ToList();
                     int status;
                     try { status = CallProc(BaseName(procName), args, true); }
@@ -346,6 +346,37 @@ namespace SqlServerStandIn.Engine
                 return (long)(c.Type.IsString ? (c.Type.Size < 0 ? -1 : c.Type.Size * (c.Type.IsUnicode ? 2 : 1)) : c.Type.Size);
             }
             return null;
+        }
+
+        public object VarValue(string name) => cur.FindVar(name)?.Value;
+
+        public object SetVarValue(string name, object value)
+        {
+            var v = cur.FindVar(name);
+            v.Value = Conv.Convert(value, Conv.TypeOfStorage(value), v.Type, 0);
+            return v.Value;
+        }
+
+        /// <summary>COLUMNPROPERTY(object id, column, property); NULL for an unknown table, column or property.</summary>
+        public object ColumnProperty(object id, string column, string property)
+        {
+            if (id == null || column == null || property == null) return null;
+            db.EnsureLoaded(conn);
+            long oid = Functions.ToLong(id);
+            var o = db.Objects.Values.FirstOrDefault(x => x.Id == oid && x.Type == "U");
+            var t = o == null ? null : FindTable(o.Name, null);
+            var c = t?.Find(column);
+            if (c == null) return null;
+            switch (property.ToLowerInvariant())
+            {
+                case "isidentity": return c.Identity ? 1L : 0L;
+                case "allowsnull": return c.Nullable ? 1L : 0L;
+                case "columnid": return (long)(t.Columns.IndexOf(c) + 1);
+                case "iscomputed": case "isrowguidcol": return 0L;
+                case "precision": return c.Type.IsString ? (long)c.Type.Size : c.Type.IsNumeric ? (long)c.Type.Prec : (object)null;
+                case "scale": return c.Type.IsNumeric ? (object)(long)c.Type.Scale : null;
+                default: return null;
+            }
         }
 
         public object ObjectId(string name, string type)
@@ -629,6 +660,7 @@ namespace SqlServerStandIn.Engine
             rowcount = rows.Count;
             if (q.Assigns != null)
             {
+                if (q.AssignsDone) return;
                 if (rows.Count > 0)
                 {
                     var last = rows[rows.Count - 1];
@@ -801,7 +833,7 @@ namespace SqlServerStandIn.Engine
         }
 
         /// <summary>Gives a procedure's parameters their values from the arguments (named or by position) or their defaults.</summary>
-        List<(Arg, Var)> Bind(string proc, IList<ProcedureParameter> ps, List<Arg> args, Frame f)
+        List<(Arg, Var)> Bind(string proc, IList<ProcedureParameter> ps, List<Arg> args, Frame f, string query = null)
         {
             var outs = new List<(Arg, Var)>();
             var given = new Dictionary<string, Arg>(StringComparer.OrdinalIgnoreCase);
@@ -838,6 +870,7 @@ namespace SqlServerStandIn.Engine
                     v.Value = e.IsLit ? Conv.Convert(e.Lit, e.T, v.Type, 0) : null;
                     if (a != null && a.IsOutput) outs.Add((a, v));
                 }
+                else if (query != null) throw new TsqlError(8178, $"The parameterized query '{query}' expects the parameter '{v.Name}', which was not supplied.");
                 else throw new TsqlError(201, $"Procedure or function '{proc}' expects parameter '{v.Name}', which was not supplied.");
             }
             return outs;
@@ -862,7 +895,8 @@ namespace SqlServerStandIn.Engine
                 var frag = (TSqlScript)new TSql160Parser(true).Parse(new StringReader("CREATE PROCEDURE __p " + d + " AS RETURN"), out var errors);
                 if (errors.Count > 0) throw new TsqlError(102, "Incorrect syntax in the parameter list: " + errors[0].Message, 15);
                 var ps = ((ProcedureStatementBody)frag.Batches[0].Statements[0]).Parameters;
-                bound = Bind("sp_executesql", ps, args, f);
+                string query = "(" + d + ")" + (stmt.Value as string ?? "");
+                bound = Bind("sp_executesql", ps, args, f, query.Length > 100 ? query.Substring(0, 100) : query);
             }
             var saved = cur;
             bool savedNocount = nocount;

@@ -185,7 +185,7 @@ namespace SqlServerStandIn.Engine
                                 throw new TsqlError(rv.ColumnValues.Count > cols.Count ? 110 : 109, rv.ColumnValues.Count > cols.Count
                                     ? "There are more columns in the INSERT statement than values specified in the VALUES clause. The number of values in the VALUES clause must match the number of columns specified in the INSERT statement."
                                     : "There are fewer columns in the INSERT statement than values specified in the VALUES clause. The number of values in the VALUES clause must match the number of columns specified in the INSERT statement.", 15, true);
-                            var vals = rv.ColumnValues.Select((v, i) => v is DefaultLiteral ? DefaultOf(cols[i], tr).Sql : tr.Cast(tr.Expr(v), cols[i].Type).Sql);
+                            var vals = rv.ColumnValues.Select((v, i) => v is DefaultLiteral ? DefaultOf(cols[i], tr).Sql : tr.Store(tr.Expr(v), cols[i].Type).Sql);
                             rows.Add("(" + string.Join(", ", vals.Concat(extra.Select(e => e.Sql))) + ")");
                         }
                         sql = $"INSERT INTO {t.SqlName} ({colList}) VALUES {string.Join(", ", rows)}";
@@ -198,7 +198,7 @@ namespace SqlServerStandIn.Engine
                             throw new TsqlError(213, "Column name or number of supplied values does not match table definition.", 16, true);
                         if (q.Cols.Count != cols.Count)
                             throw new TsqlError(120, "The select list for the INSERT statement contains " + (q.Cols.Count > cols.Count ? "more" : "fewer") + " items than the insert list. The number of SELECT values must match the number of INSERT columns.", 15, true);
-                        string src = tr.Conform(q, cols.Select(c => c.Type).ToList(), cols.Select((c, i) => "i" + i).ToList());
+                        string src = tr.Conform(q, cols.Select(c => c.Type).ToList(), cols.Select((c, i) => "i" + i).ToList(), true);
                         string sel = string.Join(", ", cols.Select((c, i) => "__s." + Q("i" + i)).Concat(extra.Select(e => e.Sql)));
                         sql = $"INSERT INTO {t.SqlName} ({colList}) SELECT {sel} FROM ({src}) AS __s";
                         break;
@@ -214,7 +214,7 @@ namespace SqlServerStandIn.Engine
                             foreach (var r in rs.Rows)
                             {
                                 if (r.Length != cols.Count) throw new TsqlError(213, "Column name or number of supplied values does not match table definition.", 16, true);
-                                rows.Add("(" + string.Join(", ", r.Select((v, i) => tr.Cast(Translator.LitEx(Conv.FromNet(v), TType.FromColumnInfo(rs.Columns[i])), cols[i].Type).Sql).Concat(extra.Select(e => e.Sql))) + ")");
+                                rows.Add("(" + string.Join(", ", r.Select((v, i) => tr.Store(Translator.LitEx(Conv.FromNet(v), TType.FromColumnInfo(rs.Columns[i])), cols[i].Type).Sql).Concat(extra.Select(e => e.Sql))) + ")");
                             }
                         if (rows.Count == 0) { Done(0); return; }
                         sql = $"INSERT INTO {t.SqlName} ({colList}) VALUES {string.Join(", ", rows)}";
@@ -294,7 +294,7 @@ namespace SqlServerStandIn.Engine
                 else if (asc.AssignmentKind != AssignmentKind.Equals)
                     e = tr.Expr(new BinaryExpression { FirstExpression = asc.Column, SecondExpression = asc.NewValue, BinaryExpressionType = AssignOpOf(asc.AssignmentKind) }, sc);
                 else e = tr.Expr(asc.NewValue, sc);
-                sets.Add((col, tr.Cast(e, col.Type).Sql));
+                sets.Add((col, tr.Store(e, col.Type).Sql));
             }
             string where = spec.WhereClause != null ? tr.B(spec.WhereClause.SearchCondition, sc) : null;
             string top = tr.TopLimit(spec.TopRowFilter);
@@ -502,7 +502,7 @@ namespace SqlServerStandIn.Engine
                 {
                     var oc = old.Find(c.Name);
                     cols.Add(Q(c.Name));
-                    if (oc != null) vals.Add(tr.Cast(new Ex(Q(oc.Name), oc.Type), c.Type).Sql);
+                    if (oc != null) vals.Add(tr.Store(new Ex(Q(oc.Name), oc.Type), c.Type).Sql);
                     else vals.Add(DefaultOf(c, tr).Sql);
                 }
                 Exec($"INSERT INTO {tmp} ({string.Join(", ", cols)}) SELECT {string.Join(", ", vals)} FROM {old.SqlName}", tr, nt);
@@ -594,6 +594,35 @@ namespace SqlServerStandIn.Engine
         }
 
         // ---------------------------------------------------------------- modules (procedures, functions, views, triggers)
+
+        /// <summary>BACKUP DATABASE x TO DISK = 'file': a copy of the database file (SQLite VACUUM INTO) at that path of the server.</summary>
+        void Backup(BackupDatabaseStatement bd)
+        {
+            var ne = Eval(bd.DatabaseName.ValueExpression ?? new StringLiteral { Value = bd.DatabaseName.Identifier.Value });
+            string name = (string)Conv.Convert(ne.Value, ne.Type, TType.Str(true, 128), 0);
+            var d = Engine.Find(name ?? "") ?? throw new TsqlError(911, $"Database '{name}' does not exist. Make sure that the name is entered correctly.", 16, true);
+            if (trancount > 0) throw new TsqlError(3021, "Cannot perform a backup or restore operation within a transaction.", 16, true);
+            foreach (var dev in bd.Devices)
+            {
+                var pe = Eval(dev.PhysicalDevice ?? dev.LogicalDevice.ValueExpression);
+                string file = (string)Conv.Convert(pe.Value, pe.Type, TType.Str(true, 260), 0) ?? "";
+                try
+                {
+                    if (System.IO.File.Exists(file)) System.IO.File.Delete(file);
+                    using var c = d == db ? null : Engine.OpenConnection(d, this);
+                    using var cmd = (c ?? conn).CreateCommand();
+                    cmd.CommandText = "VACUUM INTO @f";
+                    cmd.Parameters.AddWithValue("@f", file);
+                    cmd.ExecuteNonQuery();
+                }
+                catch (Exception e) when (e is System.IO.IOException || e is UnauthorizedAccessException || e is Microsoft.Data.Sqlite.SqliteException)
+                {
+                    Out.Add(new MessageEvent { Number = 3201, Class = 16, Message = $"Cannot open backup device '{file}'. Operating system error ({e.Message}).", Procedure = cur.ProcName ?? "", Line = bd.StartLine });
+                    throw new TsqlError(3013, "BACKUP DATABASE is terminating abnormally.", 16, true);
+                }
+            }
+            Out.Add(new MessageEvent { Number = 3014, Class = 0, Message = $"BACKUP DATABASE successfully processed the database '{d.Name}'.", Procedure = cur.ProcName ?? "", Line = bd.StartLine });
+        }
 
         void SaveModule(string name, string type, string parent, string text, bool create, bool alter)
         {
@@ -721,6 +750,7 @@ namespace SqlServerStandIn.Engine
                         if (!Engine.DropDatabase(d.Value, db) && !dd.IsIfExists)
                             throw new TsqlError(3701, $"Cannot drop the database '{d.Value}', because it does not exist or you do not have permission.", 11);
                     break;
+                case BackupDatabaseStatement bd: Backup(bd); break;
                 case LabelStatement _: break;
                 default:
                     throw new TsqlError(102, "Statement not supported by the stand-in: " + st.GetType().Name, 15, true);

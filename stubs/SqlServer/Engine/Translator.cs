@@ -13,7 +13,10 @@ namespace SqlServerStandIn.Engine
     public sealed class Ex
     {
         public string Sql; public TType T; public bool IsLit; public object Lit; public string Name;
+        public string Coll;   // an explicit COLLATE name
         public Ex(string sql, TType t) { Sql = sql; T = t; }
+        /// <summary>An explicit case-sensitive or binary collation (the default one is case-insensitive).</summary>
+        public bool CaseSensitive => Coll != null && (Coll.IndexOf("_CS", StringComparison.OrdinalIgnoreCase) >= 0 || Coll.EndsWith("_BIN", StringComparison.OrdinalIgnoreCase) || Coll.EndsWith("_BIN2", StringComparison.OrdinalIgnoreCase));
     }
 
     public sealed class Col { public string Name; public TType Type; public string Sql; }
@@ -25,6 +28,7 @@ namespace SqlServerStandIn.Engine
     {
         public string Sql; public List<OutCol> Cols = new List<OutCol>();
         public List<(string Var, AssignmentKind Kind, int Col)> Assigns;
+        public bool AssignsDone;   // the query itself gives the variables their values, row by row
     }
 
     public sealed class Translator
@@ -35,6 +39,7 @@ namespace SqlServerStandIn.Engine
         readonly Dictionary<string, string> varParams = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
         readonly List<Dictionary<string, Src>> ctes = new List<Dictionary<string, Src>>();
         int aliasN;
+        HashSet<string> liveVars;   // variables that a SELECT @v = ... assigns: read as they are at each row
         public HashSet<string> UpdatedColumns;   // UPDATE(col) inside a trigger
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
 
@@ -79,6 +84,7 @@ namespace SqlServerStandIn.Engine
         {
             var v = F.FindVar(name);
             if (v == null) throw new TsqlError(137, $"Must declare the scalar variable \"{name}\".", 15, true);
+            if (liveVars != null && liveVars.Contains(v.Name)) return new Ex($"tsql_var({Lit(v.Name)})", v.Type);
             return new Ex(Param(v.Name), v.Type);
         }
 
@@ -105,6 +111,20 @@ namespace SqlServerStandIn.Engine
             return new Ex($"tsql_conv({e.Sql}, '{from.Code}', '{to.Code}', {style})", to) { Name = e.Name };
         }
 
+        /// <summary>A value going into a column: as Cast, but a string or binary value longer than the column
+        /// is error 8152 (trailing spaces aside), as SQL Server gives.</summary>
+        public Ex Store(Ex e, TType to)
+        {
+            bool bounded = (to.IsString || to.Kind == SqlKind.Binary || to.Kind == SqlKind.VarBinary) && to.Size > 0;
+            if (!bounded || e.T.IsNullType || (e.T.IsString && to.IsString || e.T.IsBinary && to.IsBinary) && e.T.Size > 0 && e.T.Size <= to.Size)
+                return Cast(e, to);
+            var wide = Cast(e, to.IsString ? TType.Str(to.IsUnicode, -1) : TType.Of(SqlKind.VarBinary, -1));
+            var fitType = to.IsString ? TType.Str(to.IsUnicode, to.Size) : TType.Of(SqlKind.VarBinary, to.Size);
+            var fit = wide.IsLit ? LitEx(Functions.Fit(wide.Lit, to.Size), fitType) : new Ex($"tsql_fit({wide.Sql}, {to.Size})", fitType);
+            fit.Name = e.Name;
+            return Cast(fit, to);
+        }
+
         /// <summary>Brings two operands to the type SQL Server compares them in.</summary>
         (Ex, Ex) Unify(Ex a, Ex b)
         {
@@ -120,12 +140,25 @@ namespace SqlServerStandIn.Engine
         {
             (a, b) = Unify(a, b);
             bool str = (a.T.IsString || a.T.Kind == SqlKind.UniqueIdentifier) && (b.T.IsString || b.T.Kind == SqlKind.UniqueIdentifier || b.T.IsNullType);
-            return "(" + a.Sql + " " + op + " " + b.Sql + (str ? " COLLATE TSQL" : "") + ")";
+            return "(" + a.Sql + " " + op + " " + b.Sql + (str ? Collate(a, b) : "") + ")";
+        }
+
+        static string Collate(Ex a, Ex b = null) => a.CaseSensitive || b != null && b.CaseSensitive ? " COLLATE TSQL_CS" : " COLLATE TSQL";
+
+        public Ex X(ScalarExpression e, Scope sc)
+        {
+            var x = X0(e, sc);
+            if (e is PrimaryExpression pe && pe.Collation != null)
+            {
+                if (!x.T.IsString && !x.T.IsNullType) throw Err(447, $"Expression type {x.T.Kind.ToString().ToLowerInvariant()} is invalid for COLLATE clause.");
+                x = new Ex(x.Sql, x.T) { IsLit = x.IsLit, Lit = x.Lit, Name = x.Name, Coll = pe.Collation.Value };
+            }
+            return x;
         }
 
         // ---------------------------------------------------------------- scalar expressions
 
-        public Ex X(ScalarExpression e, Scope sc)
+        Ex X0(ScalarExpression e, Scope sc)
         {
             switch (e)
             {
@@ -156,7 +189,7 @@ namespace SqlServerStandIn.Engine
                 case VariableReference vr: return Var(vr.Name);
                 case GlobalVariableExpression gv: return Global(gv.Name);
                 case ColumnReferenceExpression cr: return Column(cr, sc);
-                case ParenthesisExpression pe: { var x = X(pe.Expression, sc); return new Ex("(" + x.Sql + ")", x.T) { IsLit = x.IsLit, Lit = x.Lit, Name = x.Name }; }
+                case ParenthesisExpression pe: { var x = X(pe.Expression, sc); return new Ex("(" + x.Sql + ")", x.T) { IsLit = x.IsLit, Lit = x.Lit, Name = x.Name, Coll = x.Coll }; }
                 case UnaryExpression ue:
                     {
                         var x = X(ue.Expression, sc);
@@ -351,8 +384,8 @@ namespace SqlServerStandIn.Engine
                 case "LEN": return new Ex($"tsql_len({AsString(A(0)).Sql})", TType.Int);
                 case "DATALENGTH": return new Ex($"tsql_datalength({A(0).Sql})", TType.Int);
                 case "SUBSTRING": { var s = AsString(A(0)); return new Ex($"tsql_substring({s.Sql}, {A(1).Sql}, {A(2).Sql})", s.T); }
-                case "CHARINDEX": return new Ex($"tsql_charindex({AsString(A(0)).Sql}, {AsString(A(1)).Sql}, {(ps.Count > 2 ? A(2).Sql : "NULL")})", TType.Int);
-                case "PATINDEX": return new Ex($"tsql_charindex({AsString(A(0)).Sql}, {AsString(A(1)).Sql}, NULL)", TType.Int);
+                case "CHARINDEX": { var f = AsString(A(0)); var s = AsString(A(1)); return new Ex($"tsql_charindex({f.Sql}, {s.Sql}, {(ps.Count > 2 ? A(2).Sql : "NULL")}, {(f.CaseSensitive || s.CaseSensitive ? 1 : 0)})", TType.Int); }
+                case "PATINDEX": return new Ex($"tsql_charindex({AsString(A(0)).Sql}, {AsString(A(1)).Sql}, NULL, 0)", TType.Int);
                 case "SPACE": return new Ex($"tsql_space({A(0).Sql})", TType.Str(false, 8000));
                 case "CHAR": return new Ex($"tsql_char({A(0).Sql})", TType.Of(SqlKind.Char, 1));
                 case "NCHAR": return new Ex($"tsql_char({A(0).Sql})", TType.Of(SqlKind.NChar, 1));
@@ -360,7 +393,12 @@ namespace SqlServerStandIn.Engine
                 case "LTRIM": case "RTRIM": case "UPPER": case "LOWER": case "REVERSE":
                     { var s = AsString(A(0)); return new Ex($"tsql_{name.ToLowerInvariant()}({s.Sql})", s.T); }
                 case "TRIM": { var s = AsString(A(0)); return new Ex($"tsql_ltrim(tsql_rtrim({s.Sql}))", s.T); }
-                case "REPLACE": { var s = AsString(A(0)); return new Ex($"tsql_replace({s.Sql}, {AsString(A(1)).Sql}, {AsString(A(2)).Sql})", TType.Str(s.T.IsUnicode, s.T.Size < 0 ? -1 : 8000)); }
+                case "REPLACE":
+                    {
+                        var s = AsString(A(0)); var f = AsString(A(1));
+                        bool cs = s.CaseSensitive || f.CaseSensitive;
+                        return new Ex($"tsql_replace({s.Sql}, {f.Sql}, {AsString(A(2)).Sql}, {(cs ? 1 : 0)})", TType.Str(s.T.IsUnicode, s.T.Size < 0 ? -1 : 8000)) { Coll = s.Coll ?? f.Coll };
+                    }
                 case "REPLICATE": { var s = AsString(A(0)); return new Ex($"tsql_replicate({s.Sql}, {A(1).Sql})", TType.Str(s.T.IsUnicode, -1)); }
                 case "STUFF": { var s = AsString(A(0)); return new Ex($"tsql_stuff({s.Sql}, {A(1).Sql}, {A(2).Sql}, {AsString(A(3)).Sql})", TType.Str(s.T.IsUnicode, -1)); }
                 case "STR": return new Ex($"tsql_str({Cast(A(0), TType.Float).Sql}, {(ps.Count > 1 ? A(1).Sql : "NULL")}, {(ps.Count > 2 ? A(2).Sql : "NULL")})", TType.Str(false, 10));
@@ -369,7 +407,7 @@ namespace SqlServerStandIn.Engine
                         var xs = ps.Select(p => AsString(X(p, sc))).ToList();
                         return new Ex("(" + string.Join(" || ", xs.Select(x => "ifnull(" + x.Sql + ", '')")) + ")", TType.Str(xs.Any(x => x.T.IsUnicode), 8000));
                     }
-                case "QUOTENAME": { var s = AsString(A(0)); return new Ex($"('[' || tsql_replace({s.Sql}, ']', ']]') || ']')", TType.Of(SqlKind.NVarChar, 258)); }
+                case "QUOTENAME": { var s = AsString(A(0)); return new Ex($"('[' || tsql_replace({s.Sql}, ']', ']]', 1) || ']')", TType.Of(SqlKind.NVarChar, 258)); }
                 case "ROUND": { var x = A(0); if (x.T.IsString) x = Cast(x, TType.Float); return new Ex($"tsql_round({x.Sql}, {A(1).Sql}, {(ps.Count > 2 ? A(2).Sql : "0")})", x.T); }
                 case "ABS": case "FLOOR": case "CEILING": case "SIGN":
                     { var x = A(0); if (x.T.IsString) x = Cast(x, TType.Float); return new Ex($"tsql_{name.ToLowerInvariant()}({x.Sql})", x.T); }
@@ -394,6 +432,7 @@ namespace SqlServerStandIn.Engine
                 case "ERROR_STATE": return new Ex("tsql_session('ERROR_STATE')", TType.Int);
                 case "ERROR_LINE": return new Ex("tsql_session('ERROR_LINE')", TType.Int);
                 case "ERROR_PROCEDURE": return new Ex("tsql_session('ERROR_PROCEDURE')", TType.Of(SqlKind.NVarChar, 128));
+                case "COLUMNPROPERTY": return new Ex($"tsql_colprop({Cast(A(0), TType.Int).Sql}, {AsString(A(1)).Sql}, {AsString(A(2)).Sql})", TType.Int);
                 case "COL_LENGTH": return new Ex($"tsql_session('COL_LENGTH:' || {AsString(A(0)).Sql} || '|' || {AsString(A(1)).Sql})", TType.SmallInt);
                 default:
                     if (S.FindObject(name, "FN") != null) return Udf("dbo", fc.FunctionName.Value, ps, sc);
@@ -777,7 +816,9 @@ namespace SqlServerStandIn.Engine
             if (qe.ForClause is XmlForClause xf) return ForXml(qe, xf, sc);
             var q = Query(qe, sc, null);
             if (q.Cols.Count != 1) throw Err(116, "Only one expression can be specified in the select list when the subquery is not introduced with EXISTS.");
-            return new Ex("(" + q.Sql + ")", q.Cols[0].Type);
+            // More than one row is error 512, as in SQL Server (SQLite would take the first).
+            string c = "q." + Q(q.Cols[0].SqlName);
+            return new Ex($"(SELECT CASE WHEN count(*) > 1 THEN tsql_err512() ELSE max({c}) END FROM (SELECT * FROM ({q.Sql}) LIMIT 2) AS q)", q.Cols[0].Type);
         }
 
         Ex ForXml(QueryExpression qe, XmlForClause xf, Scope sc)
@@ -869,14 +910,14 @@ namespace SqlServerStandIn.Engine
         }
 
         /// <summary>A query whose columns are converted to the given types (UNION branches, INSERT ... SELECT).</summary>
-        public string Conform(QResult q, IList<TType> types, IList<string> names)
+        public string Conform(QResult q, IList<TType> types, IList<string> names, bool store = false)
         {
             bool need = false;
             for (int i = 0; i < types.Count; i++)
                 if (!SameType(q.Cols[i].Type, types[i]) || q.Cols[i].SqlName != names[i]) need = true;
             if (!need) return q.Sql.StartsWith("WITH") || q.Sql.Contains(" UNION ") || q.Sql.Contains(" EXCEPT ") || q.Sql.Contains(" INTERSECT ") || q.Sql.Contains(" ORDER BY ") || q.Sql.Contains(" LIMIT ")
                 ? "SELECT * FROM (" + q.Sql + ")" : q.Sql;
-            var items = q.Cols.Select((c, i) => Cast(new Ex("q." + Q(c.SqlName), c.Type), types[i]).Sql + " AS " + Q(names[i]));
+            var items = q.Cols.Select((c, i) => (store ? Store(new Ex("q." + Q(c.SqlName), c.Type), types[i]) : Cast(new Ex("q." + Q(c.SqlName), c.Type), types[i])).Sql + " AS " + Q(names[i]));
             return "SELECT " + string.Join(", ", items) + " FROM (" + q.Sql + ") AS q";
         }
 
@@ -886,6 +927,9 @@ namespace SqlServerStandIn.Engine
         {
             var sc = new Scope { Outer = outer };
             string from = From(qs.FromClause, sc);
+            if (allowAssign && qs.SelectElements.All(x => x is SelectSetVariable) && qs.GroupByClause == null && qs.HavingClause == null
+                && qs.UniqueRowFilter != UniqueRowFilter.Distinct && !AggregateFinder.In(qs.SelectElements))
+                return AssignRows(qs, sc, from);
             var res = new QResult();
             var items = new List<string>();
             var used = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
@@ -948,6 +992,64 @@ namespace SqlServerStandIn.Engine
             sb.Append(Offset(qs.OffsetClause, qs.TopRowFilter, sc));
             res.Sql = sb.ToString();
             return res;
+        }
+
+        /// <summary>SELECT @v = expr, ... FROM ...: the variables take their values row by row in the query's order
+        /// (so that SELECT @s = @s + col accumulates), as SQL Server does.</summary>
+        QResult AssignRows(QuerySpecification qs, Scope sc, string from)
+        {
+            var inner = new List<string>();
+            var rsc = new Scope { Outer = sc.Outer };
+            foreach (var src in sc.Srcs)
+                rsc.Srcs.Add(new Src
+                {
+                    Alias = src.Alias, Table = src.Table,
+                    Cols = src.Cols.Select(c => { string n = "__r" + inner.Count; inner.Add(c.Sql + " AS " + n); return new Col { Name = c.Name, Type = c.Type, Sql = "__q." + n }; }).ToList()
+                });
+            var sb = new StringBuilder("SELECT ").Append(inner.Count > 0 ? string.Join(", ", inner) : "1");
+            if (from != null) sb.Append(" FROM ").Append(from);
+            if (qs.WhereClause != null) sb.Append(" WHERE ").Append(B(qs.WhereClause.SearchCondition, sc));
+            sc.Out = new List<OutCol>();
+            if (qs.OrderByClause != null) sb.Append(OrderBy(qs.OrderByClause, sc, sc.Out, false));
+            string limit = Offset(qs.OffsetClause, qs.TopRowFilter, sc);
+            sb.Append(limit.Length > 0 ? limit : " LIMIT -1");
+            var res = new QResult { Assigns = new List<(string, AssignmentKind, int)>(), AssignsDone = true };
+            var items = new List<string>();
+            liveVars = new HashSet<string>(qs.SelectElements.Cast<SelectSetVariable>().Select(v => F.FindVar(v.Variable.Name)?.Name ?? v.Variable.Name), StringComparer.OrdinalIgnoreCase);
+            try
+            {
+                foreach (SelectSetVariable sv in qs.SelectElements)
+                {
+                    var v = F.FindVar(sv.Variable.Name) ?? throw new TsqlError(137, $"Must declare the scalar variable \"{sv.Variable.Name}\".", 15, true);
+                    var e = sv.AssignmentKind != AssignmentKind.Equals
+                        ? Binary(new BinaryExpression { FirstExpression = sv.Variable, SecondExpression = sv.Expression, BinaryExpressionType = AssignOp(sv.AssignmentKind) }, rsc)
+                        : X(sv.Expression, rsc);
+                    res.Assigns.Add((v.Name, sv.AssignmentKind, items.Count));
+                    res.Cols.Add(new OutCol { Name = "", SqlName = "__c" + items.Count, Type = v.Type });
+                    items.Add($"tsql_setvar({Lit(v.Name)}, {Cast(e, v.Type).Sql}) AS {Q("__c" + items.Count)}");
+                }
+            }
+            finally { liveVars = null; }
+            res.Sql = "SELECT " + string.Join(", ", items) + " FROM (" + sb + ") AS __q";
+            return res;
+        }
+
+        /// <summary>Whether select items hold an aggregate of this query (not one inside a subquery).</summary>
+        sealed class AggregateFinder : TSqlFragmentVisitor
+        {
+            bool found;
+            public static bool In(IEnumerable<TSqlFragment> items)
+            {
+                var f = new AggregateFinder();
+                foreach (var i in items) i.Accept(f);
+                return f.found;
+            }
+            public override void ExplicitVisit(FunctionCall n)
+            {
+                if (n.CallTarget == null && (Aggregates.Contains(n.FunctionName.Value) || n.OverClause != null)) found = true;
+                base.ExplicitVisit(n);
+            }
+            public override void ExplicitVisit(ScalarSubquery n) { }
         }
 
         static BinaryExpressionType AssignOp(AssignmentKind k)
