@@ -1479,25 +1479,7 @@ IF OBJECT_ID(N'dbo.sp_tinhtonkho_giamoi') IS NOT NULL DROP PROCEDURE dbo.sp_tinh
 GO
 CREATE PROCEDURE dbo.sp_tinhtonkho_giamoi @tungay datetime, @denngay datetime, @makho nvarchar(30) = '', @manhom nvarchar(30) = ''
 AS
-DECLARE @tu datetime, @den datetime
-SELECT @tu = CAST(@tungay AS date), @den = DATEADD(day, 1, CAST(@denngay AS date))
-SELECT t.Masp, t.Mahanghoa, t.TenSp AS Tensp, t.TenNhom AS Tennhom, t.Dau AS tondauky, t.Nhap AS soluongn, t.Xuat AS soluongx,
-    t.Dau + t.Nhap - t.Xuat AS toncuoi, t.SL_Toithieu AS sltoithieu, t.Gia AS dongian, (t.Dau + t.Nhap - t.Xuat) * t.Gia AS tiencuoi, 0 AS BHTT, 0 AS BNTRA FROM (
-    SELECT s.MaSP AS Masp, s.TenSp, n.TenNhom, s.Mahanghoa, s.SL_Toithieu,
-        ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND (ISNULL(@makho, '') = '' OR b.Makho = @makho)), 0)
-        + ISNULL((SELECT SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE -c.Soluong END) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Ngay < @tu AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Dau,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Nhap,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Xuat,
-        ISNULL((SELECT TOP 1 c.Dongia FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den ORDER BY p.Ngay DESC, p.IDPhieuXN DESC),
-            ISNULL((SELECT MAX(k.Dongia) FROM Ton_Kho k WHERE k.Masp = s.MaSP), 0)) AS Gia
-    FROM San_Pham s LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
-    WHERE ISNULL(@manhom, '') = '' OR s.Manhom = @manhom) t
-WHERE (t.Dau <> 0 OR t.Nhap <> 0 OR t.Xuat <> 0)
-ORDER BY t.TenNhom, t.Masp
+EXEC dbo.sp_tinhtonkho @tungay, @denngay, @makho, @manhom
 GO
 IF OBJECT_ID(N'dbo.sp_tinhtonkho_TB') IS NOT NULL DROP PROCEDURE dbo.sp_tinhtonkho_TB
 GO
