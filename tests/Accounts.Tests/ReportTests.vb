@@ -16,6 +16,11 @@ Public Class ReportTests
     Private ReadOnly den As New Date(2013, 3, 31)
 
     Public Sub New()
+        TaoDuLieu()
+    End Sub
+
+    ''' <summary>Writes the vouchers above once; the other report tests start from them too.</summary>
+    Friend Shared Sub TaoDuLieu()
         If daCo Then Return
         daCo = True
         Sql("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('R13G',N'Nhóm R13')")
@@ -39,7 +44,7 @@ Public Class ReportTests
         PhieuThuChi(913002, False, "R13C", "R13DV2", "R13KH2", 1000)
     End Sub
 
-    Private Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
+    Friend Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
         Dim cmd As New SqlCommand(text, CnnKetoan)
         For i As Integer = 0 To values.Length - 1
             cmd.Parameters.AddWithValue("@p" & i, values(i))
@@ -48,7 +53,7 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>A stock voucher of March 2013 as frmPhieuXN saves it; each line is {Masp, qty, price, discount %}.</summary>
-    Private Shared Sub Phieu(ByVal so As Long, ByVal nhap As Boolean, ByVal ngay As Integer, ByVal kho As String, ByVal dv As String,
+    Friend Shared Sub Phieu(ByVal so As Long, ByVal nhap As Boolean, ByVal ngay As Integer, ByVal kho As String, ByVal dv As String,
                              ByVal kh As String, ByVal quydoi As Double, ByVal ParamArray dong()() As Object)
         Sql("INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,Ngay,MaXN,Makho,Madv,Makh,Quydoi,VAT,Huy,Nguoinhap,NVBH,Thanhtoan,NgayTT,Ngaylap) " &
             "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0,0,'admin','admin',0,0,@p2)",
@@ -61,17 +66,17 @@ Public Class ReportTests
         Next
     End Sub
 
-    Private Shared Sub PhieuThuChi(ByVal so As Long, ByVal thu As Boolean, ByVal matc As String, ByVal dv As String, ByVal kh As String, ByVal tien As Double)
+    Friend Shared Sub PhieuThuChi(ByVal so As Long, ByVal thu As Boolean, ByVal matc As String, ByVal dv As String, ByVal kh As String, ByVal tien As Double)
         Sql("INSERT INTO Phieu_Thu_Chi(Sophieu,Loaiphieu,Tiengui,Ngay,MaTC,Makh,Madv,Maquy,SotienVND,Tygia,Quydoi,NguoiNhap,Huy) " &
             "VALUES(@p0,@p1,0,@p2,@p3,@p4,@p5,'1TM',@p6,1,@p6,'admin',0)", so, thu, New Date(2013, 3, 6), matc, kh, dv, tien)
     End Sub
 
     ''' <summary>A control of a screen (the designer's Friend fields).</summary>
-    Private Shared Function O(ByVal f As Form, ByVal name As String) As Object
+    Friend Shared Function O(ByVal f As Form, ByVal name As String) As Object
         Return f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).GetValue(f)
     End Function
 
-    Private Shared Function Dong(ByVal grid As Object, ByVal cot As String, ByVal ma As String) As DataRow
+    Friend Shared Function Dong(ByVal grid As Object, ByVal cot As String, ByVal ma As String) As DataRow
         Return CType(grid.DataSource, DataTable).Select(cot & "='" & ma & "'").Single()
     End Function
 
