@@ -44,7 +44,7 @@ Public Class frm_Linhvuc
         ' The highest code is read as a number, so "09" and "9" count alike. With no rows, Max
         ' gives NULL and the first suggestion is 10; otherwise it is the maximum plus one, e.g. 23
         ' gives 24.
-        Tb = Load_DataTable("SELECT Max(cast(Ma as int))as Ma FROM Tb_Linhvuc ", CnnKetoan)
+        Tb = Load_DataTable("SELECT Max(case when Ma not like '%[^0-9]%' then cast(Ma as int) end)as Ma FROM Tb_Linhvuc ", CnnKetoan)
         If Tb.Rows.Count > 0 And Not IsDBNull(Tb.Rows(0)("Ma")) Then
             Return Tb.Rows(0)("Ma") + 1
         Else

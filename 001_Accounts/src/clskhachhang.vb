@@ -203,11 +203,11 @@ Public Class clskhachhang
     End Function
     ''' <summary>
     ''' Proposes the next customer code as the highest numeric makh plus one, so a highest code of
-    ''' 57 gives 58. Every makh must cast to int, or the query fails.
+    ''' 57 gives 58. Codes that are not all digits are passed over.
     ''' </summary>
     Public Function Lay_ma_khach() As Integer
         Dim tblMa As New DataTable
-        tblMa = Load_DataTable("SELECT Max(cast(makh as int))as Makh FROM khach_hang ", CnnKetoan)
+        tblMa = Load_DataTable("SELECT Max(case when makh not like '%[^0-9]%' then cast(makh as int) end)as Makh FROM khach_hang ", CnnKetoan)
         ' MAX over an empty table still returns one row holding NULL, so the first code proposed
         ' is 10.
         If tblMa.Rows.Count > 0 And IsDBNull(tblMa.Rows(0)("makh")) = False Then

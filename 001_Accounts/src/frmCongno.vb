@@ -245,6 +245,7 @@ Public Class frmCongno
         frm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         frm.Top = 50
         frm.Left = 215
+        frm.ncc = Rad_dv.Checked
         Dim dataR As DataRowView
         dataR = GridView1.GetRow(GridView1.FocusedRowHandle)
         If Not dataR Is Nothing Then

@@ -48,7 +48,7 @@ Public Class frmCongno2
         If dtbcongno2.Rows.Count > 0 Then
             LTendv.Text = dtbcongno2.Rows(0).Item("Tendv")
             LTenkh.Text = dtbcongno2.Rows(0).Item("Tenkh")
-            Labtel.Text = dtbcongno2.Rows(0).Item("Tel")
+            Labtel.Text = dtbcongno2.Rows(0).Item("Tel").ToString()
         End If
         LoadData()
         style = True
@@ -223,6 +223,7 @@ Public Class frmCongno2
             frmReport.TienLai = fNobd
         End If
         frmReport.strBC = frmShowReport.TenBc.CongNo3
+        frmReport.dtb = dtbcongno2
         frmReport.NguoiGD = LTenkh.Text
         ' CDate parses this month-first text correctly only because LoadData, just called, left
         ' the culture at en-US.

@@ -222,10 +222,10 @@ Public Class frmKhach_hang
         Dim dtb As New DataTable
         ' The second branch skips codes already returned by the first, so each code in use by a
         ' non-cancelled (huy=0) voucher appears once.
-        dtb = Load_DataTable("select makh from phieu_xuat_nhap where huy=0 group by makh union all select makh from phieu_thu_chi where huy=0 and makh not in (select makh from phieu_xuat_nhap where huy=0 group by makh )group by makh order by makh", CnnKetoan)
+        dtb = Load_DataTable("select makh from phieu_xuat_nhap where huy=0 group by makh union all select makh from phieu_thu_chi where huy=0 and makh not in (select makh from phieu_xuat_nhap where huy=0 and makh is not null group by makh )group by makh order by makh", CnnKetoan)
         For i = 0 To dtb.Rows.Count - 1
             If dtb.Rows.Count > 0 Then
-                kh = dtb.Rows(i).Item("makh")
+                kh = dtb.Rows(i).Item("makh") & ""
             End If
             ' The code is compared untrimmed and exactly. If the loop finishes without a match,
             ' the function returns the default False, and deletion goes ahead.
@@ -243,7 +243,7 @@ Public Class frmKhach_hang
         dtb = Load_DataTable("select makh from No_ban_dau group by makh", CnnKetoan)
         For i = 0 To dtb.Rows.Count - 1
             If dtb.Rows.Count > 0 Then
-                kh = dtb.Rows(i).Item("makh")
+                kh = dtb.Rows(i).Item("makh") & ""
             End If
             If txtMa.Text = kh Then
                 MsgBox("Bạn cần xóa nợ ban đầu của KH này!", MsgBoxStyle.Critical, "Cảnh báo!")

@@ -1079,7 +1079,7 @@ Partial Public Class frmPhieuXN
         '
         Me.RepositoryItemLookUpEdit4.AutoHeight = False
         Me.RepositoryItemLookUpEdit4.AutoSearchColumnIndex = 1
-        Me.RepositoryItemLookUpEdit4.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Search)})
+        Me.RepositoryItemLookUpEdit4.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Plus)})
         Me.RepositoryItemLookUpEdit4.CaseSensitiveSearch = True
         Me.RepositoryItemLookUpEdit4.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Mahanghoa", 75, "Mã SP"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("tensp", 270, "Tên SP"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("toncuoi", "Tồn cuối", 60, DevExpress.Utils.FormatType.Numeric, "###,###.##", True, DevExpress.Utils.HorzAlignment.Default)})
         Me.RepositoryItemLookUpEdit4.DisplayMember = "Mahanghoa"

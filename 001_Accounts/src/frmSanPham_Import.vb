@@ -35,9 +35,9 @@ Public Class frmSanPham_Import
         Do While O(exSheet, iRow, 1) & O(exSheet, iRow, 5) <> ""
             Dim masp As String = O(exSheet, iRow, 1)
             Dim mahanghoa As String = O(exSheet, iRow, 2)
-            Dim manhom As String = MaNhom(O(exSheet, iRow, 4))
+            Dim manhom As String = TimNhom(O(exSheet, iRow, 4))
             Dim tensp As String = O(exSheet, iRow, 5)
-            Dim mabh As String = MaBH(O(exSheet, iRow, 7))
+            Dim mabh As String = TimBH(O(exSheet, iRow, 7))
             Dim mavach As String = IIf(O(exSheet, iRow, 3) = "", "0", O(exSheet, iRow, 3))
             Dim dt As DataTable = Load_DataTable("select ID from San_pham where Masp=N'" & masp.Replace("'", "''") & "'", CnnKetoan)
             If masp = "" And manhom <> "" Then masp = Lay_ma_SP(manhom)
@@ -68,13 +68,13 @@ Public Class frmSanPham_Import
         Return (sheet.Cells(r, c).Value & "").ToString.Trim
     End Function
 
-    Private Function MaNhom(ByVal ten As String) As String
+    Private Function TimNhom(ByVal ten As String) As String
         Dim dt As DataTable = Load_DataTable("select Manhom from Nhom_SP where Tennhom=N'" & ten.Replace("'", "''") & "' or Manhom=N'" & ten.Replace("'", "''") & "'", CnnKetoan)
         If dt.Rows.Count > 0 Then Return dt.Rows(0)("Manhom")
         Return ""
     End Function
 
-    Private Function MaBH(ByVal ten As String) As String
+    Private Function TimBH(ByVal ten As String) As String
         Dim dt As DataTable = Load_DataTable("select MaBH from Bao_hanh where TenBH=N'" & ten.Replace("'", "''") & "' or MaBH=N'" & ten.Replace("'", "''") & "'", CnnKetoan)
         If dt.Rows.Count > 0 Then Return dt.Rows(0)("MaBH")
         Return ""

@@ -52,7 +52,7 @@ Public Class frmSanPham_ThemNhanh
             Dim Rs_Mhang_SP As New DataTable, Sql As String
             ' The current Masp is left out, so a product is never counted as a duplicate of
             ' itself.
-            Sql = "Select Mahanghoa from San_pham Where Masp <> '" & Replace(Me.TxtMasp.Text, "'", "''") & "'"
+            Sql = "Select isnull(Mahanghoa,'')Mahanghoa from San_pham Where Masp <> '" & Replace(Me.TxtMasp.Text, "'", "''") & "'"
             Rs_Mhang_SP = MdlCommon.Load_DataTable(Sql, CnnKetoan)
             If Rs_Mhang_SP.Rows.Count > 0 Then
                 For i As Long = 0 To Rs_Mhang_SP.Rows.Count - 1

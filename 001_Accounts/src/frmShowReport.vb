@@ -378,10 +378,9 @@ Public Class frmShowReport
         ElseIf BC = TenBc.CongNoBH Then
         ElseIf BC = TenBc.CongNo2 Then
         ElseIf BC = TenBc.CongNo3 Then
-            ' No SetDataSource call is made for this report, so its rows come from its own
-            ' database query. That makes the table logon below the only thing connecting it to
-            ' data.
+            ' The rows of Bangtam_congno1 that frmCongno2 has just written and shows.
             oRD.Load(_rptPath & "rptCongnoChiTiet2.rpt")
+            oRD.SetDataSource(dtb)
             oRD.SetParameterValue("strMadv", strMadv)
             oRD.SetParameterValue("Tngay", Tngay)
             oRD.SetParameterValue("Dngay", Dngay)

@@ -245,12 +245,12 @@ Public Class frmThemDonVi
         ' The query lists unit codes used by stock slips, by receipts and payments, and by
         ' customers. Each union part excludes codes already found by the earlier parts, so a code
         ' appears roughly once.
-        dtb = Load_DataTable("select madv from phieu_xuat_nhap group by madv union all select madv from phieu_thu_chi where Madv not in (select Madv from phieu_xuat_nhap group by Madv )group by madv union all select Madv from khach_hang where madv not in (select madv from phieu_thu_chi group by Madv union all select Madv from phieu_xuat_nhap group by Madv ) group by madv order by Madv", CnnKetoan)
+        dtb = Load_DataTable("select madv from phieu_xuat_nhap group by madv union all select madv from phieu_thu_chi where Madv not in (select Madv from phieu_xuat_nhap where Madv is not null group by Madv )group by madv union all select Madv from khach_hang where madv not in (select madv from phieu_thu_chi where Madv is not null group by Madv union all select Madv from phieu_xuat_nhap where Madv is not null group by Madv ) group by madv order by Madv", CnnKetoan)
         Dim Ma As String
         Dim i As Integer
         For i = 0 To dtb.Rows.Count - 1
             If dtb.Rows.Count > 0 Then
-                Ma = dtb.Rows(i).Item("madv")
+                Ma = dtb.Rows(i).Item("madv") & ""
             End If
             ' Exact comparison with no trimming, so the code in txtMa must match the stored madv
             ' character for character.

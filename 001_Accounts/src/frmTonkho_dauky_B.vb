@@ -105,7 +105,7 @@ Public Class frmTonkho_dauky_B
                 If dtbsp.Rows(i)("TT") = True Then
                     ' Rows are matched on the Ton_khoBackUp id loaded with them, so one row per
                     ' warehouse and product is updated.
-                    Sql = "Update Ton_khoBackUp SET Toncuoi =" & dtbsp.Rows(i)("Toncuoi") & ", Dongia =" & dtbsp.Rows(i)("Dongia") & ", Vat =" & dtbsp.Rows(i)("VAT") & " WHERE ID =" & dtbsp.Rows(i)("ID") & ""
+                    Sql = "Update Ton_khoBackUp SET Toncuoi =" & dtbsp.Rows(i)("Toncuoi") & ", Dongia =" & dtbsp.Rows(i)("Dongia") & ", Vat =0" & dtbsp.Rows(i)("VAT") & " WHERE ID =" & dtbsp.Rows(i)("ID") & ""
                     Command_Exc(Sql, CnnKetoan)
                 End If
             Next

@@ -51,7 +51,7 @@ Public Class frm_Dichvu
         Dim Dt0 As New DataTable
         ' Suggests one above the highest numeric code, e.g. existing codes 10, 11 and 15 give 16;
         ' an empty table gives 10.
-        Dt0 = Load_DataTable("SELECT Max(cast(Ma as int))as Ma FROM Tb_Dichvu ", CnnKetoan)
+        Dt0 = Load_DataTable("SELECT Max(case when Ma not like '%[^0-9]%' then cast(Ma as int) end)as Ma FROM Tb_Dichvu ", CnnKetoan)
         If Dt0.Rows.Count > 0 And Not IsDBNull(Dt0.Rows(0)("Ma")) Then
             Return Dt0.Rows(0)("Ma") + 1
         Else

@@ -57,7 +57,7 @@ Partial Public Class frm_Mucuutien
     End Sub
     Public Function Lay_ma() As Integer
         Dim tb As New DataTable
-        tb = Load_DataTable("SELECT Max(cast(Ma as int))as Ma FROM Tb_Mucuutien ", CnnKetoan)
+        tb = Load_DataTable("SELECT Max(case when Ma not like '%[^0-9]%' then cast(Ma as int) end)as Ma FROM Tb_Mucuutien ", CnnKetoan)
         ' An empty table still gives one row whose Max is NULL, so the first code falls back to
         ' 10. With codes 10, 11 and 14 the next suggestion is 15.
         If tb.Rows.Count > 0 And IsDBNull(tb.Rows(0)("Ma")) = False Then

@@ -55,7 +55,7 @@ Public Class frm_trangthai
     Function Lay_ma() As Integer
 
         Dim tbTam As New DataTable
-        tbTam = Load_DataTable("SELECT Max(cast(Ma as int))as Ma FROM Tb_Trangthai ", CnnKetoan)
+        tbTam = Load_DataTable("SELECT Max(case when Ma not like '%[^0-9]%' then cast(Ma as int) end)as Ma FROM Tb_Trangthai ", CnnKetoan)
         If tbTam.Rows.Count > 0 And Not IsDBNull(tbTam.Rows(0)("Ma")) Then
             Return tbTam.Rows(0)("Ma") + 1
         Else

@@ -155,7 +155,7 @@ Partial Class frmcongno_TH_Donvi
         Me.cmbKhach_hang.Location = New System.Drawing.Point(145, 117)
         Me.cmbKhach_hang.Name = "cmbKhach_hang"
         Me.cmbKhach_hang.Properties.AutoSearchColumnIndex = 1
-        Me.cmbKhach_hang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cmbKhach_hang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis)})
         Me.cmbKhach_hang.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Makh", 70, "Mã khách hàng"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("TenKh", 180, "Tên khách hàng")})
         Me.cmbKhach_hang.Properties.NullText = ""
         Me.cmbKhach_hang.Properties.PopupWidth = 250
@@ -431,7 +431,7 @@ Partial Class frmcongno_TH_Donvi
         Me.GridColumn6.Caption = "Tổng nợ"
         Me.GridColumn6.DisplayFormat.FormatString = "###,###"
         Me.GridColumn6.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-        Me.GridColumn6.FieldName = "PSNo"
+        Me.GridColumn6.FieldName = "PSCo"
         Me.GridColumn6.Name = "GridColumn6"
         Me.GridColumn6.Visible = True
         Me.GridColumn6.VisibleIndex = 4
@@ -442,7 +442,7 @@ Partial Class frmcongno_TH_Donvi
         Me.GridColumn7.Caption = "Tổng trả"
         Me.GridColumn7.DisplayFormat.FormatString = "###,###"
         Me.GridColumn7.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-        Me.GridColumn7.FieldName = "PSCo"
+        Me.GridColumn7.FieldName = "PSNo"
         Me.GridColumn7.Name = "GridColumn7"
         Me.GridColumn7.Visible = True
         Me.GridColumn7.VisibleIndex = 5

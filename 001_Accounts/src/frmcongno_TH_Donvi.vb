@@ -5,6 +5,7 @@ Public Class frmcongno_TH_Donvi
     Dim stype As Short
 
     Public Ngay As Date
+    Public ncc As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -313,6 +314,14 @@ Public Class frmcongno_TH_Donvi
     Private Sub cmbKhach_hang_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbKhach_hang.KeyDown
         ' An empty partner box means all partners in the queries.
         If e.KeyCode = Keys.Delete Then cmbKhach_hang.EditValue = ""
+    End Sub
+
+    ''' <summary>The "..." button of the contact box opens that contact's debt detail for the same dates.</summary>
+    Private Sub cmbKhach_hang_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles cmbKhach_hang.ButtonClick
+        If e.Button.Kind <> DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis OrElse SqlText(cmbKhach_hang.EditValue) = "" Then Exit Sub
+        Dim f As New frmCongno2 With {.strMakh = cmbKhach_hang.EditValue, .TuNgay = dtptNgay.DateTime, .Ngay = dtpdNgay.DateTime, .ncc = ncc}
+        Me.AddOwnedForm(f)
+        f.Show()
     End Sub
 
     Private Sub btnIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIn.Click

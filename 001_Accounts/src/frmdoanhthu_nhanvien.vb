@@ -92,10 +92,8 @@ Public Class frmdoanhthu_nhanvien
         Me.TxtDoanhso.Text = Format(doanhso, "###,###")
         Me.txtvon.Text = Format(giavon, "###,###")
         Me.Txtlai.Text = Format(doanhso - giavon, "###,###")
-        ' This total margin is profit over cost, while the grid's tyle is profit over sales. 800
-        ' sales and 450 cost show 78 here. The division is in Double, so zero cost gives Infinity
-        ' or NaN rather than an exception.
-        Me.txttyle.Text = Format((doanhso - giavon) / giavon * 100, "###,###")
+        ' The total margin is profit over sales, as the grid's tyle: 800 sales and 450 cost show 44.
+        Me.txttyle.Text = Format(IIf(doanhso = 0, 0, (doanhso - giavon) / doanhso * 100), "###,###")
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
     End Sub
 

@@ -62,8 +62,8 @@ namespace CrystalDecisions.Windows.Forms
 
         public Layout Measure(Graphics g) => new Layout(_lines, g);
 
-        // Prints the lines page by page inside the margins; a page that starts inside a table repeats
-        // its header.
+        // Prints the lines page by page inside the margins (narrowed to the page's width); a page that
+        // starts inside a table repeats its header.
         public PrintDocument CreatePrintDocument()
         {
             var document = new PrintDocument { DocumentName = Title };
@@ -82,6 +82,10 @@ namespace CrystalDecisions.Windows.Forms
                     layout = Measure(e.Graphics);
                 var m = e.MarginBounds;
                 var bounds = new RectangleF(m.X * 0.72f, m.Y * 0.72f, m.Width * 0.72f, m.Height * 0.72f);
+                // A report wider than the page is drawn smaller, so that every column is on paper.
+                var scale = Math.Min(1f, bounds.Width / layout.Width);
+                e.Graphics.ScaleTransform(scale, scale);
+                bounds = new RectangleF(bounds.X / scale, bounds.Y / scale, bounds.Width / scale, bounds.Height / scale);
                 e.Graphics.SetClip(bounds);
                 var y = bounds.Top;
                 if (layout.Lines[next].Kind == LineKind.Row)

@@ -1,6 +1,7 @@
 // Stand-in for Crystal Reports, namespace CrystalDecisions.Windows.Forms: the report viewer. Given a
 // ReportDocument it shows plainly, on a white page that scrolls, the report's name, its parameters
-// with their values and the rows of its data (ReportPage); PrintReport prints the same page.
+// with their values and the rows of its data (ReportPage); PrintReport, or its toolbar's Print button,
+// prints the same page.
 using System;
 using System.Drawing;
 using System.Drawing.Printing;
@@ -21,6 +22,9 @@ namespace CrystalDecisions.Windows.Forms
             _page = new PageControl { Location = new Point(0, 0) };
             _scroller.Controls.Add(_page);
             Controls.Add(_scroller);
+            var bar = new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
+            bar.Items.Add(new ToolStripButton("Print...", null, (s, e) => PrintReport()));
+            Controls.Add(bar);
         }
 
         public int ActiveViewIndex { get; set; }

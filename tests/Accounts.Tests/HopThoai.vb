@@ -32,3 +32,28 @@ Public Class HopThoai
         dongHo.Dispose()
     End Sub
 End Class
+
+''' <summary>Does what a user does in the first window la picks that opens while it lives (a modal dialog).</summary>
+Public Class KhiMo
+    Implements IDisposable
+    Private ReadOnly la As Func(Of Form, Boolean)
+    Private ReadOnly viec As Action(Of Form)
+    Private WithEvents dongHo As New Timer With {.Interval = 150}
+
+    Public Sub New(ByVal la As Func(Of Form, Boolean), ByVal viec As Action(Of Form))
+        Me.la = la
+        Me.viec = viec
+        dongHo.Start()
+    End Sub
+
+    Private Sub dongHo_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles dongHo.Tick
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(la)
+        If f Is Nothing Then Return
+        dongHo.Stop()
+        viec(f)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dongHo.Dispose()
+    End Sub
+End Class

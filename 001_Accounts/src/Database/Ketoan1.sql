@@ -1347,7 +1347,7 @@ CREATE PROCEDURE dbo.sp_TkXuatNhapSp @tungay datetime, @denngay datetime, @Loai 
     @MaXN nvarchar(10) = '', @donvi nvarchar(30) = '', @Makh nvarchar(30) = '', @TenNhom_TenSp bit = 0
 AS
 SELECT c.Masp AS masp, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(n.TenNhom + ' ', '') + s.TenSp ELSE s.TenSp END AS tensp,
-    SUM(c.Soluong) AS Soluong, SUM(c.Thanhtien) AS Thanhtien, d.TenDv AS tendv
+    SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0)) AS Thanhtien, d.TenDv AS tendv
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom LEFT JOIN Don_Vi d ON d.Madv = p.Madv
 WHERE p.Loaiphieu = @Loai AND p.Huy = 0 AND p.Ngay >= CAST(@tungay AS date) AND p.Ngay < DATEADD(day, 1, CAST(@denngay AS date))
@@ -1364,8 +1364,8 @@ GO
 CREATE PROCEDURE dbo.sp_TkXuatSp_Donvi @tungay datetime, @denngay datetime, @Nhomsp nvarchar(30) = '', @Nhanvien nvarchar(30) = '',
     @MaXN nvarchar(10) = '', @donvi nvarchar(30) = '', @Makh nvarchar(30) = ''
 AS
-SELECT p.Madv, d.TenDv AS tendv, c.Masp AS masp, s.TenSp AS tensp, SUM(c.Soluong) AS Soluong, SUM(c.Thanhtien) AS Thanhtien,
-    SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS tienvon, SUM(c.Thanhtien) - SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS lai
+SELECT p.Madv, d.TenDv AS tendv, c.Masp AS masp, s.TenSp AS tensp, SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0)) AS Thanhtien,
+    SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS tienvon, SUM(ISNULL(c.Thanhtien, 0)) - SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS lai
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Don_Vi d ON d.Madv = p.Madv
 WHERE p.Loaiphieu = 0 AND p.Huy = 0 AND p.Ngay >= CAST(@tungay AS date) AND p.Ngay < DATEADD(day, 1, CAST(@denngay AS date))
@@ -1535,8 +1535,9 @@ WHERE (t.Dau <> 0 OR t.Nhap <> 0 OR t.Xuat <> 0)
     AND (ISNULL(@loai, 0) = 0 OR (@loai = 1 AND t.Dau + t.Nhap - t.Xuat > 0) OR (@loai = 2 AND t.Dau + t.Nhap - t.Xuat = 0) OR (@loai = 3 AND t.Dau + t.Nhap - t.Xuat < 0))
 ORDER BY t.TenNhom, t.Masp
 GO
--- Debt ledger of one contact over the period: PSNo raises the debt: issues, payments; PSCo lowers it:
--- receipts, goods received; Sophieu T/TN receipt (cash/bank), C/CN payment, N goods in, X goods out.
+-- Debt ledger of one contact over the period: PSCo raises the debt: issues, payments; PSNo lowers it:
+-- receipts, goods received (frmCongno2 stores them swapped in Bangtam_congno1, where PSNo is the debt);
+-- Sophieu T/TN receipt (cash/bank), C/CN payment, N goods in, X goods out.
 IF OBJECT_ID(N'dbo.sp_TonNoChiTiet') IS NOT NULL DROP PROCEDURE dbo.sp_TonNoChiTiet
 GO
 CREATE PROCEDURE dbo.sp_TonNoChiTiet @tungay datetime, @denngay datetime, @makh nvarchar(50)
@@ -1545,7 +1546,7 @@ DECLARE @tu datetime, @den datetime
 SELECT @tu = CAST(@tungay AS date), @den = DATEADD(day, 1, CAST(@denngay AS date))
 SELECT t.* FROM (
     SELECT a.IDSophieu AS ID, a.Loaiphieu, a.Makh, a.Ngay, CONVERT(nvarchar(10), a.Ngay, 103) AS Ngay2,
-        CASE WHEN a.Loaiphieu = 1 THEN a.Quydoi ELSE 0 END AS PSCo, CASE WHEN a.Loaiphieu = 0 THEN a.Quydoi ELSE 0 END AS PSNo,
+        CASE WHEN a.Loaiphieu = 1 THEN a.Quydoi ELSE 0 END AS PSNo, CASE WHEN a.Loaiphieu = 0 THEN a.Quydoi ELSE 0 END AS PSCo,
         CASE WHEN a.Loaiphieu = 1 THEN 'T' ELSE 'C' END + CASE WHEN a.Tiengui = 1 THEN 'N' ELSE '' END + RIGHT('000000' + CAST(a.Sophieu AS nvarchar(20)), 6) AS Sophieu,
         ISNULL(NULLIF(a.Ghichu, ''), d.TenLoaiTC) AS lydo
     FROM Phieu_Thu_Chi a INNER JOIN DM_Thu_Chi d ON d.MaTC = a.MaTC
