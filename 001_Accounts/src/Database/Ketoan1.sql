@@ -1450,10 +1450,10 @@ GO
 -- Stock of the period per product (of one warehouse, or all): opening = Ton_KhoBackUp.Toncuoi (stock at
 -- the carry-forward) + the lines before @tungay; in, out = the lines of the period; closing = opening + in - out.
 -- dongian: the latest receipt price up to @denngay (sp_tinhtonkho, _giamoi) or the average of the opening
--- stock and the receipts up to @denngay (_TB).
+-- stock and the receipts up to @denngay (@giatb = 1: _TB).
 IF OBJECT_ID(N'dbo.sp_tinhtonkho') IS NOT NULL DROP PROCEDURE dbo.sp_tinhtonkho
 GO
-CREATE PROCEDURE dbo.sp_tinhtonkho @tungay datetime, @denngay datetime, @makho nvarchar(30) = '', @manhom nvarchar(30) = ''
+CREATE PROCEDURE dbo.sp_tinhtonkho @tungay datetime, @denngay datetime, @makho nvarchar(30) = '', @manhom nvarchar(30) = '', @giatb bit = 0
 AS
 DECLARE @tu datetime, @den datetime
 SELECT @tu = CAST(@tungay AS date), @den = DATEADD(day, 1, CAST(@denngay AS date))
@@ -1467,9 +1467,17 @@ SELECT t.Masp, t.Mahanghoa, t.TenSp AS Tensp, t.TenNhom AS Tennhom, t.Dau AS ton
             WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Nhap,
         ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
             WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Xuat,
-        ISNULL((SELECT TOP 1 c.Dongia FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den ORDER BY p.Ngay DESC, p.IDPhieuXN DESC),
-            ISNULL((SELECT MAX(k.Dongia) FROM Ton_Kho k WHERE k.Masp = s.MaSP), 0)) AS Gia
+        CASE WHEN @giatb = 1 THEN
+            ISNULL((ISNULL((SELECT SUM(b.Toncuoi * b.Dongia) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP), 0)
+                + ISNULL((SELECT SUM(c.Soluong * c.Dongia) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
+                    WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den), 0))
+                / NULLIF(ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND b.Dongia IS NOT NULL), 0)
+                + ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
+                    WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den), 0), 0), 0)
+        ELSE
+            ISNULL((SELECT TOP 1 c.Dongia FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
+                WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den ORDER BY p.Ngay DESC, p.IDPhieuXN DESC),
+                ISNULL((SELECT MAX(k.Dongia) FROM Ton_Kho k WHERE k.Masp = s.MaSP), 0)) END AS Gia
     FROM San_Pham s LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
     WHERE ISNULL(@manhom, '') = '' OR s.Manhom = @manhom) t
 WHERE (t.Dau <> 0 OR t.Nhap <> 0 OR t.Xuat <> 0)
@@ -1485,28 +1493,7 @@ IF OBJECT_ID(N'dbo.sp_tinhtonkho_TB') IS NOT NULL DROP PROCEDURE dbo.sp_tinhtonk
 GO
 CREATE PROCEDURE dbo.sp_tinhtonkho_TB @tungay datetime, @denngay datetime, @makho nvarchar(30) = '', @manhom nvarchar(30) = ''
 AS
-DECLARE @tu datetime, @den datetime
-SELECT @tu = CAST(@tungay AS date), @den = DATEADD(day, 1, CAST(@denngay AS date))
-SELECT t.Masp, t.Mahanghoa, t.TenSp AS Tensp, t.TenNhom AS Tennhom, t.Dau AS tondauky, t.Nhap AS soluongn, t.Xuat AS soluongx,
-    t.Dau + t.Nhap - t.Xuat AS toncuoi, t.SL_Toithieu AS sltoithieu, t.Gia AS dongian, (t.Dau + t.Nhap - t.Xuat) * t.Gia AS tiencuoi, 0 AS BHTT, 0 AS BNTRA FROM (
-    SELECT s.MaSP AS Masp, s.TenSp, n.TenNhom, s.Mahanghoa, s.SL_Toithieu,
-        ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND (ISNULL(@makho, '') = '' OR b.Makho = @makho)), 0)
-        + ISNULL((SELECT SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE -c.Soluong END) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Ngay < @tu AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Dau,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Nhap,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Xuat,
-        ISNULL((ISNULL((SELECT SUM(b.Toncuoi * b.Dongia) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP), 0)
-            + ISNULL((SELECT SUM(c.Soluong * c.Dongia) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-                WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den), 0))
-            / NULLIF(ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND b.Dongia IS NOT NULL), 0)
-            + ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-                WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den), 0), 0), 0) AS Gia
-    FROM San_Pham s LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
-    WHERE ISNULL(@manhom, '') = '' OR s.Manhom = @manhom) t
-WHERE (t.Dau <> 0 OR t.Nhap <> 0 OR t.Xuat <> 0)
-ORDER BY t.TenNhom, t.Masp
+EXEC dbo.sp_tinhtonkho @tungay, @denngay, @makho, @manhom, 1
 GO
 -- @loai: 0 all, 1 closing stock > 0, 2 = 0, 3 < 0.
 IF OBJECT_ID(N'dbo.proc_tonghopTonkho') IS NOT NULL DROP PROCEDURE dbo.proc_tonghopTonkho
