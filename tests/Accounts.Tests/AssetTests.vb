@@ -1,36 +1,8 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
 Imports Accounts
 Imports DevExpress.XtraEditors
 
 <Collection("CSDL")>
 Public Class AssetTests
-    ''' <summary>A control or field of a screen, by name (the designer's fields are Friend).</summary>
-    Friend Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Const co As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = f.GetType().GetProperty(ten, co)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(ten, co).GetValue(f)
-    End Function
-
-    Friend Shared Sub Bam(ByVal f As Object, ByVal nut As String)
-        CType(O(f, nut), Button).PerformClick()
-    End Sub
-
-    Friend Shared Function MoMenu(ByVal main As frmMain, ByVal nhom As String, ByVal muc As String) As Form
-        Dim m As ToolStripMenuItem = main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = nhom)
-        m.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = muc).PerformClick()
-        Return main.OwnedForms.Last()
-    End Function
-
-    Friend Shared Sub Chay(ByVal sql As String, ParamArray ByVal thamSo() As Object)
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     <Fact>
     Public Sub TwoAssetsDepreciateByRateAndByMonthsOnTheReportDate()
         Chay("IF NOT EXISTS (SELECT * FROM Phong_Ban WHERE MaPhong = @p0) INSERT INTO Phong_Ban (MaPhong, TenPhong) VALUES (@p0, @p1)", "P18", "Phòng tài sản")
@@ -74,7 +46,7 @@ Public Class AssetTests
         Dim view As DevExpress.XtraGrid.Views.Grid.GridView = O(r, "GridView1")
         view.FocusedRowHandle = dt.Rows.IndexOf(mayTinh)
         Dim grid As Control = O(r, "grdData")
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        HaiLan(grid)
         Dim moLai As Form = Application.OpenForms.OfType(Of frmCapNhatTSCD)().Single()
         Assert.Equal(mayTinh("Mats"), O(moLai, "txtMats").EditValue)
         Assert.Equal("24", O(moLai, "txtsothang").EditValue.ToString())

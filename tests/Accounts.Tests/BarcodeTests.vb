@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Drawing
 Imports System.Reflection
 Imports Accounts
@@ -7,30 +6,13 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 <Collection("CSDL")>
 Public Class BarcodeTests
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Const co As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = f.GetType().GetProperty(ten, co)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(ten, co).GetValue(f)
-    End Function
-
     Private Shared Sub Goi(ByVal f As Object, ByVal ten As String, ParamArray ByVal thamSo() As Object)
         f.GetType().GetMethod(ten, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, thamSo)
     End Sub
 
-    Private Shared Sub Chay(ByVal sql As String, ParamArray ByVal thamSo() As Object)
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     ''' <summary>The barcode screen, opened from the main window's menu.</summary>
     Private Shared Function MoManHinh(ByVal main As frmMain) As frmBarcode
-        Dim m As ToolStripMenuItem = main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Mã vạch")
-        m.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "In mã vạch").PerformClick()
-        Return CType(main.OwnedForms.Last(), frmBarcode)
+        Return CType(MoMenu(main, "Mã vạch", "In mã vạch"), frmBarcode)
     End Function
 
     ''' <summary>Products of group N16 (code, name, EAN-13 code, short barcode, retail price).</summary>

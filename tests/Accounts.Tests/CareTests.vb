@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Reflection
 Imports Accounts
 Imports DevExpress.XtraEditors
@@ -7,42 +6,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 <Collection("CSDL")>
 Public Class CareTests
-    ''' <summary>A control or field of a screen, by name (the designer's fields are Friend).</summary>
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Const co As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = f.GetType().GetProperty(ten, co)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(ten, co).GetValue(f)
-    End Function
-
-    Private Shared Sub Bam(ByVal f As Object, ByVal nut As String)
-        CType(O(f, nut), Button).PerformClick()
-    End Sub
-
-    Private Shared Function MoMenu(ByVal main As frmMain, ByVal nhom As String, ByVal muc As String) As Form
-        Dim m As ToolStripMenuItem = main.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = nhom)
-        m.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = muc).PerformClick()
-        Return main.OwnedForms.Last()
-    End Function
-
-    Private Shared Sub Chay(ByVal sql As String, ParamArray ByVal thamSo() As Object)
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
-    Private Shared Function Bang(ByVal sql As String, ParamArray ByVal thamSo() As Object) As DataTable
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        Dim dt As New DataTable
-        Call New SqlDataAdapter(cmd).Fill(dt)
-        Return dt
-    End Function
-
     ''' <summary>A unit with two contacts, two products and a warehouse of the tests' own.</summary>
     Private Shared Sub DuLieu()
         Chay("IF NOT EXISTS (SELECT * FROM Don_Vi WHERE Madv = 'DV15') INSERT INTO Don_Vi (Madv, tenvt, TenDv, Diachi, Tel) VALUES ('DV15', 'CS15', N'Công ty CS15', N'Huế', '0900')")

@@ -11,23 +11,7 @@ Imports DevExpress.XtraEditors
 Public Class CatalogueTests
     Public Sub New()
         ' A stock voucher with neither unit nor contact, as old rows and other tests have.
-        AssetTests.Chay("IF NOT EXISTS (SELECT * FROM Phieu_Xuat_Nhap WHERE Sophieu = 1100003) INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, Makho, Tygia, Quydoi, Huy) VALUES (1100003, 1, '2001-01-01', 'A11', 1, 0, 0)")
-    End Sub
-
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Return AssetTests.O(f, ten)
-    End Function
-
-    Private Shared Sub Bam(ByVal f As Object, ByVal nut As String)
-        AssetTests.Bam(f, nut)
-    End Sub
-
-    Private Shared Function Dem(ByVal sql As String) As Integer
-        Return Load_DataTable(sql, CnnKetoan).Rows.Count
-    End Function
-
-    Private Shared Sub Nhap(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Chay("IF NOT EXISTS (SELECT * FROM Phieu_Xuat_Nhap WHERE Sophieu = 1100003) INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, Makho, Tygia, Quydoi, Huy) VALUES (1100003, 1, '2001-01-01', 'A11', 1, 0, 0)")
     End Sub
 
     ''' <summary>Clicks the row of the screen's grid Lsv whose column cot holds ma.</summary>
@@ -47,10 +31,10 @@ Public Class CatalogueTests
     <Fact>
     Public Sub UnitsAreSavedWithTheirFirstContactEditedPrintedAndAUnitInUseIsKept()
         ' Contact codes that are not numbers (as other lists have) do not stop the next contact code.
-        AssetTests.Chay("IF NOT EXISTS (SELECT * FROM Khach_Hang WHERE MaKh = 'A11KH') INSERT INTO Khach_Hang (MaKh, TenKh, Madv) VALUES ('A11KH', N'A11', 'A11')")
+        Chay("IF NOT EXISTS (SELECT * FROM Khach_Hang WHERE MaKh = 'A11KH') INSERT INTO Khach_Hang (MaKh, TenKh, Madv) VALUES ('A11KH', N'A11', 'A11')")
         Dim main As New frmMain
         main.Show()
-        Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Đơn vị giao dịch")
+        Dim f As Form = MoMenu(main, "Danh mục", "Đơn vị giao dịch")
         Using h As New HopThoai(DialogResult.Yes)
             For Each vt As String In {"A11AN", "A11BINH", "A11CUONG"}
                 Bam(f, "btnThem")
@@ -106,7 +90,7 @@ Public Class CatalogueTests
     Public Sub AVoucherQuickAddsAUnitAndItsContactAndRefusesATakenShortName()
         Dim main As New frmMain
         main.Show()
-        Dim f As Form = AssetTests.MoMenu(main, "Chứng từ", "Phiếu xuất kho")
+        Dim f As Form = MoMenu(main, "Chứng từ", "Phiếu xuất kho")
         Dim dv As CustomSearchLookUpEdit = O(f, "scbodvi")
         Dim kh As CustomSearchLookUpEdit = O(f, "scbokh")
         Using h As New HopThoai(DialogResult.Yes)
@@ -143,10 +127,10 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ContactsAreAddedEditedAndAContactInUseIsKept()
-        AssetTests.Chay("IF NOT EXISTS (SELECT * FROM Don_Vi WHERE Madv = 'A11DV') INSERT INTO Don_Vi (Madv, tenvt, TenDv, finish) VALUES ('A11DV', 'A11DV', N'Đơn vị A11', 0)")
+        Chay("IF NOT EXISTS (SELECT * FROM Don_Vi WHERE Madv = 'A11DV') INSERT INTO Don_Vi (Madv, tenvt, TenDv, finish) VALUES ('A11DV', 'A11DV', N'Đơn vị A11', 0)")
         Dim main As New frmMain
         main.Show()
-        Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Khách hàng")
+        Dim f As Form = MoMenu(main, "Danh mục", "Khách hàng")
         Using h As New HopThoai(DialogResult.Yes)
             For Each ten As String In {"Lan A11", "Mai A11", ""}
                 Bam(f, "btnThem")
@@ -180,7 +164,7 @@ Public Class CatalogueTests
             Assert.True(New IO.FileInfo(tep).Length > 0)
             IO.File.Delete(tep)
             ' A contact of a cash voucher is kept; the other is deleted.
-            AssetTests.Chay("INSERT INTO Phieu_Thu_Chi (Sophieu, Loaiphieu, Ngay, MaTC, Madv, Makh, Tygia, SotienVND, Quydoi, Huy) VALUES (1100002, 1, '2001-01-01', 'A11', 'A11DV', @p0, 1, 0, 0, 0)", lan)
+            Chay("INSERT INTO Phieu_Thu_Chi (Sophieu, Loaiphieu, Ngay, MaTC, Madv, Makh, Tygia, SotienVND, Quydoi, Huy) VALUES (1100002, 1, '2001-01-01', 'A11', 'A11DV', @p0, 1, 0, 0, 0)", lan)
             ChonDong(f, "MaKh", lan)
             Bam(f, "btnXoa")
             Assert.Equal("Không thể xóa khách hàng này!", h.ThongBao.Last())
@@ -198,7 +182,7 @@ Public Class CatalogueTests
     ''' </summary>
     Private Shared Sub DanhMuc(ByVal main As frmMain, ByVal muc As String, ByVal oMa As String, ByVal oTen As String, ByVal bang As String,
                                ByVal cotMa As String, ByVal cotTen As String, ByVal ma As String, ByVal dien As Action(Of Form), ByVal dung As String)
-        Dim f As Form = AssetTests.MoMenu(main, "Danh mục", muc)
+        Dim f As Form = MoMenu(main, "Danh mục", muc)
         Dim soDong = Function(ten As String) Dem("SELECT * FROM " & bang & " WHERE " & cotMa & " LIKE '" & ma & "%'" & If(ten Is Nothing, "", " AND " & cotTen & " = N'" & ten & "'"))
         Using h As New HopThoai(DialogResult.Yes)
             For Each s As String In {"1", "2", "1", "3"}
@@ -219,7 +203,7 @@ Public Class CatalogueTests
             Assert.Equal(1, soDong("Tên mới " & ma))
             ChonDong(f, cotMa, ma & "2")
             Bam(f, "btnXoa")
-            AssetTests.Chay(dung, ma & "1")
+            Chay(dung, ma & "1")
             ChonDong(f, cotMa, ma & "1")
             Bam(f, "btnXoa")
             Assert.Equal("Không thể xóa bản ghi này.", h.ThongBao.Last())
@@ -253,7 +237,7 @@ Public Class CatalogueTests
         Dim main As New frmMain
         main.Show()
         For Each muc As String In {"Lĩnh vực hoạt động", "Dịch vụ", "Mức độ ưu tiên", "Trạng thái"}
-            Dim f As Form = AssetTests.MoMenu(main, "Danh mục", muc)
+            Dim f As Form = MoMenu(main, "Danh mục", muc)
             Using h As New HopThoai(DialogResult.Yes)
                 ' A letter code first: the next proposed code is still a number.
                 For Each ma As String In {"AA", "", ""}
@@ -291,7 +275,7 @@ Public Class CatalogueTests
         Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath(), "A11_" & Guid.NewGuid().ToString("N") & ".bak")
         Dim main As New frmMain
         main.Show()
-        Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Sao lưu dữ liệu")
+        Dim f As Form = MoMenu(main, "Danh mục", "Sao lưu dữ liệu")
         O(f, "txtFile").Text = tep
         Using h As New HopThoai
             Bam(f, "btnSaoLuu")

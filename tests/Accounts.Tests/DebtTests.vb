@@ -21,15 +21,15 @@ Public Class DebtTests
     Public Sub New()
         ReportTests.TaoDuLieu()
         DuLieu()
-        Sql("DELETE FROM Ket_chuyen")
-        Sql("INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2013, 1, 1))
+        Chay("DELETE FROM Ket_chuyen")
+        Chay("INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2013, 1, 1))
         ' The company header of the reports, which the registration writes; removed after the test.
-        Sql("INSERT INTO Ten_menu_baocao (Tenct, diachi, Tel, Web) VALUES (N'Công ty DBT', N'Hà Nội', '0', 'dbt')")
+        Chay("INSERT INTO Ten_menu_baocao (Tenct, diachi, Tel, Web) VALUES (N'Công ty DBT', N'Hà Nội', '0', 'dbt')")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Sql("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
-        Sql("DELETE FROM Ten_menu_baocao WHERE Tenct = N'Công ty DBT'")
+        Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
+        Chay("DELETE FROM Ten_menu_baocao WHERE Tenct = N'Công ty DBT'")
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If f.Owner Is Nothing AndAlso Not TypeOf f Is frmMain Then f.Close()
         Next
@@ -44,36 +44,24 @@ Public Class DebtTests
     Private Shared Sub DuLieu()
         If daCo Then Return
         daCo = True
-        Sql("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('DBTDV','DBTDV',N'Khách DBT',0,0)")
-        Sql("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('DBTDV2','DBTDV2',N'Khách DBT 2',0,0)")
-        Sql("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('DBTKH',N'Người DBT','DBTDV')")
-        Sql("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('DBTKH2',N'Người DBT 2','DBTDV2')")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('DBTDV','DBTDV',N'Khách DBT',0,0)")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('DBTDV2','DBTDV2',N'Khách DBT 2',0,0)")
+        Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('DBTKH',N'Người DBT','DBTDV')")
+        Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('DBTKH2',N'Người DBT 2','DBTDV2')")
         For Each v As Object() In {New Object() {914001, 300, 30, 0, 0}, New Object() {914002, 200, 30, 1, 0}, New Object() {914003, 400, 5, 0, 100}}
             ReportTests.Phieu(v(0), False, 20, "DBTK", "DBTDV", "DBTKH", v(1))
-            Sql("UPDATE Phieu_Xuat_Nhap SET NgayTT=@p1, Thanhtoan=@p2, TienTt=@p3 WHERE Sophieu=@p0 AND Loaiphieu=0", v(0), v(2), v(3), v(4))
+            Chay("UPDATE Phieu_Xuat_Nhap SET NgayTT=@p1, Thanhtoan=@p2, TienTt=@p3 WHERE Sophieu=@p0 AND Loaiphieu=0", v(0), v(2), v(3), v(4))
         Next
-        Sql("INSERT INTO tbRepair(RepairNo,Create_date,CustomerID,Sum_Cost,TienDiChuyen) VALUES('DBT-R1',@p0,'DBTDV',300,50)", New Date(2013, 3, 10))
-        Sql("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('DBTB',N'Thu bảo hành DBT',1,1,1)")
-        Sql("INSERT INTO Phieu_Thu_Chi(Sophieu,Loaiphieu,Tiengui,Ngay,MaTC,Makh,Madv,Maquy,SotienVND,Tygia,Quydoi,NguoiNhap,Huy) " &
+        Chay("INSERT INTO tbRepair(RepairNo,Create_date,CustomerID,Sum_Cost,TienDiChuyen) VALUES('DBT-R1',@p0,'DBTDV',300,50)", New Date(2013, 3, 10))
+        Chay("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('DBTB',N'Thu bảo hành DBT',1,1,1)")
+        Chay("INSERT INTO Phieu_Thu_Chi(Sophieu,Loaiphieu,Tiengui,Ngay,MaTC,Makh,Madv,Maquy,SotienVND,Tygia,Quydoi,NguoiNhap,Huy) " &
             "VALUES(914001,1,0,@p0,'DBTB','DBTKH','DBTDV','1TM',200,1,200,'admin',0)", New Date(2013, 3, 20))
-        Sql("INSERT INTO Phong_Ban(MaPhong,TenPhong) VALUES('DBTP',N'Phòng DBT')")
-        Sql("INSERT INTO Nguoi_Su_Dung(Hoten,Username,Password,MaPhong,MaNhom) VALUES(N'Nhân viên DBT','dbtnv','x','DBTP','Admin')")
+        Chay("INSERT INTO Phong_Ban(MaPhong,TenPhong) VALUES('DBTP',N'Phòng DBT')")
+        Chay("INSERT INTO Nguoi_Su_Dung(Hoten,Username,Password,MaPhong,MaNhom) VALUES(N'Nhân viên DBT','dbtnv','x','DBTP','Admin')")
         For Each v As Object() In {New Object() {914004, False, "TTC", 1000, 600}, New Object() {914005, True, "NL", 200, 150}}
-            Sql("INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,Ngay,MaXN,Makho,Madv,Makh,Quydoi,VAT,Giavon,Huy,Nguoinhap,NVBH,Thanhtoan,NgayTT,Ngaylap) " &
+            Chay("INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,Ngay,MaXN,Makho,Madv,Makh,Quydoi,VAT,Giavon,Huy,Nguoinhap,NVBH,Thanhtoan,NgayTT,Ngaylap) " &
                 "VALUES(@p0,@p1,@p2,@p3,'DBTK','DBTDV2','DBTKH2',@p4,0,@p5,0,'dbtnv','dbtnv',1,0,@p2)", v(0), v(1), New Date(2013, 3, 20), v(2), v(3), v(4))
         Next
-    End Sub
-
-    Private Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
-        ReportTests.Sql(text, values)
-    End Sub
-
-    Private Shared Function O(ByVal f As Object, ByVal name As String) As Object
-        Return AssetTests.O(f, name)
-    End Function
-
-    Private Shared Sub HaiLan(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>The report that frmShowReport shows: its name and its data table (Nothing when it has none); closes it.</summary>
@@ -87,20 +75,16 @@ Public Class DebtTests
         Return t.GetType().GetProperty("Data", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(t)
     End Function
 
-    Private Shared Function Cot(ByVal dt As DataTable, ByVal ten As String) As String()
-        Return dt.Rows.Cast(Of DataRow).Select(Function(r) r(ten).ToString()).ToArray()
-    End Function
-
     <Fact>
     Public Sub DebtSummaryPrintsItsRowsAndOpensTheStatementOfTheUnit()
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Công nợ", "Thống kê công nợ")
+            Dim f As Form = MoMenu(main, "Công nợ", "Thống kê công nợ")
             O(f, "dtpNgay").DateTime = den
             O(f, "scbodvi").EditValue = "R13DV1"
-            AssetTests.Bam(f, "btnXem")
-            AssetTests.Bam(f, "btnIn")
+            Bam(f, "btnXem")
+            Bam(f, "btnIn")
             Dim ten As String = Nothing
             Dim dt As DataTable = BaoCao(ten)
             Assert.Equal("rptTkCongNo", ten)
@@ -112,7 +96,7 @@ Public Class DebtTests
             Dim ct As DataTable = O(s, "GrCongno").DataSource
             Assert.Equal({"X913003", "T913001", "X913004"}, Cot(ct, "Sophieu"))
             Assert.Equal({"100", "755"}, {O(s, "TextNobndau").Text, O(s, "TextTonno").Text})
-            AssetTests.Bam(s, "btnIn")
+            Bam(s, "btnIn")
             Assert.Equal(Cot(ct, "Tonno"), Cot(BaoCao(ten), "Tonno"))
             Assert.Equal("rptCongnoChiTiet1", ten)
             Assert.Empty(h.ThongBao)
@@ -130,7 +114,7 @@ Public Class DebtTests
                 O(tong, "dtpNgay").DateTime = den
                 O(tong, "scbodvi").EditValue = p(0)
                 O(tong, "cmbLoai").EditValue = 4
-                AssetTests.Bam(tong, "btnXem")
+                Bam(tong, "btnXem")
                 Assert.Equal(p(2), O(tong, "TextTonno").Text)
                 tong.Close()
 
@@ -165,7 +149,7 @@ Public Class DebtTests
             Dim x As TreeListNode = tree.Nodes.Single(Function(n) CStr(n.GetValue("Ngay")).StartsWith("X913003"))
             Assert.Equal({"R13A: R13A", "R13B: R13B"}, x.Nodes.Select(Function(n) CStr(n.GetValue("Ngay")).Trim()).ToArray())
             Assert.Equal(1005.0, CDbl(x.GetValue("PSNo")))
-            AssetTests.Bam(f, "btnIn")
+            Bam(f, "btnIn")
             Dim ten As String = Nothing
             Dim dt As DataTable = BaoCao(ten)
             Assert.Equal("rptCongnoChiTiet2", ten)
@@ -187,13 +171,13 @@ Public Class DebtTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Công nợ", "Nợ quá hạn và lãi")
+            Dim f As Form = MoMenu(main, "Công nợ", "Nợ quá hạn và lãi")
             O(f, "dtbtungay").DateTime = tu
             O(f, "dtpNgay").DateTime = den
             Dim cot() As String = {"Sophieu", "Thanhtien", "TienDaTT", "ngayqh", "noquahan", "nochuadenhan", "tienphat", "laixuat"}
             Dim xem = Function(dv As String)
                           O(f, "cmbdon_vi").EditValue = dv
-                          AssetTests.Bam(f, "btnXem")
+                          Bam(f, "btnXem")
                           Dim dt As DataTable = O(f, "grdCong_no").DataSource
                           Return dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", cot.Select(Function(c) CDbl(r(c))))).ToArray()
                       End Function
@@ -210,11 +194,11 @@ Public Class DebtTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Công nợ", "Công nợ dịch vụ")
+            Dim f As Form = MoMenu(main, "Công nợ", "Công nợ dịch vụ")
             O(f, "cmbdon_vi").EditValue = "DBTDV"
             For Each d As Object() In {New Object() {den, 200.0, "350 200 150"}, New Object() {New Date(2013, 3, 15), 0.0, "350  350"}}
                 O(f, "dtpNgay").DateTime = d(0)
-                AssetTests.Bam(f, "btnXem")
+                Bam(f, "btnXem")
                 Dim r As DataRow = CType(O(f, "grdCong_no").DataSource, DataTable).Rows.Cast(Of DataRow).Single()
                 Assert.Equal({350.0, d(1), 350.0 - d(1)}, {CDbl(r("Tongno")), CDbl(r("Tongtra")), CDbl(r("Tonno"))})
                 Assert.Equal(d(2), O(f, "TextTongno").Text & " " & O(f, "TextTongtra").Text & " " & O(f, "TextTonno").Text)
@@ -229,15 +213,15 @@ Public Class DebtTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Phân tích bán hàng", "Doanh thu nhân viên")
+            Dim f As Form = MoMenu(main, "Phân tích bán hàng", "Doanh thu nhân viên")
             O(f, "dtp_tungay").DateTime = tu
             O(f, "dtp_denngay").DateTime = den
             O(f, "cmbphong").EditValue = "DBTP"
-            AssetTests.Bam(f, "btnXem")
+            Bam(f, "btnXem")
             Dim dt As DataTable = O(f, "Data_doanhso").DataSource
             Assert.Equal({800.0, 450.0, 350.0, 43.75}, {"doanhso", "giavon", "lai", "tyle"}.Select(Function(c) CDbl(dt.Rows.Cast(Of DataRow).Single()(c))).ToArray())
             Assert.Equal({"800", "450", "350", "44"}, {O(f, "TxtDoanhso").Text, O(f, "txtvon").Text, O(f, "Txtlai").Text, O(f, "txttyle").Text})
-            AssetTests.Bam(f, "btnIn")
+            Bam(f, "btnIn")
             Dim ten As String = Nothing
             Assert.Equal({"dbtnv"}, Cot(BaoCao(ten), "username"))
             Assert.Equal("rptDoanhThuNhanVien", ten)
@@ -252,7 +236,7 @@ Public Class DebtTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Phân tích bán hàng", "Biểu đồ thống kê")
+            Dim f As Form = MoMenu(main, "Phân tích bán hàng", "Biểu đồ thống kê")
             O(f, "dtTuNgay").DateTime = tu
             O(f, "dtDenNgay").DateTime = den
             O(f, "cmbKhoHang").EditValue = "R13K1"
@@ -263,7 +247,7 @@ Public Class DebtTests
                                        New String() {"rdoThangTrongNam", "3", "1005"}, New String() {"rdoNgayTrongThang", "4", "1005"},
                                        New String() {"rdoSoLuong", "4", "1"}}
                 O(f, m(0)).Checked = True
-                AssetTests.Bam(f, "btnXem")
+                Bam(f, "btnXem")
                 Dim v As DataView = O(f, "GridControl1").DataSource
                 Assert.Equal({m(1) & " " & m(2)}, v.Cast(Of DataRowView).Select(Function(r) r("Ma").ToString() & " " & CDbl(r("Value"))).ToArray())
                 Dim s As Object = O(f, "ChartControl1").Series(0)

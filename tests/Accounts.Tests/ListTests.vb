@@ -3,30 +3,18 @@ Imports DevExpress.XtraEditors
 
 <Collection("CSDL")>
 Public Class ListTests
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Return AssetTests.O(f, ten)
-    End Function
-
-    Private Shared Sub Bam(ByVal f As Object, ByVal nut As String)
-        AssetTests.Bam(f, nut)
-    End Sub
-
-    Private Shared Function Dem(ByVal sql As String) As Integer
-        Return Load_DataTable(sql, CnnKetoan).Rows.Count
-    End Function
-
     <Fact>
     Public Sub ProductsGetGroupCodesAndStockRowsAndAGroupInUseIsKept()
-        AssetTests.Chay("IF NOT EXISTS (SELECT * FROM Kho_hang WHERE Makho = @p0) INSERT INTO Kho_hang (Makho, TenKho) VALUES (@p0, @p0)", "K11")
+        Chay("IF NOT EXISTS (SELECT * FROM Kho_hang WHERE Makho = @p0) INSERT INTO Kho_hang (Makho, TenKho) VALUES (@p0, @p0)", "K11")
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai(DialogResult.Yes)
-            Dim g As Form = AssetTests.MoMenu(main, "Danh mục", "Nhóm sản phẩm")
+            Dim g As Form = MoMenu(main, "Danh mục", "Nhóm sản phẩm")
             Bam(g, "btnThem")
             O(g, "txtMaNhom").Text = "N11"
             O(g, "txtTenNhom").Text = "Nhóm 11"
             Bam(g, "btnCap_nhat")
-            Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Sản phẩm")
+            Dim f As Form = MoMenu(main, "Danh mục", "Sản phẩm")
             For Each ten As String In {"Chuột", "Bàn phím"}
                 Bam(f, "btnThem")
                 O(f, "CmbManhom").EditValue = "N11"

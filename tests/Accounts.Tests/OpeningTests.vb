@@ -15,33 +15,21 @@ Public Class OpeningTests
     Public Sub New()
         If daCo Then Return
         daCo = True
-        AssetTests.Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
-        AssetTests.Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('OBG',N'Nhóm OBG')")
-        AssetTests.Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('OBK',N'Kho OBK')")
-        AssetTests.Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('OBD','OBD',N'Đơn vị OBD',0,0)")
+        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('OBG',N'Nhóm OBG')")
+        Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('OBK',N'Kho OBK')")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('OBD','OBD',N'Đơn vị OBD',0,0)")
         For Each kh As String In {"OBDA", "OBDB"}
-            AssetTests.Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES(@p0,@p0,'OBD')", kh)
+            Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES(@p0,@p0,'OBD')", kh)
         Next
         For Each sp As String In {"OB2A", "OB2B", "OB3A", "OB3B", "OB4A", "OB4B", "OB5A", "OB5B"}
-            AssetTests.Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,finish) VALUES(@p0,'OBG',N'Hàng ' + @p0,N'Cái',0)", sp)
+            Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,finish) VALUES(@p0,'OBG',N'Hàng ' + @p0,N'Cái',0)", sp)
             Call New ClsThem_moi_Ton_Kho().AddNew(sp, 0, 0, 1)
         Next
     End Sub
 
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Return AssetTests.O(f, ten)
-    End Function
-
-    Private Shared Sub Bam(ByVal f As Object, ByVal nut As String)
-        AssetTests.Bam(f, nut)
-    End Sub
-
     Private Shared Function Mot(ByVal sql As String) As Object
         Return Load_DataTable(sql, CnnKetoan).Rows.Cast(Of DataRow)().Single()(0)
-    End Function
-
-    Private Shared Function Dem(ByVal sql As String) As Integer
-        Return Load_DataTable(sql, CnnKetoan).Rows.Count
     End Function
 
     ''' <summary>The data row of a grid whose column cot holds ma, focused as a click would.</summary>
@@ -54,7 +42,7 @@ Public Class OpeningTests
 
     ''' <summary>A click on a grid (on its focused row).</summary>
     Private Shared Sub BamLuoi(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+        Nhap(c.Controls.OfType(Of DataGridView)().Single())
     End Sub
 
     <Fact>
@@ -62,7 +50,7 @@ Public Class OpeningTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai(DialogResult.Yes)
-            Dim f As Form = AssetTests.MoMenu(main, "Số dư đầu kỳ", "Công nợ ban đầu")
+            Dim f As Form = MoMenu(main, "Số dư đầu kỳ", "Công nợ ban đầu")
             For Each kh As String In {"OBDA", "OBDB", "OBDB"}
                 Bam(f, "btnThem")
                 O(f, "cmbDonvi").EditValue = "OBD"
@@ -97,11 +85,11 @@ Public Class OpeningTests
 
     <Fact>
     Public Sub OpeningStockOfTwoProductsIsSavedWithAnEmptyVatAsZero()
-        AssetTests.Chay("UPDATE Ton_khoBackUp SET Vat = 10 WHERE Masp = 'OB2B' AND Makho = 'OBK'")
+        Chay("UPDATE Ton_khoBackUp SET Vat = 10 WHERE Masp = 'OB2B' AND Makho = 'OBK'")
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Số dư đầu kỳ", "Tồn kho đầu kỳ")
+            Dim f As Form = MoMenu(main, "Số dư đầu kỳ", "Tồn kho đầu kỳ")
             O(f, "cmbkho").EditValue = "OBK"
             For Each sp As String In {"OB2A", "OB2B"}
                 Dim r As DataRow = ChonDong(O(f, "GridControl1"), "Masp", sp)
@@ -129,7 +117,7 @@ Public Class OpeningTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Số dư đầu kỳ", "Giá bán sản phẩm")
+            Dim f As Form = MoMenu(main, "Số dư đầu kỳ", "Giá bán sản phẩm")
             O(f, "cmbkho").EditValue = "OBK"
             For Each sp As String In {"OB3A", "OB3B"}
                 Dim r As DataRow = ChonDong(O(f, "Lsv"), "Masp", sp)
@@ -140,7 +128,7 @@ Public Class OpeningTests
             Assert.Equal({"Đã cập nhật xong!"}, h.ThongBao)
             Assert.Equal(2, Dem("SELECT * FROM Ton_kho WHERE Makho = 'OBK' AND (Masp = 'OB3A' AND Giabankhachle = 150 AND Giabancongtycap1 = 130 OR Masp = 'OB3B' AND Giabankhachle = 300 AND Giabancongtycap1 = 280)"))
             ' Ctrl+P (the In button is hidden) prints the price list.
-            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.P)})
+            Phim(f, Keys.Control Or Keys.P)
             Dim bc As frmShowReport = Application.OpenForms.OfType(Of frmShowReport)().Single()
             Dim rd As Object = O(bc, "crvViewer").ReportSource
             Assert.Equal("rptBaoGiaTongHop", rd.GetType().GetProperty("ReportName", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rd))
@@ -162,7 +150,7 @@ Public Class OpeningTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Số dư đầu kỳ", "Lấy giá mới vào kho")
+            Dim f As Form = MoMenu(main, "Số dư đầu kỳ", "Lấy giá mới vào kho")
             O(f, "Date_tungay").DateTime = New Date(2013, 3, 1)
             O(f, "Date_denngay").DateTime = New Date(2013, 3, 31)
             O(f, "cmbkho").EditValue = "OBK"
@@ -183,7 +171,7 @@ Public Class OpeningTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai(DialogResult.Yes)
-            Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Sản phẩm")
+            Dim f As Form = MoMenu(main, "Danh mục", "Sản phẩm")
             O(f, "CmbManhom").EditValue = "OBG"
             O(f, "chkXemSP").Checked = True
             Using k As New KhiMo(Function(x) x.Text = "Save As", Sub(d)
@@ -217,13 +205,13 @@ Public Class OpeningTests
 
     <Fact>
     Public Sub QuickAddsGiveTheirCallersANewGroupAndANewProduct()
-        AssetTests.Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT) VALUES('OB6A','OBG',N'Hàng OB6A',N'Cái')")
-        AssetTests.Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,Mahanghoa) VALUES('OB6B','OBG',N'Hàng OB6B',N'Cái','MH6B')")
+        Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT) VALUES('OB6A','OBG',N'Hàng OB6A',N'Cái')")
+        Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,Mahanghoa) VALUES('OB6B','OBG',N'Hàng OB6B',N'Cái','MH6B')")
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
             ' The group button of the product screen: a code in use is refused, a new one is put in the group box.
-            Dim f As Form = AssetTests.MoMenu(main, "Danh mục", "Sản phẩm")
+            Dim f As Form = MoMenu(main, "Danh mục", "Sản phẩm")
             Bam(f, "btnThem")
             Dim nhom As DevExpress.XtraEditors.LookUpEdit = O(f, "CmbManhom")
             Using k As New KhiMo(Function(x) TypeOf x Is frmNhomSP_ThemNhanh, Sub(d)
@@ -240,7 +228,7 @@ Public Class OpeningTests
             Assert.Equal("OBN-1", O(f, "TxtMasp").Text)
             Bam(f, "btnHuy")
             ' The plus button of the product column of a goods-in voucher: an item code in use is refused.
-            Dim px As Form = AssetTests.MoMenu(main, "Chứng từ", "Phiếu nhập kho")
+            Dim px As Form = MoMenu(main, "Chứng từ", "Phiếu nhập kho")
             Dim sp As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit = O(px, "RepositoryItemLookUpEdit4")
             Using k As New KhiMo(Function(x) TypeOf x Is frmSanPham_ThemNhanh, Sub(d)
                                                                                    O(d, "CmbManhom").EditValue = "OBN"

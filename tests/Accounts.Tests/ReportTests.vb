@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
 Imports Accounts
 
 ''' <summary>
@@ -23,19 +21,19 @@ Public Class ReportTests
     Friend Shared Sub TaoDuLieu()
         If daCo Then Return
         daCo = True
-        Sql("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('R13G',N'Nhóm R13')")
+        Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('R13G',N'Nhóm R13')")
         For Each sp As String In {"R13A", "R13B"}
-            Sql("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT) VALUES(@p0,'R13G',@p0,N'Cái')", sp)
+            Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT) VALUES(@p0,'R13G',@p0,N'Cái')", sp)
         Next
-        Sql("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('R13K1',N'Kho R13 1')")
-        Sql("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('R13K2',N'Kho R13 2')")
-        Sql("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('R13DV1','R13DV1',N'Khách R13',0,0)")
-        Sql("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('R13DV2','R13DV2',N'Nhà cung cấp R13',1,0)")
-        Sql("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('R13KH1',N'Người R13 1','R13DV1')")
-        Sql("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('R13KH2',N'Người R13 2','R13DV2')")
-        Sql("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('R13T',N'Thu nợ R13',1,1,0)")
-        Sql("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('R13C',N'Trả nợ R13',0,1,0)")
-        Sql("INSERT INTO No_Ban_Dau(Ngay,Madv,Makh,NoBanDau) VALUES(@p0,'R13DV1','R13KH1',100)", New Date(2013, 1, 1))
+        Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('R13K1',N'Kho R13 1')")
+        Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('R13K2',N'Kho R13 2')")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('R13DV1','R13DV1',N'Khách R13',0,0)")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('R13DV2','R13DV2',N'Nhà cung cấp R13',1,0)")
+        Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('R13KH1',N'Người R13 1','R13DV1')")
+        Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('R13KH2',N'Người R13 2','R13DV2')")
+        Chay("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('R13T',N'Thu nợ R13',1,1,0)")
+        Chay("INSERT INTO DM_Thu_Chi(MaTC,TenLoaiTC,Loai,Congno,BH) VALUES('R13C',N'Trả nợ R13',0,1,0)")
+        Chay("INSERT INTO No_Ban_Dau(Ngay,Madv,Makh,NoBanDau) VALUES(@p0,'R13DV1','R13KH1',100)", New Date(2013, 1, 1))
         Phieu(913001, True, 2, "R13K1", "R13DV2", "R13KH2", 2000, {"R13A", 10, 100, 0}, {"R13B", 5, 200, 0})
         Phieu(913002, True, 2, "R13K2", "R13DV2", "R13KH2", 400, {"R13A", 4, 100, 0})
         Phieu(913003, False, 4, "R13K1", "R13DV1", "R13KH1", 1005, {"R13A", 3, 150, 10}, {"R13B", 2, 300, 0})
@@ -44,37 +42,24 @@ Public Class ReportTests
         PhieuThuChi(913002, False, "R13C", "R13DV2", "R13KH2", 1000)
     End Sub
 
-    Friend Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
-        Dim cmd As New SqlCommand(text, CnnKetoan)
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, values(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     ''' <summary>A stock voucher of March 2013 as frmPhieuXN saves it; each line is {Masp, qty, price, discount %}.</summary>
     Friend Shared Sub Phieu(ByVal so As Long, ByVal nhap As Boolean, ByVal ngay As Integer, ByVal kho As String, ByVal dv As String,
                              ByVal kh As String, ByVal quydoi As Double, ByVal ParamArray dong()() As Object)
-        Sql("INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,Ngay,MaXN,Makho,Madv,Makh,Quydoi,VAT,Huy,Nguoinhap,NVBH,Thanhtoan,NgayTT,Ngaylap) " &
+        Chay("INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,Ngay,MaXN,Makho,Madv,Makh,Quydoi,VAT,Huy,Nguoinhap,NVBH,Thanhtoan,NgayTT,Ngaylap) " &
             "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0,0,'admin','admin',0,0,@p2)",
             so, nhap, New Date(2013, 3, ngay), IIf(nhap, "R13N", "TTC"), kho, dv, kh, quydoi)
         For i As Integer = 0 To dong.Length - 1
             Dim tien As Double = dong(i)(1) * dong(i)(2) * (100 - dong(i)(3)) / 100
-            Sql("INSERT INTO Chi_tiet_PXN(IDSophieu,Masp,Soluong,Dongia,VAT,KhuyenMai,Thanhtien,STT,Trietkhau,Giathanh) " &
+            Chay("INSERT INTO Chi_tiet_PXN(IDSophieu,Masp,Soluong,Dongia,VAT,KhuyenMai,Thanhtien,STT,Trietkhau,Giathanh) " &
                 "SELECT IDPhieuXN,@p1,@p2,@p3,0,0,@p4,@p5,@p6,@p7 FROM Phieu_Xuat_Nhap WHERE Sophieu=@p0 AND Loaiphieu=@p8",
                 so, dong(i)(0), dong(i)(1), dong(i)(2), tien, i + 1, dong(i)(3), IIf(dong(i)(0) = "R13A", 100, 200), nhap)
         Next
     End Sub
 
     Friend Shared Sub PhieuThuChi(ByVal so As Long, ByVal thu As Boolean, ByVal matc As String, ByVal dv As String, ByVal kh As String, ByVal tien As Double)
-        Sql("INSERT INTO Phieu_Thu_Chi(Sophieu,Loaiphieu,Tiengui,Ngay,MaTC,Makh,Madv,Maquy,SotienVND,Tygia,Quydoi,NguoiNhap,Huy) " &
+        Chay("INSERT INTO Phieu_Thu_Chi(Sophieu,Loaiphieu,Tiengui,Ngay,MaTC,Makh,Madv,Maquy,SotienVND,Tygia,Quydoi,NguoiNhap,Huy) " &
             "VALUES(@p0,@p1,0,@p2,@p3,@p4,@p5,'1TM',@p6,1,@p6,'admin',0)", so, thu, New Date(2013, 3, 6), matc, kh, dv, tien)
     End Sub
-
-    ''' <summary>A control of a screen (the designer's Friend fields).</summary>
-    Friend Shared Function O(ByVal f As Form, ByVal name As String) As Object
-        Return f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).GetValue(f)
-    End Function
 
     Friend Shared Function Dong(ByVal grid As Object, ByVal cot As String, ByVal ma As String) As DataRow
         Return CType(grid.DataSource, DataTable).Select(cot & "='" & ma & "'").Single()
@@ -198,9 +183,9 @@ Public Class ReportTests
 
     <Fact>
     Public Sub StockCardListsTheVouchersOfThePeriodWithOpeningAndClosing()
-        Sql("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
         ' The program gives each product a (zero) carry-forward row in each warehouse when either is added.
-        Sql("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
+        Chay("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
         Using h As New HopThoai
             Dim f As New frmTheKho With {.strMasp = "R13A", .strMakho = "R13K1", .TuNgay = New Date(2013, 3, 3), .DenNgay = den}
             f.Show()
@@ -214,7 +199,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub DebtSummaryGivesWhatEachPartnerOwesAndHasPaid()
-        Sql("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
         Using h As New HopThoai
             Dim f As New frmCongno
             f.Show()

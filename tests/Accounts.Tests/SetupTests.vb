@@ -11,13 +11,13 @@ Public Class SetupTests
         Try
             Dim main As New frmMain
             main.Show()
-            Dim f As Form = AssetTests.MoMenu(main, "Hệ thống", "Cài đặt")
+            Dim f As Form = MoMenu(main, "Hệ thống", "Cài đặt")
             Assert.IsType(Of frmOption)(f)
-            CType(AssetTests.O(f, "chkthuchi"), CheckEdit).Checked = Not thuChi
-            CType(AssetTests.O(f, "spngay"), SpinEdit).Value = 45
-            CType(AssetTests.O(f, "cmbKhoInPxn"), ComboBoxEdit).SelectedItem = clsOption.A5
-            CType(AssetTests.O(f, "txtnhap"), TextEdit).Text = "PHIẾU NHẬP 18"
-            AssetTests.Bam(f, "btnLuu")
+            CType(O(f, "chkthuchi"), CheckEdit).Checked = Not thuChi
+            CType(O(f, "spngay"), SpinEdit).Value = 45
+            CType(O(f, "cmbKhoInPxn"), ComboBoxEdit).SelectedItem = clsOption.A5
+            CType(O(f, "txtnhap"), TextEdit).Text = "PHIẾU NHẬP 18"
+            Bam(f, "btnLuu")
             Assert.False(f.Visible)
 
             ' The program again: the login reads CaiDat, the screens read the settings file.
@@ -26,16 +26,16 @@ Public Class SetupTests
             Assert.True(New frmDangNhap().DangNhap("admin", "admin"))
             Assert.Equal(Not thuChi, _ThuChi)
             Assert.Equal(45D, _biendo)
-            Dim o As New clsOption
-            Assert.Equal(clsOption.A5, o.GetValue(clsOption.InAn, clsOption.PhieuXuatNhap, clsOption.KhoIn))
-            Dim f2 As Form = AssetTests.MoMenu(main, "Hệ thống", "Cài đặt")
-            Assert.Equal("PHIẾU NHẬP 18", CType(AssetTests.O(f2, "txtnhap"), TextEdit).Text)
-            Assert.Equal(clsOption.A5, CType(AssetTests.O(f2, "cmbKhoInPxn"), ComboBoxEdit).SelectedItem)
+            Dim tuyChon As New clsOption
+            Assert.Equal(clsOption.A5, tuyChon.GetValue(clsOption.InAn, clsOption.PhieuXuatNhap, clsOption.KhoIn))
+            Dim f2 As Form = MoMenu(main, "Hệ thống", "Cài đặt")
+            Assert.Equal("PHIẾU NHẬP 18", CType(O(f2, "txtnhap"), TextEdit).Text)
+            Assert.Equal(clsOption.A5, CType(O(f2, "cmbKhoInPxn"), ComboBoxEdit).SelectedItem)
             f2.Close()
             main.Close()
         Finally
             IO.File.WriteAllText(tep, tepCu)
-            AssetTests.Chay("UPDATE CaiDat SET GiaTri = @p0 WHERE Ten = 'ThuChi' UPDATE CaiDat SET GhiChu = '90' WHERE Ten = 'biendo'", thuChi.ToString())
+            Chay("UPDATE CaiDat SET GiaTri = @p0 WHERE Ten = 'ThuChi' UPDATE CaiDat SET GhiChu = '90' WHERE Ten = 'biendo'", thuChi.ToString())
             DocCaiDat()
         End Try
     End Sub
@@ -44,23 +44,23 @@ Public Class SetupTests
     Public Sub RegistrationRefusesAWrongConfirmationCodeAndAnEmptyCompanyName()
         Dim main As New frmMain
         main.Show()
-        Dim f As Form = AssetTests.MoMenu(main, "Hệ thống", "Thông tin công ty")
+        Dim f As Form = MoMenu(main, "Hệ thống", "Thông tin công ty")
         Assert.IsType(Of frmTen_menu_Baocao)(f)
         ' Nothing registered: the logo is noimage.jpg beside the program.
-        Assert.NotNull(CType(AssetTests.O(f, "Picture_anh"), PictureEdit).Image)
-        Dim ten As TextBox = AssetTests.O(f, "txtTenct")
-        Dim ma As TextBox = AssetTests.O(f, "txtmaxacnhan")
-        Dim loi As ErrorProvider = AssetTests.O(f, "ErrPro")
+        Assert.NotNull(CType(O(f, "Picture_anh"), PictureEdit).Image)
+        Dim ten As TextBox = O(f, "txtTenct")
+        Dim ma As TextBox = O(f, "txtmaxacnhan")
+        Dim loi As ErrorProvider = O(f, "ErrPro")
         ten.Text = "Công ty 18"
         ma.Text = "SAI-18"
         Using h As New HopThoai
-            AssetTests.Bam(f, "btnCap_nhat")
+            Bam(f, "btnCap_nhat")
             Assert.Equal({"Mã xác nhận không đúng!"}, h.ThongBao)
         End Using
         Assert.Equal("", loi.GetError(ten))
         ten.Text = ""
         Using h As New HopThoai
-            AssetTests.Bam(f, "btnCap_nhat")
+            Bam(f, "btnCap_nhat")
         End Using
         Assert.NotEqual("", loi.GetError(ten))
         Assert.Empty(Load_DataTable("SELECT * FROM Ten_menu_Baocao", CnnKetoan).Rows)

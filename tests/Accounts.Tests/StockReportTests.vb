@@ -18,33 +18,25 @@ Public Class StockReportTests
         ReportTests.TaoDuLieu()
         If daCo Then Return
         daCo = True
-        Sql("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
-        Sql("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
-        Sql("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('STG',N'Nhóm STG')")
-        Sql("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,SL_Toithieu) VALUES('STA','STG','STA',N'Cái',4)")
-        Sql("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('STK',N'Kho STK')")
-        Sql("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('STDV','STDV',N'Đơn vị STDV',0,0)")
-        Sql("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('STKH',N'Người STKH','STDV')")
+        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
+        Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('STG',N'Nhóm STG')")
+        Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,SL_Toithieu) VALUES('STA','STG','STA',N'Cái',4)")
+        Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('STK',N'Kho STK')")
+        Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('STDV','STDV',N'Đơn vị STDV',0,0)")
+        Chay("INSERT INTO Khach_Hang(MaKh,TenKh,Madv) VALUES('STKH',N'Người STKH','STDV')")
         ReportTests.Phieu(920001, True, 20, "STK", "STDV", "STKH", 200, {"STA", 2, 100, 0})
         ReportTests.Phieu(920002, True, 21, "STK", "STDV", "STKH", 600, {"STA", 3, 200, 0})
         ReportTests.Phieu(920003, False, 22, "STK", "STDV", "STKH", 300, {"STA", 1, 300, 0})
         ReportTests.Phieu(920004, True, 21, "STK", "STDV", "STKH", 5000, {"STA", 10, 500, 0})
-        Sql("UPDATE Phieu_Xuat_Nhap SET Huy=1 WHERE Sophieu=920004")
+        Chay("UPDATE Phieu_Xuat_Nhap SET Huy=1 WHERE Sophieu=920004")
         ' What the voucher screen writes besides (clsXNKho), and the product's carry-forward row in the warehouse.
-        Sql("UPDATE Phieu_Xuat_Nhap SET Ghichu=N'', GhichuBH=N'', TienUSD=0, Tygia=1, Tienkhachdua=0, Tientralai=0, TienTt=0 WHERE Makho='STK'")
-        Sql("INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('STK','STA',0,0)")
-    End Sub
-
-    Private Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
-        ReportTests.Sql(text, values)
+        Chay("UPDATE Phieu_Xuat_Nhap SET Ghichu=N'', GhichuBH=N'', TienUSD=0, Tygia=1, Tienkhachdua=0, Tientralai=0, TienTt=0 WHERE Makho='STK'")
+        Chay("INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('STK','STA',0,0)")
     End Sub
 
     Private Shared Function Bang(ByVal grid As Object) As DataTable
         Return If(TypeOf grid.DataSource Is DataView, CType(grid.DataSource, DataView).ToTable(), CType(grid.DataSource, DataTable))
-    End Function
-
-    Private Shared Function Cot(ByVal dt As DataTable, ByVal ten As String) As String()
-        Return dt.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r(ten))).ToArray()
     End Function
 
     Private Shared Function So(ByVal r As DataRow, ByVal ParamArray cot() As String) As Double()
@@ -59,9 +51,9 @@ Public Class StockReportTests
 
     ''' <summary>Double-clicks the row of the grid whose column cot holds ma.</summary>
     Private Shared Sub BamDup(ByVal f As Form, ByVal grid As String, ByVal view As String, ByVal cot As String, ByVal ma As String)
-        Dim v As GridView = AssetTests.O(f, view)
+        Dim v As GridView = O(f, view)
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) Convert.ToString(v.GetDataRow(i)(cot)) = ma)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(AssetTests.O(f, grid), {EventArgs.Empty})
+        HaiLan(O(f, grid))
     End Sub
 
     ''' <summary>Clicks the export button and answers its save dialog with a new name under the temp folder;
@@ -81,7 +73,7 @@ Public Class StockReportTests
                                     Next
                                 End Sub
         dongHo.Start()
-        AssetTests.Bam(f, nut)
+        Bam(f, nut)
         dongHo.Dispose()
         Dim file As String = Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(ten) & "*").Single()
         Dim sheet As Object
@@ -101,11 +93,6 @@ Public Class StockReportTests
         Return dong
     End Function
 
-    ''' <summary>A key pressed on the form (its KeyPreview handlers), e.g. Keys.Control Or Keys.P.</summary>
-    Private Shared Sub Phim(ByVal f As Form, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(k)})
-    End Sub
-
     Private Shared Iterator Function TatCa(ByVal c As Control) As IEnumerable(Of Control)
         For Each con As Control In c.Controls
             Yield con
@@ -120,35 +107,35 @@ Public Class StockReportTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Báo cáo kho", "Thống kê tồn kho")
-            AssetTests.O(f, "Date_tungay").DateTime = New Date(2013, 3, 3)
-            AssetTests.O(f, "Date_denngay").DateTime = den
-            AssetTests.O(f, "cmbkho").EditValue = "R13K1"
-            AssetTests.O(f, "cmbnhom").EditValue = "R13G"
-            AssetTests.O(f, "cmbloai").SelectedIndex = 0
-            AssetTests.Bam(f, "btnXem")
-            Dim dt As DataTable = Bang(AssetTests.O(f, "DataGrid1"))
+            Dim f As Form = MoMenu(main, "Báo cáo kho", "Thống kê tồn kho")
+            O(f, "Date_tungay").DateTime = New Date(2013, 3, 3)
+            O(f, "Date_denngay").DateTime = den
+            O(f, "cmbkho").EditValue = "R13K1"
+            O(f, "cmbnhom").EditValue = "R13G"
+            O(f, "cmbloai").SelectedIndex = 0
+            Bam(f, "btnXem")
+            Dim dt As DataTable = Bang(O(f, "DataGrid1"))
             Assert.Equal({"R13A", "R13B"}, Cot(dt, "Masp"))
             Assert.Equal({10.0, 0.0, 3.0, 7.0, 100.0, 700.0}, So(dt.Rows(0), "TONDAUKY", "SoluongN", "SoluongX", "TONCUOI", "Dongia", "TIENCUOI"))
             Assert.Equal({5.0, 0.0, 2.0, 3.0, 200.0, 600.0}, So(dt.Rows(1), "TONDAUKY", "SoluongN", "SoluongX", "TONCUOI", "Dongia", "TIENCUOI"))
-            Assert.Equal({"2", "1,300"}, {AssetTests.O(f, "txtSomathang").Text, AssetTests.O(f, "TxtVonton").Text})
-            AssetTests.O(f, "cmbloai").SelectedIndex = 2
-            AssetTests.Bam(f, "btnXem")
-            Assert.Empty(Bang(AssetTests.O(f, "DataGrid1")).Rows)
+            Assert.Equal({"2", "1,300"}, {O(f, "txtSomathang").Text, O(f, "TxtVonton").Text})
+            O(f, "cmbloai").SelectedIndex = 2
+            Bam(f, "btnXem")
+            Assert.Empty(Bang(O(f, "DataGrid1")).Rows)
 
-            AssetTests.O(f, "cmbloai").SelectedIndex = 1
-            AssetTests.Bam(f, "btnin")
+            O(f, "cmbloai").SelectedIndex = 1
+            Bam(f, "btnin")
             Dim bc As frmShowReport = Application.OpenForms.OfType(Of frmShowReport)().Single()
             Assert.Equal(frmShowReport.TenBc.tonkhongay, bc.strBC)
-            Assert.Equal({"R13A", "R13B"}, Cot(BaoCao(AssetTests.O(bc, "crvViewer")), "Masp"))
-            Assert.Equal({"7", "3"}, Cot(BaoCao(AssetTests.O(bc, "crvViewer")), "TONCUOI"))
+            Assert.Equal({"R13A", "R13B"}, Cot(BaoCao(O(bc, "crvViewer")), "Masp"))
+            Assert.Equal({"7", "3"}, Cot(BaoCao(O(bc, "crvViewer")), "TONCUOI"))
             bc.Close()
             Assert.Equal({"R13A", "R13B"}, XuatExcel(f, "btnExport").Select(Function(r) r(0)))
 
             BamDup(f, "DataGrid1", "GridView1", "Masp", "R13A")
             Dim the As frmTheKho = f.OwnedForms.OfType(Of frmTheKho)().Single()
             Assert.Equal({"R13A", "R13K1"}, {the.strMasp, the.strMakho})
-            Assert.Equal({"X913003"}, Cot(Bang(AssetTests.O(the, "GrdTheKho")), "Sophieu"))
+            Assert.Equal({"X913003"}, Cot(Bang(O(the, "GrdTheKho")), "Sophieu"))
             the.Close()
             f.Close()
             Assert.Empty(h.ThongBao)
@@ -161,34 +148,34 @@ Public Class StockReportTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Báo cáo kho", "Tồn kho - giá trung bình / giá mới")
-            AssetTests.O(f, "Date_tungay").DateTime = tu
-            AssetTests.O(f, "Date_denngay").DateTime = New Date(2013, 3, 21)
-            AssetTests.O(f, "cmbkho").EditValue = "STK"
-            AssetTests.O(f, "cmbnhom").EditValue = "STG"
-            AssetTests.Bam(f, "btnXem")
-            Dim r As DataRow = Bang(AssetTests.O(f, "DataGrid1")).Rows.Cast(Of DataRow).Single()
+            Dim f As Form = MoMenu(main, "Báo cáo kho", "Tồn kho - giá trung bình / giá mới")
+            O(f, "Date_tungay").DateTime = tu
+            O(f, "Date_denngay").DateTime = New Date(2013, 3, 21)
+            O(f, "cmbkho").EditValue = "STK"
+            O(f, "cmbnhom").EditValue = "STG"
+            Bam(f, "btnXem")
+            Dim r As DataRow = Bang(O(f, "DataGrid1")).Rows.Cast(Of DataRow).Single()
             Assert.Equal({0.0, 5.0, 0.0, 5.0, 200.0, 1000.0}, So(r, "tondauky", "soluongn", "soluongx", "toncuoi", "dongian", "tiencuoi"))
             Assert.Equal("1", r("loai"))
-            AssetTests.O(f, "CheckEdit2").Checked = True
-            AssetTests.O(f, "Date_denngay").DateTime = den
-            AssetTests.Bam(f, "btnXem")
-            r = Bang(AssetTests.O(f, "DataGrid1")).Rows.Cast(Of DataRow).Single()
+            O(f, "CheckEdit2").Checked = True
+            O(f, "Date_denngay").DateTime = den
+            Bam(f, "btnXem")
+            r = Bang(O(f, "DataGrid1")).Rows.Cast(Of DataRow).Single()
             Assert.Equal({4.0, 160.0, 640.0}, So(r, "toncuoi", "dongian", "tiencuoi"))
             Assert.Equal("0", r("loai"))
             Phim(f, Keys.Control Or Keys.P)
             Assert.Equal(160.0, CDbl(New SqlClient.SqlCommand("SELECT Dongia FROM Ton_kho WHERE Makho='STK' AND Masp='STA'", CnnKetoan).ExecuteScalar()))
             f.Activate()
-            AssetTests.Bam(f, "btnExport")
+            Bam(f, "btnExport")
             Assert.Equal({"STA"}, XemTruoc())
             f.Close()
 
-            Dim b As Form = AssetTests.MoMenu(main, "Báo cáo kho", "Tồn kho bán hàng")
-            AssetTests.O(b, "Date_tungay").DateTime = tu
-            AssetTests.O(b, "Date_denngay").DateTime = den
-            AssetTests.O(b, "cmbkho").EditValue = "STK"
-            AssetTests.Bam(b, "btnXem")
-            r = Bang(AssetTests.O(b, "DataGrid1")).Rows.Cast(Of DataRow).Single()
+            Dim b As Form = MoMenu(main, "Báo cáo kho", "Tồn kho bán hàng")
+            O(b, "Date_tungay").DateTime = tu
+            O(b, "Date_denngay").DateTime = den
+            O(b, "cmbkho").EditValue = "STK"
+            Bam(b, "btnXem")
+            r = Bang(O(b, "DataGrid1")).Rows.Cast(Of DataRow).Single()
             Assert.Equal({0.0, 5.0, 1.0, 4.0, 200.0, 800.0}, So(r, "tondauky", "soluongn", "soluongx", "toncuoi", "dongian", "tiencuoi"))
             b.Close()
             Assert.Equal({"Đã cập nhật xong!"}, h.ThongBao)
@@ -201,18 +188,18 @@ Public Class StockReportTests
         Using h As New HopThoai
             Dim f As New frmTheKho With {.strMasp = "STA", .strMakho = "STK", .TuNgay = tu, .DenNgay = den}
             f.Show()
-            Assert.Equal({"X920003", "N920002", "N920001"}, Cot(Bang(AssetTests.O(f, "GrdTheKho")), "Sophieu"))
-            Assert.Equal({"", "5", "1", "4"}, {AssetTests.O(f, "Txttondau").Text, AssetTests.O(f, "TxtTongnhap").Text, AssetTests.O(f, "TxtTongxuat").Text, AssetTests.O(f, "TxtTongton").Text})
-            AssetTests.Bam(f, "btninthekho")
+            Assert.Equal({"X920003", "N920002", "N920001"}, Cot(Bang(O(f, "GrdTheKho")), "Sophieu"))
+            Assert.Equal({"", "5", "1", "4"}, {O(f, "Txttondau").Text, O(f, "TxtTongnhap").Text, O(f, "TxtTongxuat").Text, O(f, "TxtTongton").Text})
+            Bam(f, "btninthekho")
             Dim bc As frmShowReport = Application.OpenForms.OfType(Of frmShowReport)().Single()
             Assert.Equal(frmShowReport.TenBc.TheKho, bc.strBC)
-            Assert.Equal({"X920003", "N920002", "N920001"}, Cot(BaoCao(AssetTests.O(bc, "crvViewer")), "Sophieu"))
+            Assert.Equal({"X920003", "N920002", "N920001"}, Cot(BaoCao(O(bc, "crvViewer")), "Sophieu"))
             Assert.Equal({0.0, 5.0, 1.0, 4.0}, {bc.fNobandau, bc.Paraval3, bc.Paraval4, bc.paraval5})
             bc.Close()
             BamDup(f, "GrdTheKho", "GridView1", "Sophieu", "X920003")
             Dim p As frmPhieuXN = f.OwnedForms.OfType(Of frmPhieuXN)().Single()
             Assert.False(p.blnLoaiphieu)
-            Assert.Equal("920003", AssetTests.O(p, "txtSophieu").Text)
+            Assert.Equal("920003", O(p, "txtSophieu").Text)
             p.Close()
             f.Close()
             Assert.Empty(h.ThongBao)
@@ -224,29 +211,29 @@ Public Class StockReportTests
         Dim main As New frmMain
         main.Show()
         Using h As New HopThoai
-            Dim f As Form = AssetTests.MoMenu(main, "Báo cáo kho", "Xuất nhập hàng ngày")
-            AssetTests.O(f, "date_tungay").DateTime = New Date(2013, 3, 2)
-            AssetTests.O(f, "Date_denngay").DateTime = New Date(2013, 3, 6)
-            AssetTests.O(f, "CmbManhom").EditValue = "R13G"
-            AssetTests.Bam(f, "BtnXem")
-            Dim n As DataTable = Bang(AssetTests.O(f, "GridControl1"))
+            Dim f As Form = MoMenu(main, "Báo cáo kho", "Xuất nhập hàng ngày")
+            O(f, "date_tungay").DateTime = New Date(2013, 3, 2)
+            O(f, "Date_denngay").DateTime = New Date(2013, 3, 6)
+            O(f, "CmbManhom").EditValue = "R13G"
+            Bam(f, "BtnXem")
+            Dim n As DataTable = Bang(O(f, "GridControl1"))
             Assert.Equal({"R13A", "R13B"}, Cot(n, "masp"))
             Assert.Equal({14.0, 1400.0, 5.0, 1000.0}, So(n.Rows(0), "Soluong", "Thanhtien").Concat(So(n.Rows(1), "Soluong", "Thanhtien")).ToArray())
-            Assert.Equal({"19", "2,400"}, {AssetTests.O(f, "txtTongsoluongN").Text, AssetTests.O(f, "TxtThanhtiennhap").Text})
-            Dim x As DataTable = Bang(AssetTests.O(f, "GridControl2"))
+            Assert.Equal({"19", "2,400"}, {O(f, "txtTongsoluongN").Text, O(f, "TxtThanhtiennhap").Text})
+            Dim x As DataTable = Bang(O(f, "GridControl2"))
             Assert.Equal({"R13A", "R13B"}, Cot(x, "masp"))
             Assert.Equal({4.0, 555.0, 400.0, 155.0}, So(x.Rows(0), "Soluong", "Thanhtien", "tienvon", "lai"))
             Assert.Equal({2.0, 600.0, 400.0, 200.0}, So(x.Rows(1), "Soluong", "Thanhtien", "tienvon", "lai"))
-            AssetTests.Bam(f, "btnInTKXuat")
+            Bam(f, "btnInTKXuat")
             Assert.Equal({"R13DV1", "R13DV1"}, XemTruoc())
-            AssetTests.O(f, "cmbDon_vi").EditValue = "R13DV2"
-            AssetTests.Bam(f, "BtnXem")
-            Assert.Empty(Bang(AssetTests.O(f, "GridControl2")).Rows)
+            O(f, "cmbDon_vi").EditValue = "R13DV2"
+            Bam(f, "BtnXem")
+            Assert.Empty(Bang(O(f, "GridControl2")).Rows)
 
             BamDup(f, "GridControl1", "GridView1", "masp", "R13A")
             Dim the As frmTheKho_HANGNGAY = f.OwnedForms.OfType(Of frmTheKho_HANGNGAY)().Single()
-            Assert.Equal({"N913001", "N913002"}, Cot(Bang(AssetTests.O(the, "GrdTheKho")), "Sophieu").OrderBy(Function(so) so))
-            Assert.Equal("14", AssetTests.O(the, "TxtTongnhap").Text)
+            Assert.Equal({"N913001", "N913002"}, Cot(Bang(O(the, "GrdTheKho")), "Sophieu").OrderBy(Function(so) so))
+            Assert.Equal("14", O(the, "TxtTongnhap").Text)
             the.Close()
             f.Close()
             Assert.Empty(h.ThongBao)
@@ -260,26 +247,26 @@ Public Class StockReportTests
         main.Show()
         Using h As New HopThoai
             For Each bao In {({"Nhập hàng theo đơn vị", "R13DV2", "MaSp"}), ({"Xuất hàng theo đơn vị", "R13DV1", "MaSp"}), ({"Thống kê chiết khấu", "R13DV1", "TenKh"})}
-                Dim f As Form = AssetTests.MoMenu(main, "Báo cáo kho", bao(0))
-                AssetTests.O(f, "Date1").DateTime = tu
-                AssetTests.O(f, "Date2").DateTime = den
-                AssetTests.O(f, "cmbDon_vi").EditValue = bao(1)
-                AssetTests.Bam(f, "btnXem")
-                Dim dong As String() = Cot(Bang(AssetTests.O(f, "GridControl1")), bao(2))
+                Dim f As Form = MoMenu(main, "Báo cáo kho", bao(0))
+                O(f, "Date1").DateTime = tu
+                O(f, "Date2").DateTime = den
+                O(f, "cmbDon_vi").EditValue = bao(1)
+                Bam(f, "btnXem")
+                Dim dong As String() = Cot(Bang(O(f, "GridControl1")), bao(2))
                 Assert.NotEmpty(dong)
-                AssetTests.Bam(f, "SimpleButton3")
+                Bam(f, "SimpleButton3")
                 Dim bc As frmShowReport = Application.OpenForms.OfType(Of frmShowReport)().Single()
-                Assert.Equal(dong, Cot(BaoCao(AssetTests.O(bc, "crvViewer")), bao(2)))
+                Assert.Equal(dong, Cot(BaoCao(O(bc, "crvViewer")), bao(2)))
                 bc.Close()
                 Assert.Equal(dong, XuatExcel(f, "btnExport").Select(Function(r) r.First(AddressOf dong.Contains)))
                 f.Close()
             Next
-            Dim hd As Form = AssetTests.MoMenu(main, "Báo cáo kho", "Bảng kê hóa đơn")
-            AssetTests.O(hd, "dtpTu_ngay").DateTime = tu
-            AssetTests.O(hd, "dtpDen_ngay").DateTime = den
-            AssetTests.O(hd, "cmbDon_vi").EditValue = "R13DV1"
-            AssetTests.Bam(hd, "Btnxem")
-            Assert.Equal({"R13A", "R13B", "R13A"}, Cot(BaoCao(AssetTests.O(hd, "CrystalReportViewer1")), "Masp"))
+            Dim hd As Form = MoMenu(main, "Báo cáo kho", "Bảng kê hóa đơn")
+            O(hd, "dtpTu_ngay").DateTime = tu
+            O(hd, "dtpDen_ngay").DateTime = den
+            O(hd, "cmbDon_vi").EditValue = "R13DV1"
+            Bam(hd, "Btnxem")
+            Assert.Equal({"R13A", "R13B", "R13A"}, Cot(BaoCao(O(hd, "CrystalReportViewer1")), "Masp"))
             hd.Close()
             Assert.Empty(h.ThongBao)
         End Using

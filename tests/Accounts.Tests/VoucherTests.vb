@@ -1,30 +1,10 @@
 Imports System.Data.SqlClient
-Imports System.Reflection
 Imports Accounts
 
 <Collection("CSDL")>
 Public Class VoucherTests
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Const co As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = f.GetType().GetProperty(ten, co)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(ten, co).GetValue(f)
-    End Function
-
-    Private Shared Sub Chay(ByVal sql As String, ParamArray ByVal thamSo() As Object)
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     Private Shared Function GiaTri(ByVal sql As String, ParamArray ByVal thamSo() As Object) As Object
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        Return cmd.ExecuteScalar()
+        Return Lenh(sql, thamSo).ExecuteScalar()
     End Function
 
     ''' <summary>A unit with its contact, two warehouses and two products of the tests' own.</summary>

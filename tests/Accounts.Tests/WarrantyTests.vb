@@ -1,25 +1,8 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
 Imports Accounts
 Imports DevExpress.XtraGrid
 
 <Collection("CSDL")>
 Public Class WarrantyTests
-    ''' <summary>A control of a screen, by name (the designer's WithEvents fields are Friend properties).</summary>
-    Private Shared Function O(ByVal f As Object, ByVal ten As String) As Object
-        Return f.GetType().GetProperty(ten, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(f)
-    End Function
-
-    Private Shared Function Bang(ByVal sql As String, ParamArray ByVal thamSo() As Object) As DataTable
-        Dim cmd As New SqlCommand(sql, CnnKetoan)
-        For i As Integer = 0 To thamSo.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, thamSo(i))
-        Next
-        Dim dt As New DataTable
-        Call New SqlDataAdapter(cmd).Fill(dt)
-        Return dt
-    End Function
-
     ''' <summary>A serial sold 10 days ago on an issue voucher (product with 12 months of warranty),
     ''' received from the customer and sent to the supplier.</summary>
     Private Shared Function GuiBaoHanh() As String
