@@ -6,6 +6,12 @@ Imports System.Data.SqlClient
 ''' code is already taken.
 ''' </summary>
 Public Class ClsDMThuChi
+    Inherits ClsDanhMuc
+
+    Public Sub New()
+        MyBase.New("Pro_DMThuChi", "@MaTC")
+    End Sub
+
     Public Function Adddnew(ByVal Ma As String, ByVal Ten As String, ByVal Thu As Boolean, ByVal Maloai As String, ByVal Congno As Integer, ByVal BH As Boolean, ByVal Kieu As Integer) As Boolean
         Return Luu(Ma, Ten, Thu, Maloai, Congno, BH, Kieu, Nothing)
     End Function
@@ -14,37 +20,13 @@ Public Class ClsDMThuChi
         Return Luu(Ma, Ten, Thu, Maloai, Congno, BH, Kieu, ID)
     End Function
 
-    Public Function Delete(ByVal Ma As String, ByVal Kieu As Integer) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
-        Try
-            cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
     Private Function Luu(ByVal Ma As String, ByVal Ten As String, ByVal Thu As Boolean, ByVal Maloai As String, ByVal Congno As Integer, ByVal BH As Boolean, ByVal Kieu As Integer, ByVal ID As Object) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
+        Dim cmd As SqlCommand = Lenh(Ma, Kieu, ID)
         cmd.Parameters.Add("@TenloaiTC", SqlDbType.NVarChar).Value = Ten
         cmd.Parameters.Add("@loai", SqlDbType.Bit).Value = Thu
         cmd.Parameters.Add("@Maloai", SqlDbType.NVarChar).Value = Maloai
         cmd.Parameters.Add("@Congno", SqlDbType.Bit).Value = Congno
         cmd.Parameters.Add("@BH", SqlDbType.Bit).Value = BH
-        If ID IsNot Nothing Then cmd.Parameters.Add("@ID", SqlDbType.Int).Value = ID
-        Try
-            cmd.ExecuteNonQuery()
-            Return cmd.Parameters("@Check").Value
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
-    Private Function Lenh(ByVal Ma As String, ByVal Kieu As Integer) As SqlCommand
-        Dim cmd As New SqlCommand("Pro_DMThuChi", CnnKetoan)
-        cmd.CommandType = CommandType.StoredProcedure
-        cmd.Parameters.Add("@MaTC", SqlDbType.NVarChar).Value = Ma
-        cmd.Parameters.Add("@Kieu", SqlDbType.TinyInt).Value = Kieu
-        cmd.Parameters.Add("@Check", SqlDbType.Bit).Direction = ParameterDirection.Output
-        Return cmd
+        Return Ghi(cmd)
     End Function
 End Class

@@ -4,6 +4,12 @@ Imports System.Data.SqlClient
 ''' deletes by code. Adddnew and Update return True when the code is already taken.
 ''' </summary>
 Public Class ClsNhomSP
+    Inherits ClsDanhMuc
+
+    Public Sub New()
+        MyBase.New("Pro_NhomSP", "@Manhom")
+    End Sub
+
     Public Function Adddnew(ByVal Ma As String, ByVal Ten As String, ByVal Mota As String, ByVal Kieu As Integer) As Boolean
         Return Luu(Ma, Ten, Mota, Kieu, Nothing)
     End Function
@@ -12,34 +18,10 @@ Public Class ClsNhomSP
         Return Luu(Ma, Ten, Mota, Kieu, ID)
     End Function
 
-    Public Function Delete(ByVal Ma As String, ByVal Kieu As Integer) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
-        Try
-            cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
     Private Function Luu(ByVal Ma As String, ByVal Ten As String, ByVal Mota As String, ByVal Kieu As Integer, ByVal ID As Object) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
+        Dim cmd As SqlCommand = Lenh(Ma, Kieu, ID)
         cmd.Parameters.Add("@Tennhom", SqlDbType.NVarChar).Value = Ten
         cmd.Parameters.Add("@Mota", SqlDbType.NVarChar).Value = Mota
-        If ID IsNot Nothing Then cmd.Parameters.Add("@ID", SqlDbType.Int).Value = ID
-        Try
-            cmd.ExecuteNonQuery()
-            Return cmd.Parameters("@Check").Value
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
-    Private Function Lenh(ByVal Ma As String, ByVal Kieu As Integer) As SqlCommand
-        Dim cmd As New SqlCommand("Pro_NhomSP", CnnKetoan)
-        cmd.CommandType = CommandType.StoredProcedure
-        cmd.Parameters.Add("@Manhom", SqlDbType.NVarChar).Value = Ma
-        cmd.Parameters.Add("@Kieu", SqlDbType.TinyInt).Value = Kieu
-        cmd.Parameters.Add("@Check", SqlDbType.Bit).Direction = ParameterDirection.Output
-        Return cmd
+        Return Ghi(cmd)
     End Function
 End Class

@@ -5,21 +5,18 @@ Imports System.Data.SqlClient
 ''' taken (nothing is then written).
 ''' </summary>
 Public Class ClsThemDonVi
+    Inherits ClsDanhMuc
+
+    Public Sub New()
+        MyBase.New("Pro_DonVi", "@MaDV")
+    End Sub
+
     Public Function Adddnew(ByVal Ma As String, ByVal Tenvt As String, ByVal Ten As String, ByVal DiaChi As String, ByVal Tel As String, ByVal Fax As String, ByVal Email As String, ByVal Khoano As Boolean, ByVal Capkh As Short, ByVal Hanmucno As Double, ByVal Kieu As Integer) As Boolean
         Return Luu(Ma, Tenvt, Ten, DiaChi, Tel, Fax, Email, Khoano, Capkh, Hanmucno, Kieu, Nothing)
     End Function
 
     Public Function Update(ByVal Ma As String, ByVal Tenvt As String, ByVal Ten As String, ByVal DiaChi As String, ByVal Tel As String, ByVal Fax As String, ByVal Email As String, ByVal Khoano As Boolean, ByVal Capkh As Short, ByVal Hanmucno As Double, ByVal Kieu As Integer, ByVal ID As Integer) As Boolean
         Return Luu(Ma, Tenvt, Ten, DiaChi, Tel, Fax, Email, Khoano, Capkh, Hanmucno, Kieu, ID)
-    End Function
-
-    Public Function Delete(ByVal Ma As String, ByVal Kieu As Integer) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
-        Try
-            cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
     End Function
 
     ''' <summary>
@@ -34,7 +31,7 @@ Public Class ClsThemDonVi
     End Function
 
     Private Function Luu(ByVal Ma As String, ByVal Tenvt As String, ByVal Ten As String, ByVal DiaChi As String, ByVal Tel As String, ByVal Fax As String, ByVal Email As String, ByVal Khoano As Boolean, ByVal Capkh As Short, ByVal Hanmucno As Double, ByVal Kieu As Integer, ByVal ID As Object) As Boolean
-        Dim cmd As SqlCommand = Lenh(Ma, Kieu)
+        Dim cmd As SqlCommand = Lenh(Ma, Kieu, ID)
         cmd.Parameters.Add("@Tenvt", SqlDbType.NVarChar).Value = Tenvt
         cmd.Parameters.Add("@TenDV", SqlDbType.NVarChar).Value = Ten
         cmd.Parameters.Add("@DiaChi", SqlDbType.NVarChar).Value = DiaChi
@@ -44,21 +41,6 @@ Public Class ClsThemDonVi
         cmd.Parameters.Add("@Khoano", SqlDbType.Bit).Value = Khoano
         cmd.Parameters.Add("@Capkh", SqlDbType.Int).Value = Capkh
         cmd.Parameters.Add("@Hanmucno", SqlDbType.Float).Value = Hanmucno
-        If ID IsNot Nothing Then cmd.Parameters.Add("@ID", SqlDbType.Int).Value = ID
-        Try
-            cmd.ExecuteNonQuery()
-            Return cmd.Parameters("@Check").Value
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
-    Private Function Lenh(ByVal Ma As String, ByVal Kieu As Integer) As SqlCommand
-        Dim cmd As New SqlCommand("Pro_DonVi", CnnKetoan)
-        cmd.CommandType = CommandType.StoredProcedure
-        cmd.Parameters.Add("@MaDV", SqlDbType.NVarChar).Value = Ma
-        cmd.Parameters.Add("@Kieu", SqlDbType.TinyInt).Value = Kieu
-        cmd.Parameters.Add("@Check", SqlDbType.Bit).Direction = ParameterDirection.Output
-        Return cmd
+        Return Ghi(cmd)
     End Function
 End Class

@@ -5,6 +5,12 @@ Imports System.Data.SqlClient
 ''' Addnew and Update return True when the code is already taken.
 ''' </summary>
 Public Class clssanpham
+    Inherits ClsDanhMuc
+
+    Public Sub New()
+        MyBase.New("Pro_sanpham", "@Masp")
+    End Sub
+
     Public Function Addnew(ByVal Masp As String, ByVal Manhom As String, ByVal Tensp As String, ByVal DonVT As String, ByVal Mota As String, ByVal BH As Object, ByVal Mahanghoa As String, ByVal Mavach As String, ByVal Toithieu As String, ByVal Kieu As Integer) As Boolean
         Return Luu(Masp, Manhom, Tensp, DonVT, Mota, BH, Mahanghoa, Mavach, Toithieu, Kieu, Nothing)
     End Function
@@ -13,17 +19,8 @@ Public Class clssanpham
         Return Luu(Masp, Manhom, Tensp, DonVT, Mota, BH, Mahanghoa, Mavach, Toithieu, Kieu, ID)
     End Function
 
-    Public Function Delete(ByVal Masp As String, ByVal Kieu As Integer) As Boolean
-        Dim cmd As SqlCommand = Lenh(Masp, Kieu)
-        Try
-            cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
     Private Function Luu(ByVal Masp As String, ByVal Manhom As String, ByVal Tensp As String, ByVal DonVT As String, ByVal Mota As String, ByVal BH As Object, ByVal Mahanghoa As String, ByVal Mavach As String, ByVal Toithieu As String, ByVal Kieu As Integer, ByVal ID As Object) As Boolean
-        Dim cmd As SqlCommand = Lenh(Masp, Kieu)
+        Dim cmd As SqlCommand = Lenh(Masp, Kieu, ID)
         cmd.Parameters.Add("@Manhom", SqlDbType.NVarChar).Value = Manhom
         cmd.Parameters.Add("@Tensp", SqlDbType.NVarChar).Value = Tensp
         cmd.Parameters.Add("@DonVT", SqlDbType.NVarChar).Value = DonVT
@@ -32,21 +29,6 @@ Public Class clssanpham
         cmd.Parameters.Add("@Mahanghoa", SqlDbType.NVarChar).Value = Mahanghoa
         cmd.Parameters.Add("@Mavach", SqlDbType.NVarChar).Value = Mavach
         cmd.Parameters.Add("@SL_Toithieu", SqlDbType.Float).Value = Val(Chuanhoa(Toithieu))
-        If ID IsNot Nothing Then cmd.Parameters.Add("@ID", SqlDbType.Int).Value = ID
-        Try
-            cmd.ExecuteNonQuery()
-            Return cmd.Parameters("@check").Value
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Function
-
-    Private Function Lenh(ByVal Masp As String, ByVal Kieu As Integer) As SqlCommand
-        Dim cmd As New SqlCommand("Pro_sanpham", CnnKetoan)
-        cmd.CommandType = CommandType.StoredProcedure
-        cmd.Parameters.Add("@Masp", SqlDbType.NVarChar).Value = Masp
-        cmd.Parameters.Add("@kieu", SqlDbType.TinyInt).Value = Kieu
-        cmd.Parameters.Add("@check", SqlDbType.Bit).Direction = ParameterDirection.Output
-        Return cmd
+        Return Ghi(cmd)
     End Function
 End Class
