@@ -17,7 +17,8 @@ Public Class frmNhomSP
         txtMaNhom.Enabled = False
     End Sub
 
-    Private Function Kiem_Tra() As Boolean
+    ''' <summary>A group needs a valid code and a name; each fault is marked on its box. frmNhomSP_ThemNhanh checks with it too.</summary>
+    Friend Shared Function Kiem_Tra(ByVal txtMaNhom As Control, ByVal txtTenNhom As Control, ByVal ErrPro As ErrorProvider) As Boolean
         Kiem_Tra = True
         If txtMaNhom.Text.Trim = "" OrElse Not CheckFormatId(txtMaNhom.Text.Trim) Then
             Kiem_Tra = False
@@ -47,7 +48,7 @@ Public Class frmNhomSP
 
     Private Sub btnCap_nhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCap_nhat.Click
         ErrPro.Clear()
-        If Not Kiem_Tra() Then Exit Sub
+        If Not Kiem_Tra(txtMaNhom, txtTenNhom, ErrPro) Then Exit Sub
         Dim obj As New ClsNhomSP
         Dim trung As Boolean
         If Flag Then

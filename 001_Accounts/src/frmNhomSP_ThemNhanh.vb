@@ -12,16 +12,7 @@ Public Class frmNhomSP_ThemNhanh
 
     Private Sub btnCap_nhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCap_nhat.Click
         ErrPro.Clear()
-        Dim ok As Boolean = True
-        If txtMaNhom.Text.Trim = "" OrElse Not CheckFormatId(txtMaNhom.Text.Trim) Then
-            ok = False
-            ErrPro.SetError(txtMaNhom, IIf(txtMaNhom.Text.Trim = "", "Chưa nhập dữ liệu.", "Dữ liệu không hợp lệ."))
-        End If
-        If txtTenNhom.Text.Trim = "" Then
-            ok = False
-            ErrPro.SetError(txtTenNhom, "Chưa nhập dữ liệu.")
-        End If
-        If Not ok Then Exit Sub
+        If Not frmNhomSP.Kiem_Tra(txtMaNhom, txtTenNhom, ErrPro) Then Exit Sub
         Dim obj As New ClsNhomSP
         If obj.Adddnew(txtMaNhom.Text.Trim, txtTenNhom.Text.Trim, TxtMota.Text.Trim, 1) Then
             MsgBox("Chú ý! Mã nhóm đã tồn tại", MsgBoxStyle.Critical)
