@@ -40,11 +40,11 @@ Public Class clsXNKho
             cmd.Parameters.AddWithValue("@makh", GiaTri(makh))
             cmd.Parameters.AddWithValue("@Madv", GiaTri(madv))
             cmd.Parameters.AddWithValue("@Ghichu", ghichu & "")
-            cmd.Parameters.AddWithValue("@Sotien", So(sotien))
-            cmd.Parameters.AddWithValue("@Tygia", So(tygia))
-            cmd.Parameters.AddWithValue("@SotienUSD", So(sotien))
-            cmd.Parameters.AddWithValue("@Quydoi", So(quyettoan))
-            cmd.Parameters.AddWithValue("@VAT", So(vat))
+            cmd.Parameters.AddWithValue("@Sotien", StringToDouble(sotien))
+            cmd.Parameters.AddWithValue("@Tygia", StringToDouble(tygia))
+            cmd.Parameters.AddWithValue("@SotienUSD", StringToDouble(sotien))
+            cmd.Parameters.AddWithValue("@Quydoi", StringToDouble(quyettoan))
+            cmd.Parameters.AddWithValue("@VAT", StringToDouble(vat))
             cmd.Parameters.AddWithValue("@Huy", huy <> 0)
             cmd.Parameters.AddWithValue("@Nguoinhap", GiaTri(nguoinhap))
             cmd.Parameters.AddWithValue("@Kieu", kieu)
@@ -63,24 +63,24 @@ Public Class clsXNKho
                                       " Tientralai=@Tientralai, Nguoinhan=@Nguoinhan, NVBH=@NVBH, Diachi=@Diachi, Dienthoai=@Dienthoai, tienck=@tienck," &
                                       " tienkm=@tienkm, MaVat=@MaVat, tienvat=@tienvat, NoCu=@NoCu, TienTt=@TienTt, SoPhieuGoc=@SoPhieuGoc," &
                                       " TienVND=@TienVND, Thanhtoan=ISNULL(Thanhtoan, 0), Ngaylap=ISNULL(Ngaylap, @Ngay) WHERE IDPhieuXN=@ID", cnn)
-            upd.Parameters.AddWithValue("@NgayTT", CInt(So(ngayTT)))
+            upd.Parameters.AddWithValue("@NgayTT", CInt(StringToDouble(ngayTT)))
             upd.Parameters.AddWithValue("@GhichuBH", ghichuBH & "")
             upd.Parameters.AddWithValue("@BHCT", bhCT)
             upd.Parameters.AddWithValue("@BHKH", bhKH)
-            upd.Parameters.AddWithValue("@Tienkhachdua", So(tienKhachDua))
-            upd.Parameters.AddWithValue("@Tientralai", So(tienTraLai))
+            upd.Parameters.AddWithValue("@Tienkhachdua", StringToDouble(tienKhachDua))
+            upd.Parameters.AddWithValue("@Tientralai", StringToDouble(tienTraLai))
             upd.Parameters.AddWithValue("@Nguoinhan", nguoiNhan & "")
             upd.Parameters.AddWithValue("@NVBH", GiaTri(banHang))
             upd.Parameters.AddWithValue("@Diachi", diaChiNhan & "")
             upd.Parameters.AddWithValue("@Dienthoai", dienThoaiNhan & "")
-            upd.Parameters.AddWithValue("@tienck", So(tienCK))
-            upd.Parameters.AddWithValue("@tienkm", So(tienKM))
+            upd.Parameters.AddWithValue("@tienck", StringToDouble(tienCK))
+            upd.Parameters.AddWithValue("@tienkm", StringToDouble(tienKM))
             upd.Parameters.AddWithValue("@MaVat", GiaTri(maVat))
-            upd.Parameters.AddWithValue("@tienvat", So(tienVAT))
-            upd.Parameters.AddWithValue("@NoCu", So(noCu))
-            upd.Parameters.AddWithValue("@TienTt", So(tienTT))
+            upd.Parameters.AddWithValue("@tienvat", StringToDouble(tienVAT))
+            upd.Parameters.AddWithValue("@NoCu", StringToDouble(noCu))
+            upd.Parameters.AddWithValue("@TienTt", StringToDouble(tienTT))
             upd.Parameters.AddWithValue("@SoPhieuGoc", soPhieuGoc & "")
-            upd.Parameters.AddWithValue("@TienVND", So(quyettoan))
+            upd.Parameters.AddWithValue("@TienVND", StringToDouble(quyettoan))
             upd.Parameters.AddWithValue("@Ngay", GiaTri(ngay))
             upd.Parameters.AddWithValue("@ID", idPhieu)
             upd.ExecuteNonQuery()
@@ -123,10 +123,5 @@ Public Class clsXNKho
     Friend Shared Function GiaTri(ByVal o As Object) As Object
         If o Is Nothing OrElse (TypeOf o Is String AndAlso CStr(o) = "") Then Return DBNull.Value
         Return o
-    End Function
-
-    Friend Shared Function So(ByVal o As Object) As Double
-        If o Is Nothing OrElse IsDBNull(o) OrElse Not IsNumeric(Chuanhoa(o.ToString)) Then Return 0
-        Return CDbl(Chuanhoa(o.ToString))
     End Function
 End Class

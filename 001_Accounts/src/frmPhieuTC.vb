@@ -144,13 +144,13 @@ Public Class frmPhieuTC
             MsgBox("Bạn chưa chọn lý do thu chi.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        If clsXNKho.So(txtSotien.Text) <= 0 Then
+        If StringToDouble(txtSotien.Text) <= 0 Then
             MsgBox("Bạn chưa nhập số tiền.", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Dim cls As New clsThuchi
         Dim id, so, trung As Integer
-        Dim sotien As Double = clsXNKho.So(txtSotien.Text)
+        Dim sotien As Double = StringToDouble(txtSotien.Text)
         If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, False, cmbMaTC.EditValue, DtpNgay.DateTime, "1TM", cmbKhachhang.EditValue, cmbDonvi.EditValue,
                            0, 1, sotien, sotien, txtGhichu.Text, IIf(blnType, 0, 1), CInt(IDPhieuTC), clsLoginObj.strUsername, clsLoginObj.strUsername,
                            clsLoginObj.strUsername, clsLoginObj.strKhoMacDinh, id, so, trung, CnnKetoan) Then
@@ -170,7 +170,7 @@ Public Class frmPhieuTC
         If MsgBox("Bạn có thật sự muốn xoá phiếu này không", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim cls As New clsThuchi
             Dim id, so, trung As Integer
-            Dim sotien As Double = clsXNKho.So(txtSotien.Text)
+            Dim sotien As Double = StringToDouble(txtSotien.Text)
             If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, False, cmbMaTC.EditValue, DtpNgay.DateTime, "1TM", cmbKhachhang.EditValue, cmbDonvi.EditValue,
                                0, 1, sotien, sotien, txtGhichu.Text, 2, CInt(IDPhieuTC), clsLoginObj.strUsername, clsLoginObj.strUsername,
                                clsLoginObj.strUsername, clsLoginObj.strKhoMacDinh, id, so, trung, CnnKetoan) Then
@@ -204,7 +204,7 @@ Public Class frmPhieuTC
         f.LoaiPhieuTC = IIf(blnLoaiphieu, "T", "C")
         f.NguoiTC = cmbKhachhang.Text
         f.Nhanvien = clsLoginObj.strUsername
-        f.Bangchu = DoiSo(CStr(clsXNKho.So(txtSotien.Text)))
+        f.Bangchu = DoiSo(CStr(StringToDouble(txtSotien.Text)))
         f.BangchuVND = f.Bangchu
         f.Show()
     End Sub
