@@ -1500,27 +1500,15 @@ IF OBJECT_ID(N'dbo.proc_tonghopTonkho') IS NOT NULL DROP PROCEDURE dbo.proc_tong
 GO
 CREATE PROCEDURE dbo.proc_tonghopTonkho @tungay datetime, @denngay datetime, @makho nvarchar(30) = '', @manhom nvarchar(30) = '', @TenNhom_TenSp bit = 0, @loai smallint = 0
 AS
-DECLARE @tu datetime, @den datetime
-SELECT @tu = CAST(@tungay AS date), @den = DATEADD(day, 1, CAST(@denngay AS date))
-SELECT t.Masp, t.Mahanghoa, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(t.TenNhom + ' ', '') + t.TenSp ELSE t.TenSp END AS Tensp, t.TenNhom AS Tennhom,
-    t.Dau AS TONDAUKY, t.Nhap AS SoluongN, t.Xuat AS SoluongX, t.Dau + t.Nhap - t.Xuat AS TONCUOI, t.Gia AS Dongia,
-    (t.Dau + t.Nhap - t.Xuat) * t.Gia AS TIENCUOI, 0 AS BHTT, 0 AS BNTRA FROM (
-    SELECT s.MaSP AS Masp, s.TenSp, n.TenNhom, s.Mahanghoa, s.SL_Toithieu,
-        ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND (ISNULL(@makho, '') = '' OR b.Makho = @makho)), 0)
-        + ISNULL((SELECT SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE -c.Soluong END) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Ngay < @tu AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Dau,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Nhap,
-        ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Xuat,
-        ISNULL((SELECT TOP 1 c.Dongia FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND ISNULL(c.KhuyenMai, 0) = 0 AND p.Ngay < @den ORDER BY p.Ngay DESC, p.IDPhieuXN DESC),
-            ISNULL((SELECT MAX(k.Dongia) FROM Ton_Kho k WHERE k.Masp = s.MaSP), 0)) AS Gia
-    FROM San_Pham s LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
-    WHERE ISNULL(@manhom, '') = '' OR s.Manhom = @manhom) t
-WHERE (t.Dau <> 0 OR t.Nhap <> 0 OR t.Xuat <> 0)
-    AND (ISNULL(@loai, 0) = 0 OR (@loai = 1 AND t.Dau + t.Nhap - t.Xuat > 0) OR (@loai = 2 AND t.Dau + t.Nhap - t.Xuat = 0) OR (@loai = 3 AND t.Dau + t.Nhap - t.Xuat < 0))
-ORDER BY t.TenNhom, t.Masp
+-- The rows of sp_tinhtonkho, under this report's column names.
+CREATE TABLE #t (Masp nvarchar(255), Mahanghoa nvarchar(255), Tensp nvarchar(255), Tennhom nvarchar(255), tondauky float, soluongn float,
+    soluongx float, toncuoi float, sltoithieu float, dongian float, tiencuoi float, BHTT int, BNTRA int)
+INSERT INTO #t EXEC dbo.sp_tinhtonkho @tungay, @denngay, @makho, @manhom
+SELECT Masp, Mahanghoa, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(Tennhom + ' ', '') + Tensp ELSE Tensp END AS Tensp, Tennhom,
+    tondauky AS TONDAUKY, soluongn AS SoluongN, soluongx AS SoluongX, toncuoi AS TONCUOI, dongian AS Dongia, tiencuoi AS TIENCUOI, BHTT, BNTRA
+FROM #t
+WHERE ISNULL(@loai, 0) = 0 OR (@loai = 1 AND toncuoi > 0) OR (@loai = 2 AND toncuoi = 0) OR (@loai = 3 AND toncuoi < 0)
+ORDER BY Tennhom, Masp
 GO
 -- Debt ledger of one contact over the period: PSCo raises the debt: issues, payments; PSNo lowers it:
 -- receipts, goods received (frmCongno2 stores them swapped in Bangtam_congno1, where PSNo is the debt);
