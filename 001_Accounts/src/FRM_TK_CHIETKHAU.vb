@@ -32,7 +32,7 @@ Public Class FRM_TK_CHIETKHAU
         ' The date filter applies only when both dates are filled. Pressing Delete in either date
         ' box turns it off.
         If Me.Date1.Text <> "" And Me.Date2.Text <> "" Then
-            GenSQL("Phieu_Xuat_Nhap.Ngay", Kieukitu.Ngaythang, "BETWEEN", "AND", Format(Me.Date1.DateTime, "MM/dd/yyyy"), Format(Me.Date2.DateTime, "MM/dd/yyyy"), strSQL)
+            GenSQL("CAST(CONVERT(char(10),Phieu_Xuat_Nhap.Ngay,101) as datetime)", Kieukitu.Ngaythang, "BETWEEN", "AND", Format(Me.Date1.DateTime, "MM/dd/yyyy"), Format(Me.Date2.DateTime, "MM/dd/yyyy"), strSQL)
         End If
         If Me.cmbKhach_hang.EditValue <> "" Then GenSQL("Phieu_Xuat_Nhap.Makh", Kieukitu.Text, "=", "AND", Replace(Me.cmbKhach_hang.EditValue & "", "'", "''"), "", strSQL)
         If Me.cmbDon_vi.EditValue <> "" Then GenSQL("Phieu_Xuat_Nhap.Madv", Kieukitu.Text, "=", "AND", Replace(Me.cmbDon_vi.EditValue & "", "'", "''"), "", strSQL)

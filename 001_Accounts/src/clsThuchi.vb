@@ -50,17 +50,20 @@ Public Class clsThuchi
             cmd.Parameters.AddWithValue("@Kieu", kieu)
             cmd.Parameters.Add("@Trung", SqlDbType.Int).Direction = ParameterDirection.Output
             cmd.ExecuteNonQuery()
-            trung = CInt(If(IsDBNull(cmd.Parameters("@Trung").Value), 0, cmd.Parameters("@Trung").Value))
+            ' Worked out in locals and handed back last: a caller may pass one variable for all three.
+            Dim trungMoi As Integer = CInt(If(IsDBNull(cmd.Parameters("@Trung").Value), 0, cmd.Parameters("@Trung").Value))
+            Dim idMoi As Integer = id
+            Dim soMoi As Integer = CInt(sophieu)
             If kieu = 0 Then
-                idPhieuMoi = CInt(cmd.Parameters("@IDSophieuOut").Value)
-                soPhieuMoi = CInt(If(trung = 1, cmd.Parameters("@SophieuOut").Value, sophieu))
-            Else
-                idPhieuMoi = id
-                soPhieuMoi = CInt(sophieu)
+                idMoi = CInt(cmd.Parameters("@IDSophieuOut").Value)
+                If trungMoi = 1 Then soMoi = CInt(cmd.Parameters("@SophieuOut").Value)
             End If
             Dim upd As New SqlCommand("UPDATE Phieu_Thu_Chi SET Huy = ISNULL(Huy, 0) WHERE IDSophieu = @ID", cnn)
-            upd.Parameters.AddWithValue("@ID", idPhieuMoi)
+            upd.Parameters.AddWithValue("@ID", idMoi)
             upd.ExecuteNonQuery()
+            idPhieuMoi = idMoi
+            soPhieuMoi = soMoi
+            trung = trungMoi
             Return True
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -15,6 +15,7 @@ Public Class frmPhieuTC
     Friend WithEvents Grb As New GroupBox With {.Text = "", .Dock = DockStyle.Top, .Height = 250}
     Friend WithEvents rdbThu As New RadioButton With {.Text = "Phiếu thu", .Left = 120, .Top = 15, .Width = 100}
     Friend WithEvents rdbChi As New RadioButton With {.Text = "Phiếu chi", .Left = 230, .Top = 15, .Width = 100}
+    Friend WithEvents chkTiengui As New CheckBox With {.Text = "Tiền gửi ngân hàng", .Left = 350, .Top = 15, .Width = 150}
     Friend WithEvents txtSophieu As New DevExpress.XtraEditors.TextEdit With {.Left = 120, .Top = 45, .Width = 120}
     Friend WithEvents DtpNgay As New DevExpress.XtraEditors.DateEdit With {.Left = 350, .Top = 45, .Width = 150}
     Friend WithEvents cmbMaTC As New DevExpress.XtraEditors.LookUpEdit With {.Left = 120, .Top = 75, .Width = 380}
@@ -41,7 +42,7 @@ Public Class frmPhieuTC
             Grb.Controls.Add(New Label With {.Text = nhan(i), .Left = 10, .Top = tren(i), .Width = 105})
         Next
         Grb.Controls.Add(New Label With {.Text = "Ngày", .Left = 300, .Top = 48, .Width = 45})
-        Grb.Controls.AddRange(New Control() {rdbThu, rdbChi, txtSophieu, DtpNgay, cmbMaTC, cmbDonvi, cmbKhachhang, txtSotien, txtGhichu})
+        Grb.Controls.AddRange(New Control() {rdbThu, rdbChi, chkTiengui, txtSophieu, DtpNgay, cmbMaTC, cmbDonvi, cmbKhachhang, txtSotien, txtGhichu})
         Me.Controls.Add(Grb)
         Me.Controls.AddRange(New Control() {btnThem, btnSua, btnCap_nhat, btnHuy, btnXoa, btnIn, btnThoat})
         txtSophieu.Properties.ReadOnly = True
@@ -91,6 +92,7 @@ Public Class frmPhieuTC
         blnLoaiphieu = Not IsDBNull(r("Loaiphieu")) AndAlso CBool(r("Loaiphieu"))
         rdbThu.Checked = blnLoaiphieu
         rdbChi.Checked = Not blnLoaiphieu
+        chkTiengui.Checked = Not IsDBNull(r("Tiengui")) AndAlso CBool(r("Tiengui"))
         txtSophieu.Text = r("Sophieu") & ""
         DtpNgay.EditValue = r("Ngay")
         cmbMaTC.EditValue = r("MaTC") & ""
@@ -151,7 +153,13 @@ Public Class frmPhieuTC
         Dim cls As New clsThuchi
         Dim id, so, trung As Integer
         Dim sotien As Double = StringToDouble(txtSotien.Text)
-        If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, False, cmbMaTC.EditValue, DtpNgay.DateTime, "1TM", cmbKhachhang.EditValue, cmbDonvi.EditValue,
+        ' As before the automatic vouchers of frmPhieuXN: a fund with no Ton_quy row on the voucher's
+        ' day is carried forward first.
+        Dim cmd As New SqlCommand("SELECT COUNT(*) FROM Ton_quy WHERE Maquy = @Maquy AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), @Ngay, 101)", CnnKetoan)
+        cmd.Parameters.AddWithValue("@Maquy", Quy())
+        cmd.Parameters.AddWithValue("@Ngay", DtpNgay.DateTime)
+        If CInt(cmd.ExecuteScalar()) = 0 Then cls.TinhTonQuy(CnnKetoan)
+        If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, chkTiengui.Checked, cmbMaTC.EditValue, DtpNgay.DateTime, Quy(), cmbKhachhang.EditValue, cmbDonvi.EditValue,
                            0, 1, sotien, sotien, txtGhichu.Text, IIf(blnType, 0, 1), CInt(IDPhieuTC), clsLoginObj.strUsername, clsLoginObj.strUsername,
                            clsLoginObj.strUsername, clsLoginObj.strKhoMacDinh, id, so, trung, CnnKetoan) Then
             IDPhieuTC = id
@@ -171,7 +179,7 @@ Public Class frmPhieuTC
             Dim cls As New clsThuchi
             Dim id, so, trung As Integer
             Dim sotien As Double = StringToDouble(txtSotien.Text)
-            If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, False, cmbMaTC.EditValue, DtpNgay.DateTime, "1TM", cmbKhachhang.EditValue, cmbDonvi.EditValue,
+            If cls.ThemPhieuTC(txtSophieu.Text, blnLoaiphieu, chkTiengui.Checked, cmbMaTC.EditValue, DtpNgay.DateTime, Quy(), cmbKhachhang.EditValue, cmbDonvi.EditValue,
                                0, 1, sotien, sotien, txtGhichu.Text, 2, CInt(IDPhieuTC), clsLoginObj.strUsername, clsLoginObj.strUsername,
                                clsLoginObj.strUsername, clsLoginObj.strKhoMacDinh, id, so, trung, CnnKetoan) Then
                 LichSu("Xóa phiếu")
@@ -181,6 +189,13 @@ Public Class frmPhieuTC
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The fund of the voucher: bank money (Tiengui) goes to the deposit fund, cash to fund 1TM.
+    ''' </summary>
+    Private Function Quy() As String
+        Return IIf(chkTiengui.Checked, DungChung.QuyTienGui, "1TM")
+    End Function
 
     ''' <summary>
     ''' One history row per add, edit or cancel; history numbers start at 100001.

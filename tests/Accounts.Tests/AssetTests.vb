@@ -104,11 +104,11 @@ Public Class AssetTests
         main.Show()
         Dim truoc As Double() = Von(main)
 
-        ' Cash: a receipt of 3,000,000 from customer DV18 into fund Q18 (the cash voucher's procedure).
+        ' Cash: a receipt of 3,000,000 from customer DV18 into fund Q18, saved as the cash voucher screen saves it.
         Chay("INSERT INTO Ton_quy (Maquy, Ngay, TondauUSD, ThuUSD, ChiUSD, ToncuoiUSD, TondauVND, ThuVND, ChiVND, ToncuoiVND) VALUES (@p0, @p1, 0, 0, 0, 0, 0, 0, 0, 0)", "Q18", homNay)
-        Chay("DECLARE @so bigint, @id bigint, @trung int EXEC Pro_ThemPhieuTC @SophieuOut = @so OUTPUT, @IDSophieuOut = @id OUTPUT, @Sophieu = @p0, @MaTC = N'T18', " &
-             "@Maquy = @p1, @Loaiphieu = 1, @Tiengui = 0, @Ngay = @p2, @Madv = @p3, @SotienUSD = 0, @SotienVND = 3000000, @Quydoi = 3000000, @Tygia = 1, @Kieu = 0, @Trung = @trung OUTPUT",
-             "1800001", "Q18", homNay, "DV18")
+        Dim id, so, trung As Integer
+        Assert.True(New clsThuchi().ThemPhieuTC("1800001", True, False, "T18", homNay, "Q18", Nothing, "DV18", 0, 1, 3000000, 3000000, "", 0, 0,
+                                                 "admin", "admin", Nothing, Nothing, id, so, trung, CnnKetoan))
         ' Stock: 10 of SP18 at 200,000 in warehouse K18.
         Chay("INSERT INTO Ton_kho (Makho, Masp, Tondau, Nhap, Xuat, Toncuoi, Dongia, Ngay) VALUES (@p0, @p1, 0, 10, 0, 10, 200000, @p2)", "K18", "SP18", homNay)
         ' Receivables: a sale of 5,000,000 to DV18 on credit.

@@ -49,7 +49,7 @@ Public Class ReportTests
             "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0,0,'admin','admin',0,0,@p2)",
             so, nhap, New Date(2013, 3, ngay), IIf(nhap, "R13N", "TTC"), kho, dv, kh, quydoi)
         For i As Integer = 0 To dong.Length - 1
-            Dim tien As Double = dong(i)(1) * dong(i)(2) * (100 - dong(i)(3)) / 100
+            Dim tien As Double = dong(i)(1) * dong(i)(2)
             Chay("INSERT INTO Chi_tiet_PXN(IDSophieu,Masp,Soluong,Dongia,VAT,KhuyenMai,Thanhtien,STT,Trietkhau,Giathanh) " &
                 "SELECT IDPhieuXN,@p1,@p2,@p3,0,0,@p4,@p5,@p6,@p7 FROM Phieu_Xuat_Nhap WHERE Sophieu=@p0 AND Loaiphieu=@p8",
                 so, dong(i)(0), dong(i)(1), dong(i)(2), tien, i + 1, dong(i)(3), IIf(dong(i)(0) = "R13A", 100, 200), nhap)

@@ -100,6 +100,98 @@ Public Class VoucherTests
             Assert.Empty(h.ThongBao)
         End Using
     End Sub
+    ''' <summary>The stock of a product starts from its opening stock (Tồn kho đầu kỳ): 10 + 7 - 7 leaves 10 to issue.</summary>
+    <Fact>
+    Public Sub TheStockStartsFromTheOpeningStock()
+        DuLieu()
+        Chay("INSERT INTO Kho_Hang (Makho, TenKho) VALUES ('K23', N'Kho 23')")
+        Chay("INSERT INTO Ton_KhoBackUp (Makho, Masp, Tondau, Toncuoi) VALUES ('K23', 'SP12A', 0, 10)")
+        Phieu(True, "TC", "K23", "SP12A", 7)
+        Phieu(False, "TTC", "K23", "SP12A", 7)
+        Assert.Equal(10.0, Ton("K23", "SP12A"))
+    End Sub
+
+    ''' <summary>Thống kê chiết khấu on its default dates, today, lists the discounts of today's vouchers.</summary>
+    <Fact>
+    Public Sub TheDiscountReportOfTodayListsTodaysVouchers()
+        Using h As New HopThoai
+            DuLieu()
+            Chay("UPDATE chi_tiet_pxn SET Trietkhau = 10 WHERE IDSophieu = @p0", Phieu(False, "TTC", "K12", "SP12B", 1))
+            Dim main As New frmMain
+            main.Show()
+            Dim f As Form = MoMenu(main, "Báo cáo kho", "Thống kê chiết khấu")
+            Assert.Equal(10.0, CDbl(CType(O(f, "GridControl1").DataSource, DataTable).Select("Tenvt = 'PX12'").Single()("Chietkhau")))
+            main.Close()
+            Assert.Empty(h.ThongBao)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The database that the fixture's first run made (TaoCSDL) holds the carry-forward date, the walk-in
+    ''' customer that the retail sale presets and the cash fund 1TM: cash vouchers move the fund's balance
+    ''' of the day, bank money stays out of it and shows in the daily summary's bank column.
+    ''' </summary>
+    <Fact>
+    Public Sub ANewDatabaseHoldsTheRowsThatCashVouchersAndTheRetailSaleUse()
+        Using h As New HopThoai
+            DuLieu()
+            Assert.Equal(1, Dem("SELECT * FROM Ket_chuyen"))
+            Assert.Equal(1, Dem("SELECT * FROM Don_Vi d INNER JOIN Khach_Hang k ON k.Madv = d.Madv WHERE d.Madv = '10' AND k.MaKh = '10'"))
+            Assert.Equal(1, Dem("SELECT * FROM CTQuy WHERE Maquy = '1TM'"))
+            Dim quy As Func(Of Double) = Function() CDbl(GiaTri("SELECT ISNULL(SUM(ToncuoiVND), 0) FROM Ton_quy WHERE Maquy = '1TM' AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), GETDATE(), 101)"))
+            Dim truoc As Double = quy()
+            Dim main As New frmMain
+            main.Show()
+            Dim ban As frmPhieuXN = MoPhieu(main, "Phiếu xuất bán lẻ")
+            Assert.Equal({"10", "10"}, {CStr(O(ban, "scbodvi").EditValue), CStr(O(ban, "scbokh").EditValue)})
+            ban.Close()
+            Dim f As frmPhieuTC = MoMenu(main, "Chứng từ", "Phiếu thu chi")
+            For Each p As Object() In {New Object() {True, "2TPX", "500,000", False}, New Object() {False, "2CPN", "200,000", False}, New Object() {True, "2TPX", "70,000", True}}
+                Bam(f, "btnThem")
+                CType(IIf(p(0), O(f, "rdbThu"), O(f, "rdbChi")), RadioButton).Checked = True
+                O(f, "chkTiengui").Checked = p(3)
+                O(f, "cmbMaTC").EditValue = p(1)
+                O(f, "cmbDonvi").EditValue = "DV12"
+                O(f, "txtSotien").Text = p(2)
+                Bam(f, "btnCap_nhat")
+            Next
+            Assert.Equal(300000.0, quy() - truoc)
+            Dim ngay As Form = MoMenu(main, "Báo cáo kho", "Quản lý tổng hợp hàng ngày")
+            Bam(ngay, "BtnXem")
+            Assert.Equal("70,000", O(ngay, "txtthunganhang").Text)
+            main.Close()
+            Assert.Empty(h.ThongBao)
+        End Using
+    End Sub
+
+    ''' <summary>With the option ThuChi on, an issue paid at once gets its cash receipt, which counts against the unit's debt.</summary>
+    <Fact>
+    Public Sub AnIssuePaidAtOnceWithItsAutomaticReceiptLeavesTheDebtAsItWas()
+        Using h As New HopThoai(DialogResult.Yes)
+            DuLieu()
+            Phieu(True, "TC", "K12", "SP12A", 5)
+            clsLoginObj.strKhoMacDinh = "K12"
+            Threading.Thread.Sleep(1100)
+            Dim thuChi As Boolean = _ThuChi
+            _ThuChi = True
+            Dim main As New frmMain
+            main.Show()
+            Dim f As frmPhieuXN = MoPhieu(main, "Phiếu xuất kho")
+            Dat(f, "scbodvi", "DV12") : Dat(f, "scbokh", "KH12") : Dat(f, "cmbLoai_xuat", "TTN")
+            Dong(f, "SP12A", 2, 15)
+            Dim noCu As Double = Val(Chuanhoa(CType(O(f, "txtNoCu"), Control).Text))
+            Bam(f, "btnCap_nhat")
+            _ThuChi = thuChi
+            f.Close()
+            Threading.Thread.Sleep(1100)
+            f = MoPhieu(main, "Phiếu xuất kho")
+            Dat(f, "scbodvi", "DV12") : Dat(f, "scbokh", "KH12") : Dat(f, "cmbLoai_xuat", "TTC")
+            Assert.Equal(noCu, Val(Chuanhoa(CType(O(f, "txtNoCu"), Control).Text)))
+            f.Close()
+            main.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SerialsOfAReceiptLineAreSavedAndOfferedToAnIssue()
         Using h As New HopThoai

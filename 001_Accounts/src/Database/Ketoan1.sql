@@ -384,8 +384,8 @@ BEGIN
 END
 GO
 
--- 5. Data the program needs to be used at all. Ten_Menu_Baocao and Ket_chuyen stay empty: the
---    registration of frmTen_menu_Baocao fills them.
+-- 5. Data the program needs to be used at all. Ten_Menu_Baocao stays empty: the registration of
+--    frmTen_menu_Baocao fills it.
 -- Group Admin (MdlCommon gives it every right) and its user admin, password admin (stored as typed,
 -- as Pro_NguoiSD stores it).
 IF NOT EXISTS (SELECT * FROM dbo.Nhom_NSD WHERE Ma_nhom = N'Admin')
@@ -412,6 +412,22 @@ IF NOT EXISTS (SELECT * FROM dbo.CaiDat WHERE Ten = N'biendo')
 -- The one row that frmTen_menu_Baocao's UPDATE (no WHERE) fills with the company header of the reports.
 IF NOT EXISTS (SELECT * FROM dbo.rpt_loadreports)
     INSERT INTO dbo.rpt_loadreports (vt) VALUES (NULL)
+-- The carry-forward date (the first row of Ket_chuyen is read): the day the database is created.
+IF NOT EXISTS (SELECT * FROM dbo.Ket_chuyen)
+    INSERT INTO dbo.Ket_chuyen (ID, Ngayketchuyen) VALUES (1, CAST(CONVERT(char(10), GETDATE(), 101) AS datetime))
+-- The walk-in customer, code 10, as unit and contact (blank address and phone, as the screens save
+-- them): the retail sale presets it and the lists keep it.
+IF NOT EXISTS (SELECT * FROM dbo.Don_Vi WHERE Madv = N'10')
+    INSERT INTO dbo.Don_Vi (Madv, Tenvt, TenDv, Khoano, Capkh, Hanmucno, finish) VALUES (N'10', N'Khách lẻ', N'Khách lẻ', 0, 0, 0, 0)
+IF NOT EXISTS (SELECT * FROM dbo.Khach_Hang WHERE MaKh = N'10')
+    INSERT INTO dbo.Khach_Hang (MaKh, TenKh, Dia_chi, Madv, Tel) VALUES (N'10', N'Khách lẻ', N'', N'10', N'')
+-- The cash fund 1TM of every cash voucher, with its opening balance (0) on the carry-forward date:
+-- Pro_ThemPhieuTC and Pro_TinhTonquy only post to and carry forward funds that have Ton_quy rows.
+IF NOT EXISTS (SELECT * FROM dbo.CTQuy WHERE Maquy = N'1TM')
+    INSERT INTO dbo.CTQuy (Maquy, Tenquy) VALUES (N'1TM', N'Tiền mặt')
+IF NOT EXISTS (SELECT * FROM dbo.Ton_quy WHERE Maquy = N'1TM')
+    INSERT INTO dbo.Ton_quy (Maquy, Ngay, TondauUSD, ThuUSD, ChiUSD, ToncuoiUSD, TondauVND, ThuVND, ChiVND, ToncuoiVND)
+        SELECT TOP 1 N'1TM', Ngayketchuyen, 0, 0, 0, 0, 0, 0, 0, 0 FROM dbo.Ket_chuyen
 GO
 
 -- Fixed assets and enterprise capital (issue 18)
@@ -1039,19 +1055,21 @@ END
 GO
 IF OBJECT_ID(N'dbo.sp_TinhTonKho_Sp') IS NOT NULL DROP PROCEDURE dbo.sp_TinhTonKho_Sp
 GO
--- Ton_kho of one product in one warehouse from its opening stock and the lines of the vouchers not
--- cancelled: Nhap = received, Xuat = issued, Toncuoi = Tondau + Nhap - Xuat.
+-- Ton_kho of one product in one warehouse from its opening stock (Ton_KhoBackUp.Toncuoi, as the
+-- opening stock screen and Tonkhocuoiky keep it) and the lines of the vouchers not cancelled:
+-- Tondau = opening stock, Nhap = received, Xuat = issued, Toncuoi = Tondau + Nhap - Xuat.
 CREATE PROCEDURE dbo.sp_TinhTonKho_Sp @makho nvarchar(30), @masp nvarchar(30)
 AS
 BEGIN
-    DECLARE @nhap float, @xuat float
+    DECLARE @dau float, @nhap float, @xuat float
+    SELECT @dau = ISNULL(SUM(Toncuoi), 0) FROM dbo.Ton_KhoBackUp WHERE Makho = @makho AND Masp = @masp
     IF NOT EXISTS (SELECT * FROM dbo.Ton_kho WHERE Makho = @makho AND Masp = @masp)
         INSERT INTO dbo.Ton_kho (Makho, Masp, Tondau, Nhap, Xuat, Toncuoi, Dongia, VAT) VALUES (@makho, @masp, 0, 0, 0, 0, 0, 0)
     SELECT @nhap = ISNULL(SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE 0 END), 0),
            @xuat = ISNULL(SUM(CASE WHEN p.Loaiphieu = 0 THEN c.Soluong ELSE 0 END), 0)
     FROM dbo.Chi_tiet_PXN c INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
     WHERE p.Makho = @makho AND c.Masp = @masp AND ISNULL(p.Huy, 0) = 0
-    UPDATE dbo.Ton_kho SET Nhap = @nhap, Xuat = @xuat, Toncuoi = ISNULL(Tondau, 0) + @nhap - @xuat
+    UPDATE dbo.Ton_kho SET Tondau = @dau, Nhap = @nhap, Xuat = @xuat, Toncuoi = @dau + @nhap - @xuat
     WHERE Makho = @makho AND Masp = @masp
 END
 GO
@@ -1224,7 +1242,7 @@ GO
 
 -- Stock reports, debts and sales analysis (issues 13, 14). Figures from the vouchers: Phieu_Xuat_Nhap
 -- (Loaiphieu 1 receipt / 0 issue, Huy 1 cancelled, Quydoi = settlement), its lines Chi_tiet_PXN
--- (Thanhtien = Soluong*Dongia less the Trietkhau % discount, Giathanh = unit cost), Phieu_Thu_Chi (Loaiphieu
+-- (Thanhtien = Soluong*Dongia before the Trietkhau % discount, Giathanh = unit cost), Phieu_Thu_Chi (Loaiphieu
 -- 1 receipt / 0 payment; debts count the types of DM_Thu_Chi with Congno=1 and not BH) and No_Ban_Dau.
 -- A date range covers both whole days; an empty code filters nothing.
 IF OBJECT_ID(N'dbo.Pro_ThongkeNHAP_hang_Donvi') IS NOT NULL DROP PROCEDURE dbo.Pro_ThongkeNHAP_hang_Donvi
@@ -1233,7 +1251,7 @@ CREATE PROCEDURE dbo.Pro_ThongkeNHAP_hang_Donvi @Ngay1 datetime, @Ngay2 datetime
 AS
 SELECT c.Masp AS MaSp, s.Mahanghoa, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(n.TenNhom + ' ', '') + s.TenSp ELSE s.TenSp END AS Sanpham,
     s.DonVT AS DVT, SUM(c.Soluong) AS Soluong, SUM(c.Soluong * c.Dongia) AS Thanhtien,
-    SUM(c.Soluong * c.Dongia * ISNULL(c.Trietkhau, 0) / 100) AS Chietkhau, SUM(c.Thanhtien) AS Tongtien
+    SUM(c.Soluong * c.Dongia * ISNULL(c.Trietkhau, 0) / 100) AS Chietkhau, SUM(c.Thanhtien * (100 - ISNULL(c.Trietkhau, 0)) / 100) AS Tongtien
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
 WHERE p.Loaiphieu = 1 AND p.Huy = 0 AND p.Ngay >= @Ngay1 AND p.Ngay < DATEADD(day, 1, @Ngay2)
@@ -1247,7 +1265,7 @@ CREATE PROCEDURE dbo.Pro_Thongkexuathang_Donvi @Ngay1 datetime, @Ngay2 datetime,
 AS
 SELECT c.Masp AS MaSp, s.Mahanghoa, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(n.TenNhom + ' ', '') + s.TenSp ELSE s.TenSp END AS Sanpham,
     s.DonVT AS DVT, SUM(c.Soluong) AS Soluong, SUM(c.Soluong * c.Dongia) AS Thanhtien,
-    SUM(c.Soluong * c.Dongia * ISNULL(c.Trietkhau, 0) / 100) AS Chietkhau, SUM(c.Thanhtien) AS Thucthu
+    SUM(c.Soluong * c.Dongia * ISNULL(c.Trietkhau, 0) / 100) AS Chietkhau, SUM(c.Thanhtien * (100 - ISNULL(c.Trietkhau, 0)) / 100) AS Thucthu
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
 WHERE p.Loaiphieu = 0 AND p.Huy = 0 AND p.Ngay >= @Ngay1 AND p.Ngay < DATEADD(day, 1, @Ngay2)
@@ -1279,7 +1297,7 @@ WHERE p.Loaiphieu = @LoaiXuatNhap AND p.Ngay >= @TuNgay AND p.Ngay < DATEADD(day
     AND (ISNULL(@Makho, '') = '' OR p.Makho = @Makho)
 ORDER BY p.IDPhieuXN, c.STT
 GO
--- Charts: Stt ranks by Value (revenue = lines' Thanhtien, or quantity / number of vouchers when
+-- Charts: Stt ranks by Value (revenue = lines' Thanhtien less discount, or quantity / number of vouchers when
 -- @TieuChi = 0) of the issues of the period; internal transfers are not sales.
 IF OBJECT_ID(N'dbo.sp_ThongKeSanPham') IS NOT NULL DROP PROCEDURE dbo.sp_ThongKeSanPham
 GO
@@ -1288,7 +1306,7 @@ AS
 SELECT ROW_NUMBER() OVER (ORDER BY t.Value DESC) AS Stt, t.Ma, t.Ten, t.Value FROM (
     SELECT CASE WHEN @MaNhom IS NULL THEN s.Manhom ELSE c.Masp END AS Ma,
         CASE WHEN @MaNhom IS NULL THEN MAX(n.TenNhom) ELSE MAX(s.TenSp) END AS Ten,
-        SUM(CASE WHEN @TieuChi = 1 THEN c.Thanhtien ELSE c.Soluong END) AS Value
+        SUM(CASE WHEN @TieuChi = 1 THEN c.Thanhtien * (100 - ISNULL(c.Trietkhau, 0)) / 100 ELSE c.Soluong END) AS Value
     FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
         INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom
     WHERE p.Loaiphieu = 0 AND p.Huy = 0 AND ISNULL(p.MaXN, '') <> 'XNB'
@@ -1347,7 +1365,7 @@ CREATE PROCEDURE dbo.sp_TkXuatNhapSp @tungay datetime, @denngay datetime, @Loai 
     @MaXN nvarchar(10) = '', @donvi nvarchar(30) = '', @Makh nvarchar(30) = '', @TenNhom_TenSp bit = 0
 AS
 SELECT c.Masp AS masp, CASE WHEN @TenNhom_TenSp = 1 THEN ISNULL(n.TenNhom + ' ', '') + s.TenSp ELSE s.TenSp END AS tensp,
-    SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0)) AS Thanhtien, d.TenDv AS tendv
+    SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0) * (100 - ISNULL(c.Trietkhau, 0)) / 100) AS Thanhtien, d.TenDv AS tendv
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Nhom_Sp n ON n.MaNhom = s.Manhom LEFT JOIN Don_Vi d ON d.Madv = p.Madv
 WHERE p.Loaiphieu = @Loai AND p.Huy = 0 AND p.Ngay >= CAST(@tungay AS date) AND p.Ngay < DATEADD(day, 1, CAST(@denngay AS date))
@@ -1364,8 +1382,8 @@ GO
 CREATE PROCEDURE dbo.sp_TkXuatSp_Donvi @tungay datetime, @denngay datetime, @Nhomsp nvarchar(30) = '', @Nhanvien nvarchar(30) = '',
     @MaXN nvarchar(10) = '', @donvi nvarchar(30) = '', @Makh nvarchar(30) = ''
 AS
-SELECT p.Madv, d.TenDv AS tendv, c.Masp AS masp, s.TenSp AS tensp, SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0)) AS Thanhtien,
-    SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS tienvon, SUM(ISNULL(c.Thanhtien, 0)) - SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS lai
+SELECT p.Madv, d.TenDv AS tendv, c.Masp AS masp, s.TenSp AS tensp, SUM(c.Soluong) AS Soluong, SUM(ISNULL(c.Thanhtien, 0) * (100 - ISNULL(c.Trietkhau, 0)) / 100) AS Thanhtien,
+    SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS tienvon, SUM(ISNULL(c.Thanhtien, 0) * (100 - ISNULL(c.Trietkhau, 0)) / 100) - SUM(c.Soluong * ISNULL(c.Giathanh, 0)) AS lai
 FROM Phieu_Xuat_Nhap p INNER JOIN Chi_tiet_PXN c ON c.IDSophieu = p.IDPhieuXN
     INNER JOIN San_Pham s ON s.MaSP = c.Masp LEFT JOIN Don_Vi d ON d.Madv = p.Madv
 WHERE p.Loaiphieu = 0 AND p.Huy = 0 AND p.Ngay >= CAST(@tungay AS date) AND p.Ngay < DATEADD(day, 1, CAST(@denngay AS date))
