@@ -51,6 +51,8 @@ Public Module Program
             f.Opacity = 0
             f.Show()
             Dim hopLe As Boolean = f.KiemTraNgay()
+            ' Application.Exit (no Ket_chuyen row) has closed and disposed every open form, this one too.
+            If f.IsDisposed Then Return False
             f.Close()
             If hopLe Then Return True
             f = New frmTen_menu_Baocao

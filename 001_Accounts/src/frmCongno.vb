@@ -86,8 +86,8 @@ Public Class frmCongno
         Load_Data()
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
         ' This hides loai from the grid and the export, but the field stays in the table for
-        ' RowStyle.
-        GridView1.Columns.Remove(colloai)
+        ' RowStyle. Me.colloai: the local colLoai of this Sub is a DataColumn.
+        GridView1.Columns.Remove(Me.colloai)
     End Sub
     Private Sub Load_Data()
         ' Xử lý định dạng date

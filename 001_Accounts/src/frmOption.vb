@@ -383,6 +383,7 @@ Public Class frmOption
             _XnSoLe = chkXnSoLe.Checked
             _TenNhom_TenSp = chkTenSp.Checked
             _ThuChi = chkthuchi.Checked
+            _biendo = spngay.Value
         End If
         ' Must be cleared before Close, or FormClosing would cancel it.
         _error = False

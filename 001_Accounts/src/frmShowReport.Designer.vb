@@ -28,6 +28,7 @@ Partial Class frmShowReport
         Me.crvViewer.ActiveViewIndex = -1
         Me.crvViewer.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         resources.ApplyResources(Me.crvViewer, "crvViewer")
+        Me.crvViewer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.crvViewer.Name = "crvViewer"
         Me.crvViewer.SelectionFormula = ""
         Me.crvViewer.ViewTimeSelectionFormula = ""
@@ -35,6 +36,7 @@ Partial Class frmShowReport
         'frmShowReport
         '
         resources.ApplyResources(Me, "$this")
+        Me.ClientSize = New System.Drawing.Size(1000, 700)
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.Controls.Add(Me.crvViewer)
         Me.KeyPreview = True

@@ -750,8 +750,8 @@ Public Class frmShowReport
     ''' file names together.
     ''' </summary>
     Private Sub frmShowReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The viewer takes the form's size once, at load time. Nothing shown here resizes it again
-        ' when the form changes size later.
+        ' The viewer takes the form's size at load time; docked to fill the form, it follows it when
+        ' the form changes size later (maximized).
         Me.crvViewer.Height = Me.Height
         Me.crvViewer.Width = Me.Width
         _rptPath = GetReportPath()

@@ -13,7 +13,7 @@ Public Class frmThemKhoHang
 
     Friend WithEvents GridControl1 As New DevExpress.XtraGrid.GridControl With {.Dock = DockStyle.Fill}
     Friend WithEvents GridView1 As New DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents Grb As New GroupBox With {.Dock = DockStyle.Top, .Height = 140}
+    Friend WithEvents Grb As New GroupBox With {.Name = "Grb", .Dock = DockStyle.Top, .Height = 140}
     Friend WithEvents txtMa As New DevExpress.XtraEditors.TextEdit With {.Left = 110, .Top = 20, .Width = 120}
     Friend WithEvents txtTen As New DevExpress.XtraEditors.TextEdit With {.Left = 110, .Top = 50, .Width = 300}
     Friend WithEvents txtDiachi As New DevExpress.XtraEditors.TextEdit With {.Left = 110, .Top = 80, .Width = 300}

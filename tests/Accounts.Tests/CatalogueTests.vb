@@ -14,9 +14,9 @@ Public Class CatalogueTests
         Chay("IF NOT EXISTS (SELECT * FROM Phieu_Xuat_Nhap WHERE Sophieu = 1100003) INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, Makho, Tygia, Quydoi, Huy) VALUES (1100003, 1, '2001-01-01', 'A11', 1, 0, 0)")
     End Sub
 
-    ''' <summary>Clicks the row of the screen's grid Lsv whose column cot holds ma.</summary>
-    Private Shared Sub ChonDong(ByVal f As Form, ByVal cot As String, ByVal ma As String)
-        Dim lsv As Control = O(f, "Lsv")
+    ''' <summary>Clicks the row of the screen's grid Lsv (or luoi) whose column cot holds ma.</summary>
+    Private Shared Sub ChonDong(ByVal f As Form, ByVal cot As String, ByVal ma As String, Optional ByVal luoi As String = "Lsv")
+        Dim lsv As Control = O(f, luoi)
         If TypeOf lsv Is DataGrid Then
             Dim dt As DataTable = CType(lsv, DataGrid).DataSource
             CType(lsv, DataGrid).CurrentCell = New DataGridCell(dt.Rows.IndexOf(dt.Select(cot & "='" & ma & "'").Single()), 0)
@@ -225,6 +225,34 @@ Public Class CatalogueTests
         DanhMuc(main, "Nghiệp vụ thu chi", "txtMa", "txtTen", "DM_Thu_Chi", "MaTC", "TenLoaiTC", "A11T", Sub(f) O(f, "cmbNghiep_vu").EditValue = "A11L1",
                 "INSERT INTO Phieu_Thu_Chi (Sophieu, Loaiphieu, Ngay, MaTC, Madv, Huy) VALUES (1100001, 1, '2001-01-01', @p0, 'A11', 1)")
         Assert.Equal(1, Dem("SELECT * FROM DM_Thu_Chi WHERE MaTC = 'A11T1' AND Kieu = 'A11L1' AND Loai = 1"))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AWarehouseIsRenamedAnUnusedOneDeletedAndOneInUseKept()
+        Dim main As New frmMain
+        main.Show()
+        Dim f As Form = MoMenu(main, "Danh mục", "Kho hàng")
+        Using h As New HopThoai(DialogResult.Yes)
+            For Each ma As String In {"A24K1", "A24K2"}
+                Bam(f, "btnThem")
+                O(f, "txtMa").Text = ma
+                O(f, "txtTen").Text = "Kho " & ma
+                Bam(f, "btnCap_nhat")
+            Next
+            ChonDong(f, "MaKho", "A24K1", "GridControl1")
+            Bam(f, "btnSua")
+            O(f, "txtTen").Text = "Kho mới A24"
+            Bam(f, "btnCap_nhat")
+            Chay("INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, Makho, Tygia, Quydoi, Huy) VALUES (2400001, 1, '2001-01-01', 'A24K1', 1, 0, 1)")
+            ChonDong(f, "MaKho", "A24K1", "GridControl1")
+            Bam(f, "btnXoa")
+            Assert.Equal({"Kho hàng đã có phiếu xuất nhập, bạn không thể xóa."}, h.ThongBao)
+            ChonDong(f, "MaKho", "A24K2", "GridControl1")
+            Bam(f, "btnXoa")
+        End Using
+        Assert.Equal({"Kho mới A24"}, Cot(Bang("SELECT TenKho FROM Kho_hang WHERE MaKho LIKE 'A24K%'"), "TenKho"))
+        Chay("DELETE FROM Phieu_Xuat_Nhap WHERE Sophieu = 2400001 DELETE FROM Kho_hang WHERE MaKho = 'A24K1'")
         main.Close()
     End Sub
 

@@ -15,7 +15,7 @@ Public Class OpeningTests
     Public Sub New()
         If daCo Then Return
         daCo = True
-        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
         Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('OBG',N'Nhóm OBG')")
         Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('OBK',N'Kho OBK')")
         Chay("INSERT INTO Don_Vi(Madv,tenvt,TenDv,loaikh,Capkh) VALUES('OBD','OBD',N'Đơn vị OBD',0,0)")
@@ -55,13 +55,12 @@ Public Class OpeningTests
                 Bam(f, "btnThem")
                 O(f, "cmbDonvi").EditValue = "OBD"
                 O(f, "cmbMakh").EditValue = kh
-                O(f, "DtpNgay").DateTime = New Date(2026, 1, 1)
                 O(f, "TxtNoBanDau").Text = IIf(kh = "OBDA", "1,500", "2,000")
                 Bam(f, "btnCap_nhat")
             Next
-            ' The second opening debt of a customer on one date is refused.
+            ' Thêm dates them on the carry-forward date; the second opening debt of a customer on one date is refused.
             Assert.Equal({"Chú ý! Mã khách hàng đã tồn tại"}, h.ThongBao)
-            Assert.Equal(2, Dem("SELECT * FROM No_Ban_Dau WHERE Madv = 'OBD' AND Ngay = '2026-01-01' AND (Makh = 'OBDA' AND NoBanDau = 1500 OR Makh = 'OBDB' AND NoBanDau = 2000)"))
+            Assert.Equal(2, Dem("SELECT * FROM No_Ban_Dau INNER JOIN Ket_chuyen ON Ngay = Ngayketchuyen WHERE Madv = 'OBD' AND (Makh = 'OBDA' AND NoBanDau = 1500 OR Makh = 'OBDB' AND NoBanDau = 2000)"))
             ChonDong(O(f, "GridControl1"), "Makh", "OBDB")
             BamLuoi(O(f, "GridControl1"))
             Assert.Equal("2,000", O(f, "TxtNoBanDau").Text)

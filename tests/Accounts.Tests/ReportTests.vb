@@ -183,7 +183,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub StockCardListsTheVouchersOfThePeriodWithOpeningAndClosing()
-        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
         ' The program gives each product a (zero) carry-forward row in each warehouse when either is added.
         Chay("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
         Using h As New HopThoai
@@ -199,7 +199,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub DebtSummaryGivesWhatEachPartnerOwesAndHasPaid()
-        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
         Using h As New HopThoai
             Dim f As New frmCongno
             f.Show()

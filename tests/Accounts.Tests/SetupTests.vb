@@ -19,6 +19,10 @@ Public Class SetupTests
             CType(O(f, "txtnhap"), TextEdit).Text = "PHIẾU NHẬP 18"
             Bam(f, "btnLuu")
             Assert.False(f.Visible)
+            ' The average-price window is taken at once: the reopened screen shows it.
+            Dim f1 As Form = MoMenu(main, "Hệ thống", "Cài đặt")
+            Assert.Equal(45D, CType(O(f1, "spngay"), SpinEdit).Value)
+            f1.Close()
 
             ' The program again: the login reads CaiDat, the screens read the settings file.
             _ThuChi = thuChi

@@ -26,6 +26,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ASavedRegistrationWithoutACarryForwardDateEndsTheStart()
+        Dim ketChuyen As DataTable = Bang("SELECT ID, Ngayketchuyen FROM Ket_chuyen")
+        Chay("DELETE FROM Ket_chuyen INSERT INTO Ten_menu_Baocao (Tenct, Logo) VALUES (N'A24', @p0)", IO.File.ReadAllBytes(IO.Path.Combine(Application.StartupPath, "noimage.jpg")))
+        Try
+            Using h As New HopThoai
+                Assert.False(Program.DaDangKy())
+                Assert.StartsWith("Không tìm thấy thông tin đăng ký", h.ThongBao.Single())
+            End Using
+        Finally
+            ' The quit message that Application.Exit posted is taken off the queue.
+            Application.DoEvents()
+            Chay("DELETE FROM Ten_menu_Baocao WHERE Tenct = N'A24'")
+            For Each r As DataRow In ketChuyen.Rows
+                Chay("INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (@p0, @p1)", r(0), r(1))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AMenuItemOfTheMainWindowOpensItsScreen()
         Dim main As New frmMain
         main.Show()

@@ -18,7 +18,7 @@ Public Class StockReportTests
         ReportTests.TaoDuLieu()
         If daCo Then Return
         daCo = True
-        Chay("IF NOT EXISTS (SELECT * FROM Ket_chuyen) INSERT INTO Ket_chuyen (ID, Ngayketchuyen) VALUES (1, @p0)", New Date(2026, 1, 1))
+        Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", New Date(2026, 1, 1))
         Chay("IF NOT EXISTS (SELECT * FROM Ton_KhoBackUp WHERE Makho='R13K1' AND Masp='R13A') INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('R13K1','R13A',0,0)")
         Chay("INSERT INTO Nhom_Sp(MaNhom,TenNhom) VALUES('STG',N'Nhóm STG')")
         Chay("INSERT INTO San_Pham(MaSP,Manhom,TenSp,DonVT,SL_Toithieu) VALUES('STA','STG','STA',N'Cái',4)")

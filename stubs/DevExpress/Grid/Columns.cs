@@ -132,9 +132,6 @@ namespace DevExpress.XtraGrid.Columns
 
         public void Remove(GridColumn column) { if (List.Contains(column)) List.Remove(column); }
 
-        /// <summary>Removes the column when given one; any other object (or Nothing) is ignored.</summary>
-        public void Remove(object column) { if (column is GridColumn c) Remove(c); }
-
         public int IndexOf(GridColumn column) => List.IndexOf(column);
 
         protected override void OnInsertComplete(int index, object value)
