@@ -49,7 +49,7 @@ Public Class frmCongNoBanDau
         ' ID 0 marks a new record. Update uses the ID set by a grid click.
         ID = 0
         Clear_Control(Grb)
-        DtpNgay.DateTime = CDate(Load_DataTable("select * from ket_chuyen", CnnKetoan).Rows(0)("ngayketchuyen")).Date
+        DtpNgay.DateTime = ngay_kc().Date
         Ctrl_Enable(Me, Kieu.Them)
         Me.TxtNoBanDau.Text = ""
         Me.cmbDonvi.Text = ""
