@@ -1073,16 +1073,14 @@ BEGIN
     WHERE Makho = @makho AND Masp = @masp
 END
 GO
-IF OBJECT_ID(N'dbo.tg_TonKho_ChiTietPXN', N'TR') IS NOT NULL DROP TRIGGER dbo.tg_TonKho_ChiTietPXN
+IF OBJECT_ID(N'dbo.sp_TinhTonKho_DS') IS NOT NULL DROP PROCEDURE dbo.sp_TinhTonKho_DS
 GO
--- A voucher line added, changed or removed changes the stock of its product in its voucher's warehouse.
-CREATE TRIGGER dbo.tg_TonKho_ChiTietPXN ON dbo.Chi_tiet_PXN FOR INSERT, UPDATE, DELETE
+-- Ton_kho of each (Makho, Masp) pair in the caller's temp table #TonKho, the stock triggers' pairs.
+CREATE PROCEDURE dbo.sp_TinhTonKho_DS
 AS
 BEGIN
     DECLARE @makho nvarchar(30), @masp nvarchar(30)
-    DECLARE CurTonKho CURSOR LOCAL FOR
-        SELECT DISTINCT p.Makho, l.Masp FROM (SELECT IDSophieu, Masp FROM inserted UNION SELECT IDSophieu, Masp FROM deleted) l
-        INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = l.IDSophieu WHERE p.Makho IS NOT NULL AND l.Masp IS NOT NULL
+    DECLARE CurTonKho CURSOR LOCAL FOR SELECT DISTINCT Makho, Masp FROM #TonKho WHERE Makho IS NOT NULL AND Masp IS NOT NULL
     OPEN CurTonKho
     FETCH NEXT FROM CurTonKho INTO @makho, @masp
     WHILE @@FETCH_STATUS = 0
@@ -1094,25 +1092,26 @@ BEGIN
     DEALLOCATE CurTonKho
 END
 GO
+IF OBJECT_ID(N'dbo.tg_TonKho_ChiTietPXN', N'TR') IS NOT NULL DROP TRIGGER dbo.tg_TonKho_ChiTietPXN
+GO
+-- A voucher line added, changed or removed changes the stock of its product in its voucher's warehouse.
+CREATE TRIGGER dbo.tg_TonKho_ChiTietPXN ON dbo.Chi_tiet_PXN FOR INSERT, UPDATE, DELETE
+AS
+BEGIN
+    SELECT p.Makho, l.Masp INTO #TonKho FROM (SELECT IDSophieu, Masp FROM inserted UNION SELECT IDSophieu, Masp FROM deleted) l
+        INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = l.IDSophieu
+    EXEC dbo.sp_TinhTonKho_DS
+END
+GO
 IF OBJECT_ID(N'dbo.tg_TonKho_PhieuXN', N'TR') IS NOT NULL DROP TRIGGER dbo.tg_TonKho_PhieuXN
 GO
 -- A voucher cancelled (Huy) or restored, or moved to another warehouse, changes the stock of its lines.
 CREATE TRIGGER dbo.tg_TonKho_PhieuXN ON dbo.Phieu_Xuat_Nhap FOR UPDATE
 AS
 BEGIN
-    DECLARE @makho nvarchar(30), @masp nvarchar(30)
-    DECLARE CurTonKhoP CURSOR LOCAL FOR
-        SELECT DISTINCT v.Makho, c.Masp FROM (SELECT IDPhieuXN, Makho FROM inserted UNION SELECT IDPhieuXN, Makho FROM deleted) v
-        INNER JOIN dbo.Chi_tiet_PXN c ON c.IDSophieu = v.IDPhieuXN WHERE v.Makho IS NOT NULL AND c.Masp IS NOT NULL
-    OPEN CurTonKhoP
-    FETCH NEXT FROM CurTonKhoP INTO @makho, @masp
-    WHILE @@FETCH_STATUS = 0
-    BEGIN
-        EXEC dbo.sp_TinhTonKho_Sp @makho, @masp
-        FETCH NEXT FROM CurTonKhoP INTO @makho, @masp
-    END
-    CLOSE CurTonKhoP
-    DEALLOCATE CurTonKhoP
+    SELECT v.Makho, c.Masp INTO #TonKho FROM (SELECT IDPhieuXN, Makho FROM inserted UNION SELECT IDPhieuXN, Makho FROM deleted) v
+        INNER JOIN dbo.Chi_tiet_PXN c ON c.IDSophieu = v.IDPhieuXN
+    EXEC dbo.sp_TinhTonKho_DS
 END
 GO
 IF OBJECT_ID(N'dbo.sp_Loadsp') IS NOT NULL DROP PROCEDURE dbo.sp_Loadsp
