@@ -313,6 +313,9 @@ Public Class CareTests
             f.Close()
         Next
         Assert.Equal({truoc(0) + 2, truoc(1) - 4, truoc(2) - 2}, {ton("SP15A"), ton("SP15B"), ton("SP15C")})
+        ' A later voucher of a component recomputes its stock, which keeps the assemblies.
+        Chay("EXEC sp_TinhTonKho_Sp 'K15', 'SP15B'")
+        Assert.Equal(truoc(1) - 4, ton("SP15B"))
         main.Close()
     End Sub
 

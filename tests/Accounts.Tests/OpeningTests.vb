@@ -99,7 +99,8 @@ Public Class OpeningTests
             Bam(f, "SimpleButton4")
             Assert.Equal({"Đã cập nhật xong!"}, h.ThongBao)
             Assert.Equal(2, Dem("SELECT * FROM Ton_khoBackUp WHERE Makho = 'OBK' AND (Masp = 'OB2A' AND Toncuoi = 10 AND Dongia = 100 AND Vat = 0 OR Masp = 'OB2B' AND Toncuoi = 4 AND Dongia = 250 AND Vat = 10)"))
-            Assert.Equal(2, Dem("SELECT * FROM Ton_kho WHERE Makho = 'OBK' AND Ngay = '2026-01-01' AND (Masp = 'OB2A' AND Dongia = 100 OR Masp = 'OB2B' AND Dongia = 250)"))
+            ' The saved opening stock is in stock at once.
+            Assert.Equal(2, Dem("SELECT * FROM Ton_kho WHERE Makho = 'OBK' AND Ngay = '2026-01-01' AND (Masp = 'OB2A' AND Dongia = 100 AND Toncuoi = 10 OR Masp = 'OB2B' AND Dongia = 250 AND Toncuoi = 4)"))
             ' Without a warehouse nothing is saved.
             O(f, "cmbkho").EditValue = ""
             Bam(f, "SimpleButton4")

@@ -641,8 +641,9 @@ AS
     WHERE ISNULL(s.finish, 0) = 0
     ORDER BY s.TenSp
 GO
--- Completes an assembly slip once: the components leave the component warehouse, one product (with
--- its serial, as received goods) enters the product warehouse.
+-- Completes an assembly slip once: it is marked completed, so that the stock counts it (sp_TinhTonKho_Sp:
+-- the components leave the component warehouse, one product enters the product warehouse), and the
+-- product's serial is kept as received goods.
 IF OBJECT_ID(N'dbo.proc_HoanThanhLapRap') IS NOT NULL DROP PROCEDURE dbo.proc_HoanThanhLapRap
 GO
 CREATE PROCEDURE dbo.proc_HoanThanhLapRap @IdPhieuLapRap int
@@ -652,19 +653,12 @@ BEGIN
     SELECT @Masp = MaSanPham, @KhoSP = IdKhoSanPham, @KhoLK = IdKhoLinhKien, @Serial = Serial
     FROM dbo.tblPhieuLapRap WHERE Id = @IdPhieuLapRap AND ISNULL(IsHoanThanh, 0) = 0 AND ISNULL(IsHuy, 0) = 0
     IF @Masp IS NULL RETURN
-    INSERT INTO dbo.Ton_Kho (Makho, Masp, Tondau, Nhap, Xuat, Toncuoi)
-    SELECT DISTINCT @KhoLK, c.IdLinhKien, 0, 0, 0, 0 FROM dbo.tblPhieuLapRapChiTiet c
-    WHERE c.IdPhieuLapRap = @IdPhieuLapRap AND NOT EXISTS (SELECT * FROM dbo.Ton_Kho t WHERE t.Makho = @KhoLK AND t.Masp = c.IdLinhKien)
-    UPDATE dbo.Ton_Kho SET
-        Xuat = ISNULL(Xuat, 0) + (SELECT SUM(c.SoLuong) FROM dbo.tblPhieuLapRapChiTiet c WHERE c.IdPhieuLapRap = @IdPhieuLapRap AND c.IdLinhKien = Ton_Kho.Masp),
-        Toncuoi = ISNULL(Toncuoi, 0) - (SELECT SUM(c.SoLuong) FROM dbo.tblPhieuLapRapChiTiet c WHERE c.IdPhieuLapRap = @IdPhieuLapRap AND c.IdLinhKien = Ton_Kho.Masp)
-    WHERE Makho = @KhoLK AND Masp IN (SELECT IdLinhKien FROM dbo.tblPhieuLapRapChiTiet WHERE IdPhieuLapRap = @IdPhieuLapRap)
-    IF NOT EXISTS (SELECT * FROM dbo.Ton_Kho WHERE Makho = @KhoSP AND Masp = @Masp)
-        INSERT INTO dbo.Ton_Kho (Makho, Masp, Tondau, Nhap, Xuat, Toncuoi) VALUES (@KhoSP, @Masp, 0, 0, 0, 0)
-    UPDATE dbo.Ton_Kho SET Nhap = ISNULL(Nhap, 0) + 1, Toncuoi = ISNULL(Toncuoi, 0) + 1 WHERE Makho = @KhoSP AND Masp = @Masp
     IF ISNULL(@Serial, N'') <> N''
         INSERT INTO dbo.tbserial (idphieuxn, masp, serial, b_loai, b_tt, b_huy) VALUES (-@IdPhieuLapRap, @Masp, @Serial, 1, 0, 0)
     UPDATE dbo.tblPhieuLapRap SET IsHoanThanh = 1 WHERE Id = @IdPhieuLapRap
+    SELECT Makho, Masp INTO #TonKho FROM (SELECT @KhoSP AS Makho, @Masp AS Masp
+        UNION SELECT @KhoLK, IdLinhKien FROM dbo.tblPhieuLapRapChiTiet WHERE IdPhieuLapRap = @IdPhieuLapRap) l
+    EXEC dbo.sp_TinhTonKho_DS
 END
 GO
 
@@ -1056,7 +1050,8 @@ GO
 IF OBJECT_ID(N'dbo.sp_TinhTonKho_Sp') IS NOT NULL DROP PROCEDURE dbo.sp_TinhTonKho_Sp
 GO
 -- Ton_kho of one product in one warehouse from its opening stock (Ton_KhoBackUp.Toncuoi, as the
--- opening stock screen and Tonkhocuoiky keep it) and the lines of the vouchers not cancelled:
+-- opening stock screen and Tonkhocuoiky keep it), the lines of the vouchers not cancelled and the
+-- completed assembly slips not cancelled (one product in, its components out):
 -- Tondau = opening stock, Nhap = received, Xuat = issued, Toncuoi = Tondau + Nhap - Xuat.
 CREATE PROCEDURE dbo.sp_TinhTonKho_Sp @makho nvarchar(30), @masp nvarchar(30)
 AS
@@ -1069,6 +1064,10 @@ BEGIN
            @xuat = ISNULL(SUM(CASE WHEN p.Loaiphieu = 0 THEN c.Soluong ELSE 0 END), 0)
     FROM dbo.Chi_tiet_PXN c INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
     WHERE p.Makho = @makho AND c.Masp = @masp AND ISNULL(p.Huy, 0) = 0
+    SELECT @nhap = @nhap + COUNT(*) FROM dbo.tblPhieuLapRap
+    WHERE IdKhoSanPham = @makho AND MaSanPham = @masp AND IsHoanThanh = 1 AND ISNULL(IsHuy, 0) = 0
+    SELECT @xuat = @xuat + ISNULL(SUM(c.SoLuong), 0) FROM dbo.tblPhieuLapRapChiTiet c INNER JOIN dbo.tblPhieuLapRap l ON l.Id = c.IdPhieuLapRap
+    WHERE l.IdKhoLinhKien = @makho AND c.IdLinhKien = @masp AND l.IsHoanThanh = 1 AND ISNULL(l.IsHuy, 0) = 0
     UPDATE dbo.Ton_kho SET Tondau = @dau, Nhap = @nhap, Xuat = @xuat, Toncuoi = @dau + @nhap - @xuat
     WHERE Makho = @makho AND Masp = @masp
 END
@@ -1111,6 +1110,17 @@ AS
 BEGIN
     SELECT v.Makho, c.Masp INTO #TonKho FROM (SELECT IDPhieuXN, Makho FROM inserted UNION SELECT IDPhieuXN, Makho FROM deleted) v
         INNER JOIN dbo.Chi_tiet_PXN c ON c.IDSophieu = v.IDPhieuXN
+    EXEC dbo.sp_TinhTonKho_DS
+END
+GO
+IF OBJECT_ID(N'dbo.tg_TonKho_BackUp', N'TR') IS NOT NULL DROP TRIGGER dbo.tg_TonKho_BackUp
+GO
+-- The opening stock set (the opening stock screen, the product screen) or added (a new product or
+-- warehouse) changes the stock. Not on delete: the callers delete the Ton_kho row themselves.
+CREATE TRIGGER dbo.tg_TonKho_BackUp ON dbo.Ton_KhoBackUp FOR INSERT, UPDATE
+AS
+BEGIN
+    SELECT Makho, Masp INTO #TonKho FROM inserted
     EXEC dbo.sp_TinhTonKho_DS
 END
 GO
