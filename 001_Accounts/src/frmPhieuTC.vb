@@ -55,6 +55,7 @@ Public Class frmPhieuTC
             Ctrl_Enable(Me, Kieu.Capnhat)
             rdbThu.Enabled = False
             rdbChi.Enabled = False
+            chkTiengui.Enabled = False
         Else
             rdbThu.Checked = blnLoaiphieu
             rdbChi.Checked = Not blnLoaiphieu
@@ -128,6 +129,7 @@ Public Class frmPhieuTC
     Private Sub btnThem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnThem.Click
         rdbThu.Enabled = True
         rdbChi.Enabled = True
+        chkTiengui.Enabled = True
         Nhapmoi()
     End Sub
 
@@ -169,6 +171,7 @@ Public Class frmPhieuTC
             Ctrl_Enable(Me, Kieu.Capnhat)
             rdbThu.Enabled = False
             rdbChi.Enabled = False
+            chkTiengui.Enabled = False
             btnIn.Enabled = True
         End If
     End Sub

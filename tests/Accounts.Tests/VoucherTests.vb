@@ -128,39 +128,52 @@ Public Class VoucherTests
 
     ''' <summary>
     ''' The database that the fixture's first run made (TaoCSDL) holds the carry-forward date, the walk-in
-    ''' customer that the retail sale presets and the cash fund 1TM: cash vouchers move the fund's balance
-    ''' of the day, bank money stays out of it and shows in the daily summary's bank column.
+    ''' customer that the retail sale presets and the cash and bank funds: cash vouchers move the cash fund's
+    ''' balance of the day, bank money the bank fund's, which shows in the daily summary's bank column; the
+    ''' fund rebuild from the new database's carry-forward date keeps the day's vouchers.
     ''' </summary>
     <Fact>
     Public Sub ANewDatabaseHoldsTheRowsThatCashVouchersAndTheRetailSaleUse()
         Using h As New HopThoai
             DuLieu()
+            Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", CoSoDuLieu.NgayKetChuyen)
             Assert.Equal(1, Dem("SELECT * FROM Ket_chuyen"))
-            Assert.Equal(1, Dem("SELECT * FROM Don_Vi d INNER JOIN Khach_Hang k ON k.Madv = d.Madv WHERE d.Madv = '10' AND k.MaKh = '10'"))
-            Assert.Equal(1, Dem("SELECT * FROM CTQuy WHERE Maquy = '1TM'"))
-            Dim quy As Func(Of Double) = Function() CDbl(GiaTri("SELECT ISNULL(SUM(ToncuoiVND), 0) FROM Ton_quy WHERE Maquy = '1TM' AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), GETDATE(), 101)"))
-            Dim truoc As Double = quy()
+            Assert.Equal(1, Dem("SELECT * FROM Don_Vi d INNER JOIN Khach_Hang k ON k.Madv = d.Madv WHERE d.Madv = '10' AND d.loaikh = 0 AND k.MaKh = '10'"))
+            Dim quy As Func(Of String, Double) = Function(ma) CDbl(GiaTri("SELECT ISNULL(SUM(ToncuoiVND), 0) FROM Ton_quy WHERE Maquy = @p0 AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), GETDATE(), 101)", ma))
+            Dim truoc As Double = quy("1TM"), truocTG As Double = quy("QTG")
             Dim main As New frmMain
             main.Show()
             Dim ban As frmPhieuXN = MoPhieu(main, "Phiếu xuất bán lẻ")
             Assert.Equal({"10", "10"}, {CStr(O(ban, "scbodvi").EditValue), CStr(O(ban, "scbokh").EditValue)})
             ban.Close()
             Dim f As frmPhieuTC = MoMenu(main, "Chứng từ", "Phiếu thu chi")
+            Dim phieu As Action(Of Object()) = Sub(p)
+                                                   Bam(f, "btnThem")
+                                                   CType(IIf(p(0), O(f, "rdbThu"), O(f, "rdbChi")), RadioButton).Checked = True
+                                                   O(f, "chkTiengui").Checked = p(3)
+                                                   O(f, "cmbMaTC").EditValue = p(1)
+                                                   O(f, "cmbDonvi").EditValue = "DV12"
+                                                   O(f, "txtSotien").Text = p(2)
+                                                   Bam(f, "btnCap_nhat")
+                                               End Sub
             For Each p As Object() In {New Object() {True, "2TPX", "500,000", False}, New Object() {False, "2CPN", "200,000", False}, New Object() {True, "2TPX", "70,000", True}}
-                Bam(f, "btnThem")
-                CType(IIf(p(0), O(f, "rdbThu"), O(f, "rdbChi")), RadioButton).Checked = True
-                O(f, "chkTiengui").Checked = p(3)
-                O(f, "cmbMaTC").EditValue = p(1)
-                O(f, "cmbDonvi").EditValue = "DV12"
-                O(f, "txtSotien").Text = p(2)
-                Bam(f, "btnCap_nhat")
+                phieu(p)
             Next
-            Assert.Equal(300000.0, quy() - truoc)
+            Assert.Equal({300000.0, 70000.0}, {quy("1TM") - truoc, quy("QTG") - truocTG})
+            ' A saved voucher keeps its fund.
+            Bam(f, "btnSua")
+            Assert.False(O(f, "chkTiengui").Enabled)
+            Bam(f, "btnHuy")
             Dim ngay As Form = MoMenu(main, "Báo cáo kho", "Quản lý tổng hợp hàng ngày")
             Bam(ngay, "BtnXem")
             Assert.Equal("70,000", O(ngay, "txtthunganhang").Text)
+            Dim truocTinhLai As Double = quy("1TM")
+            Bam(MoMenu(main, "Tài sản cố định", "Hoạch toán vốn doanh nghiệp"), "btnSua")
+            Assert.Equal(truocTinhLai, quy("1TM"))
+            phieu(New Object() {True, "2TPX", "500,000", False})
+            Assert.Equal(truocTinhLai + 500000, quy("1TM"))
             main.Close()
-            Assert.Empty(h.ThongBao)
+            Assert.Equal({"Đã tính xong tồn quỹ  "}, h.ThongBao)
         End Using
     End Sub
 

@@ -412,22 +412,26 @@ IF NOT EXISTS (SELECT * FROM dbo.CaiDat WHERE Ten = N'biendo')
 -- The one row that frmTen_menu_Baocao's UPDATE (no WHERE) fills with the company header of the reports.
 IF NOT EXISTS (SELECT * FROM dbo.rpt_loadreports)
     INSERT INTO dbo.rpt_loadreports (vt) VALUES (NULL)
--- The carry-forward date (the first row of Ket_chuyen is read): the day the database is created.
+-- The carry-forward date (the first row of Ket_chuyen is read): the day before the database is
+-- created, so that the fund rebuild (Tonquycuoiky), which takes that day as closed, keeps the first day.
 IF NOT EXISTS (SELECT * FROM dbo.Ket_chuyen)
-    INSERT INTO dbo.Ket_chuyen (ID, Ngayketchuyen) VALUES (1, CAST(CONVERT(char(10), GETDATE(), 101) AS datetime))
+    INSERT INTO dbo.Ket_chuyen (ID, Ngayketchuyen) VALUES (1, DATEADD(day, -1, CAST(CONVERT(char(10), GETDATE(), 101) AS datetime)))
 -- The walk-in customer, code 10, as unit and contact (blank address and phone, as the screens save
 -- them): the retail sale presets it and the lists keep it.
 IF NOT EXISTS (SELECT * FROM dbo.Don_Vi WHERE Madv = N'10')
-    INSERT INTO dbo.Don_Vi (Madv, Tenvt, TenDv, Khoano, Capkh, Hanmucno, finish) VALUES (N'10', N'Khách lẻ', N'Khách lẻ', 0, 0, 0, 0)
+    INSERT INTO dbo.Don_Vi (Madv, Tenvt, TenDv, Khoano, Capkh, Hanmucno, finish, loaikh) VALUES (N'10', N'Khách lẻ', N'Khách lẻ', 0, 0, 0, 0, 0)
 IF NOT EXISTS (SELECT * FROM dbo.Khach_Hang WHERE MaKh = N'10')
     INSERT INTO dbo.Khach_Hang (MaKh, TenKh, Dia_chi, Madv, Tel) VALUES (N'10', N'Khách lẻ', N'', N'10', N'')
--- The cash fund 1TM of every cash voucher, with its opening balance (0) on the carry-forward date:
--- Pro_ThemPhieuTC and Pro_TinhTonquy only post to and carry forward funds that have Ton_quy rows.
+-- The cash fund 1TM of every cash voucher and the deposit fund QTG of bank money, each with its opening
+-- balance (0) on the carry-forward date: Pro_ThemPhieuTC and Pro_TinhTonquy only post to and carry
+-- forward funds that have Ton_quy rows.
 IF NOT EXISTS (SELECT * FROM dbo.CTQuy WHERE Maquy = N'1TM')
     INSERT INTO dbo.CTQuy (Maquy, Tenquy) VALUES (N'1TM', N'Tiền mặt')
-IF NOT EXISTS (SELECT * FROM dbo.Ton_quy WHERE Maquy = N'1TM')
-    INSERT INTO dbo.Ton_quy (Maquy, Ngay, TondauUSD, ThuUSD, ChiUSD, ToncuoiUSD, TondauVND, ThuVND, ChiVND, ToncuoiVND)
-        SELECT TOP 1 N'1TM', Ngayketchuyen, 0, 0, 0, 0, 0, 0, 0, 0 FROM dbo.Ket_chuyen
+IF NOT EXISTS (SELECT * FROM dbo.CTQuy WHERE Maquy = N'QTG')
+    INSERT INTO dbo.CTQuy (Maquy, Tenquy) VALUES (N'QTG', N'Tiền gửi ngân hàng')
+INSERT INTO dbo.Ton_quy (Maquy, Ngay, TondauUSD, ThuUSD, ChiUSD, ToncuoiUSD, TondauVND, ThuVND, ChiVND, ToncuoiVND)
+    SELECT q.Maquy, (SELECT TOP 1 Ngayketchuyen FROM dbo.Ket_chuyen), 0, 0, 0, 0, 0, 0, 0, 0 FROM dbo.CTQuy q
+    WHERE q.Maquy IN (N'1TM', N'QTG') AND NOT EXISTS (SELECT * FROM dbo.Ton_quy t WHERE t.Maquy = q.Maquy)
 GO
 
 -- Fixed assets and enterprise capital (issue 18)
