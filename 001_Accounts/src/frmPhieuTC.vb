@@ -12,7 +12,7 @@ Public Class frmPhieuTC
     Public congno As Boolean
     Private blnType As Boolean
 
-    Friend WithEvents Grb As New GroupBox With {.Text = "", .Dock = DockStyle.Top, .Height = 250}
+    Friend WithEvents Grb As New GroupBox With {.Name = "Grb", .Text = "", .Dock = DockStyle.Top, .Height = 250}
     Friend WithEvents rdbThu As New RadioButton With {.Text = "Phiếu thu", .Left = 120, .Top = 15, .Width = 100}
     Friend WithEvents rdbChi As New RadioButton With {.Text = "Phiếu chi", .Left = 230, .Top = 15, .Width = 100}
     Friend WithEvents chkTiengui As New CheckBox With {.Text = "Tiền gửi ngân hàng", .Left = 350, .Top = 15, .Width = 150}
@@ -23,11 +23,11 @@ Public Class frmPhieuTC
     Friend WithEvents cmbKhachhang As New DevExpress.XtraEditors.LookUpEdit With {.Left = 120, .Top = 135, .Width = 380}
     Friend WithEvents txtSotien As New DevExpress.XtraEditors.TextEdit With {.Left = 120, .Top = 165, .Width = 180}
     Friend WithEvents txtGhichu As New DevExpress.XtraEditors.TextEdit With {.Left = 120, .Top = 195, .Width = 380}
-    Friend WithEvents btnThem As New DevExpress.XtraEditors.SimpleButton With {.Text = "Thêm", .Left = 10, .Top = 265, .Width = 75}
-    Friend WithEvents btnSua As New DevExpress.XtraEditors.SimpleButton With {.Text = "Sửa", .Left = 90, .Top = 265, .Width = 75}
-    Friend WithEvents btnCap_nhat As New DevExpress.XtraEditors.SimpleButton With {.Text = "Cập nhật", .Left = 170, .Top = 265, .Width = 75}
-    Friend WithEvents btnHuy As New DevExpress.XtraEditors.SimpleButton With {.Text = "Hủy bỏ", .Left = 250, .Top = 265, .Width = 75}
-    Friend WithEvents btnXoa As New DevExpress.XtraEditors.SimpleButton With {.Text = "Xóa phiếu", .Left = 330, .Top = 265, .Width = 75}
+    Friend WithEvents btnThem As New DevExpress.XtraEditors.SimpleButton With {.Name = "btnThem", .Text = "Thêm", .Left = 10, .Top = 265, .Width = 75}
+    Friend WithEvents btnSua As New DevExpress.XtraEditors.SimpleButton With {.Name = "btnSua", .Text = "Sửa", .Left = 90, .Top = 265, .Width = 75}
+    Friend WithEvents btnCap_nhat As New DevExpress.XtraEditors.SimpleButton With {.Name = "btnCap_nhat", .Text = "Cập nhật", .Left = 170, .Top = 265, .Width = 75}
+    Friend WithEvents btnHuy As New DevExpress.XtraEditors.SimpleButton With {.Name = "btnHuy", .Text = "Hủy bỏ", .Left = 250, .Top = 265, .Width = 75}
+    Friend WithEvents btnXoa As New DevExpress.XtraEditors.SimpleButton With {.Name = "btnXoa", .Text = "Xóa phiếu", .Left = 330, .Top = 265, .Width = 75}
     Friend WithEvents btnIn As New DevExpress.XtraEditors.SimpleButton With {.Text = "In", .Left = 410, .Top = 265, .Width = 75}
     Friend WithEvents btnThoat As New DevExpress.XtraEditors.SimpleButton With {.Text = "Thoát", .Left = 490, .Top = 265, .Width = 75}
 
@@ -51,8 +51,8 @@ Public Class frmPhieuTC
     Private Sub frmPhieuTC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Load_ComboBox("SELECT Madv,Tendv From Don_vi order by Tendv", cmbDonvi, CnnKetoan, True)
         If IDPhieuTC <> 0 Then
-            Load_Data()
             Ctrl_Enable(Me, Kieu.Capnhat)
+            Load_Data()
             rdbThu.Enabled = False
             rdbChi.Enabled = False
             chkTiengui.Enabled = False

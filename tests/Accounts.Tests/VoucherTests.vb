@@ -100,6 +100,95 @@ Public Class VoucherTests
             Assert.Empty(h.ThongBao)
         End Using
     End Sub
+
+    Private Shared Function TonQuy(ByVal maquy As String) As Double
+        Return CDbl(GiaTri("SELECT ISNULL(SUM(ToncuoiVND), 0) FROM Ton_quy WHERE Maquy = @p0 AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), GETDATE(), 101)", maquy))
+    End Function
+
+    ''' <summary>A cash receipt of today through Phiếu thu chi: Thêm, reason, unit, amount, Cập nhật.</summary>
+    Private Shared Sub PhieuThu(ByVal f As frmPhieuTC, ByVal sotien As String)
+        Bam(f, "btnThem")
+        O(f, "cmbMaTC").EditValue = "2TPX"
+        O(f, "cmbDonvi").EditValue = "DV12"
+        O(f, "txtSotien").Text = sotien
+        Bam(f, "btnCap_nhat")
+    End Sub
+
+    ''' <summary>Which of the controls ten of a screen are enabled.</summary>
+    Private Shared Function BatTat(ByVal f As Form, ByVal ParamArray ten() As String) As Boolean()
+        Return ten.Select(Function(t) CType(O(f, t), Control).Enabled).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' After a day with two cash receipts, the next day's first voucher, whose save makes that day's
+    ''' Hach_toan_von_DN row in trigger CongNo1, is held under its own id: it counts (Huy 0), and Sửa
+    ''' changes it alone and posts the difference to 1TM.
+    ''' </summary>
+    <Fact>
+    Public Sub TheDaysFirstCashVoucherIsHeldUnderItsOwnId()
+        Using h As New HopThoai
+            DuLieu()
+            Chay("INSERT INTO Phieu_Thu_Chi (Sophieu, Loaiphieu, Tiengui, Ngay, MaTC, Madv, Maquy, SotienVND, Tygia, Quydoi, Huy) " &
+                 "SELECT 3100001, 1, 0, @p0, '2TPX', 'DV12', '1TM', 10000, 1, 10000, 0 UNION ALL SELECT 3100002, 1, 0, @p0, '2TPX', 'DV12', '1TM', 10000, 1, 10000, 0", NgaySVr().AddDays(-1))
+            Chay("DELETE FROM Hach_toan_von_DN WHERE DATEDIFF(day, Ngay, GETDATE()) = 0")
+            Dim truoc As Double = TonQuy("1TM")
+            Dim main As New frmMain
+            main.Show()
+            Dim f As frmPhieuTC = MoMenu(main, "Chứng từ", "Phiếu thu chi")
+            PhieuThu(f, "100,000")
+            Assert.Equal(CLng(GiaTri("SELECT MAX(IDSophieu) FROM Phieu_Thu_Chi")), f.IDPhieuTC)
+            Assert.Equal(100000.0, CDbl(GiaTri("SELECT SotienVND FROM Phieu_Thu_Chi WHERE IDSophieu = @p0 AND Huy = 0", f.IDPhieuTC)))
+            Bam(f, "btnSua")
+            O(f, "txtSotien").Text = "150,000"
+            Bam(f, "btnCap_nhat")
+            Assert.Equal(150000.0, CDbl(GiaTri("SELECT SotienVND FROM Phieu_Thu_Chi WHERE IDSophieu = @p0", f.IDPhieuTC)))
+            Assert.Equal(150000.0, TonQuy("1TM") - truoc)
+            Assert.Equal(2, CInt(GiaTri("SELECT COUNT(*) FROM Phieu_Thu_Chi WHERE Sophieu IN (3100001, 3100002) AND SotienVND = 10000")))
+            main.Close()
+            Assert.Empty(h.ThongBao)
+        End Using
+    End Sub
+
+    ''' <summary>A saved cash voucher is closed to edits until Sửa; Xóa phiếu is offered once it is saved.</summary>
+    <Fact>
+    Public Sub ASavedCashVoucherOpensToEditsOnlyThroughSua()
+        Using h As New HopThoai
+            DuLieu()
+            Dim main As New frmMain
+            main.Show()
+            Dim f As frmPhieuTC = MoMenu(main, "Chứng từ", "Phiếu thu chi")
+            Assert.Equal({True, True, False}, BatTat(f, "txtSotien", "btnCap_nhat", "btnXoa"))
+            PhieuThu(f, "20,000")
+            Assert.Equal({False, False, True, True, True}, BatTat(f, "txtSotien", "btnCap_nhat", "btnThem", "btnSua", "btnXoa"))
+            Bam(f, "btnSua")
+            Assert.Equal({True, True, False}, BatTat(f, "txtSotien", "btnCap_nhat", "btnXoa"))
+            main.Close()
+            Assert.Empty(h.ThongBao)
+        End Using
+    End Sub
+
+    ''' <summary>Xóa phiếu cancels a saved receipt and takes it out of 1TM; the cancelled voucher opens locked.</summary>
+    <Fact>
+    Public Sub XoaPhieuCancelsAReceiptAndTheCancelledVoucherOpensLocked()
+        Using h As New HopThoai(DialogResult.Yes)
+            DuLieu()
+            Dim main As New frmMain
+            main.Show()
+            Dim f As frmPhieuTC = MoMenu(main, "Chứng từ", "Phiếu thu chi")
+            PhieuThu(f, "50,000")
+            Dim truoc As Double = TonQuy("1TM")
+            Bam(f, "btnXoa")
+            Assert.Equal(1, CInt(GiaTri("SELECT COUNT(*) FROM Phieu_Thu_Chi WHERE IDSophieu = @p0 AND Huy = 1", f.IDPhieuTC)))
+            Assert.Equal(truoc - 50000, TonQuy("1TM"))
+            Dim lai As New frmPhieuTC With {.IDPhieuTC = f.IDPhieuTC}
+            lai.Show()
+            Assert.Equal({False, False, False}, BatTat(lai, "btnSua", "btnXoa", "btnCap_nhat"))
+            lai.Close()
+            main.Close()
+            Assert.Equal({"Bạn có thật sự muốn xoá phiếu này không"}, h.ThongBao)
+        End Using
+    End Sub
+
     ''' <summary>The stock of a product starts from its opening stock (Tồn kho đầu kỳ): 10 + 7 - 7 leaves 10 to issue.</summary>
     <Fact>
     Public Sub TheStockStartsFromTheOpeningStock()
@@ -139,7 +228,7 @@ Public Class VoucherTests
             Chay("UPDATE Ket_chuyen SET Ngayketchuyen = @p0", CoSoDuLieu.NgayKetChuyen)
             Assert.Equal(1, Dem("SELECT * FROM Ket_chuyen"))
             Assert.Equal(1, Dem("SELECT * FROM Don_Vi d INNER JOIN Khach_Hang k ON k.Madv = d.Madv WHERE d.Madv = '10' AND d.loaikh = 0 AND k.MaKh = '10'"))
-            Dim quy As Func(Of String, Double) = Function(ma) CDbl(GiaTri("SELECT ISNULL(SUM(ToncuoiVND), 0) FROM Ton_quy WHERE Maquy = @p0 AND CONVERT(char(10), Ngay, 101) = CONVERT(char(10), GETDATE(), 101)", ma))
+            Dim quy As Func(Of String, Double) = AddressOf TonQuy
             Dim truoc As Double = quy("1TM"), truocTG As Double = quy("QTG")
             Dim main As New frmMain
             main.Show()

@@ -201,7 +201,7 @@ namespace SqlServerStandIn.Engine
         /// <summary>Runs the statements of a batch; an error that aborts the batch ends it here.</summary>
         void RunTop(IList<TSqlStatement> stmts)
         {
-            try { ExecList(stmts); }
+            try { ExecBody(stmts); }
             catch (TsqlError e) { Report(e, null); }
             catch (SqliteException e) { Report(Map(e, null), null); }
             catch (Exception e) when (!(e is OutOfMemoryException)) { Report(new TsqlError(50000, e.Message, 16, true), null); }
@@ -430,6 +430,25 @@ namespace SqlServerStandIn.Engine
         }
 
         // ---------------------------------------------------------------- interpreter
+
+        /// <summary>Runs a batch or a procedure, function or trigger body. As in SQL Server, a variable is known from
+        /// its DECLARE to the end of the body whichever branch runs, so every variable its DECLAREs name exists (NULL)
+        /// before it starts; a DECLARE then only sets its initial value.</summary>
+        Flow ExecBody(IList<TSqlStatement> list)
+        {
+            var found = new DeclarationFinder();
+            foreach (var st in list) st.Accept(found);
+            foreach (var d in found.Declarations)
+                if (cur.FindVar(d.VariableName.Value) == null && !(d.DataType is SqlDataTypeReference sd && sd.SqlDataTypeOption == SqlDataTypeOption.Cursor))
+                    cur.Declare(d.VariableName.Value, TType.FromDataType(d.DataType, false));
+            return ExecList(list);
+        }
+
+        sealed class DeclarationFinder : TSqlFragmentVisitor
+        {
+            public readonly List<DeclareVariableElement> Declarations = new List<DeclareVariableElement>();
+            public override void Visit(DeclareVariableStatement n) => Declarations.AddRange(n.Declarations);
+        }
 
         Flow ExecList(IList<TSqlStatement> list)
         {
@@ -810,7 +829,7 @@ namespace SqlServerStandIn.Engine
             if (script == null) { error = 102; return; }
             var saved = cur;
             cur = f;
-            try { foreach (var b in script.Batches) ExecList(b.Statements); }
+            try { foreach (var b in script.Batches) ExecBody(b.Statements); }
             finally { EndFrame(f); cur = saved; }
         }
 
@@ -826,7 +845,7 @@ namespace SqlServerStandIn.Engine
             var saved = cur;
             bool savedNocount = nocount;
             cur = f;
-            try { ExecList(proc.StatementList?.Statements ?? new List<TSqlStatement>()); }
+            try { ExecBody(proc.StatementList?.Statements ?? new List<TSqlStatement>()); }
             finally { EndFrame(f); cur = saved; nocount = savedNocount; }
             foreach (var (a, v) in bound) a.Result = v.Value;
             return f.ReturnStatus ?? 0;
@@ -903,7 +922,7 @@ namespace SqlServerStandIn.Engine
             var script = Parse((string)stmt.Value ?? "");
             if (script == null) return 0;
             cur = f;
-            try { foreach (var b in script.Batches) ExecList(b.Statements); }
+            try { foreach (var b in script.Batches) ExecBody(b.Statements); }
             finally { EndFrame(f); cur = saved; nocount = savedNocount; }
             foreach (var (a, v) in bound) a.Result = v.Value;
             return 0;
@@ -921,7 +940,7 @@ namespace SqlServerStandIn.Engine
                     f.Declare(fn.Parameters[i].VariableName.Value, TType.FromDataType(fn.Parameters[i].DataType, false)).Value = i < args.Length ? args[i] : null;
                 var saved = cur; int savedTry = tryDepth;
                 cur = f; tryDepth = 1;
-                try { ExecList(fn.StatementList.Statements); }
+                try { ExecBody(fn.StatementList.Statements); }
                 finally { EndFrame(f); cur = saved; tryDepth = savedTry; }
                 return f.ReturnValue;
             });

@@ -123,7 +123,7 @@ namespace SqlServerStandIn.Engine
                 bool savedNocount = nocount;
                 cur = f;
                 rowcount = count;
-                try { ExecList(trg.StatementList.Statements); }
+                try { ExecBody(trg.StatementList.Statements); }
                 finally { EndFrame(f); cur = saved; nocount = savedNocount; }
             }
             TryRaw("DROP TABLE IF EXISTS " + ins);
