@@ -272,4 +272,56 @@ Public Class StockReportTests
         End Using
         main.Close()
     End Sub
+
+    Private Shared lapRapCo As Boolean
+
+    ''' <summary>
+    ''' On the 25th, SPL1 = 2 x SPL2 + 1 x SPL3 is assembled from warehouse KL1 (opening stock of SPL2 and
+    ''' SPL3 10 each) into KL2 and completed as Hoàn thành completes it, then 5 SPL2 are received into KL1.
+    ''' </summary>
+    Private Shared Sub LapRap()
+        If lapRapCo Then Return
+        lapRapCo = True
+        Chay("INSERT INTO Kho_Hang(Makho,TenKho) VALUES('KL1',N'Kho KL1') INSERT INTO Kho_Hang(Makho,TenKho) VALUES('KL2',N'Kho KL2')")
+        For Each sp As String In {"SPL1", "SPL2", "SPL3"}
+            Chay("INSERT INTO San_Pham(MaSP,TenSp,DonVT) VALUES(@p0,@p0,N'Cái')", sp)
+        Next
+        Chay("INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('KL1','SPL2',0,10) INSERT INTO Ton_KhoBackUp(Makho,Masp,Tondau,Toncuoi) VALUES('KL1','SPL3',0,10)")
+        Chay("DECLARE @id int INSERT INTO tblPhieuLapRap(SoPhieu,NgayLap,MaSanPham,IsHoanThanh,IsHuy,IdKhoSanPham,IdKhoLinhKien) VALUES(3200001,@p0,'SPL1',0,0,'KL2','KL1') " &
+             "SET @id = SCOPE_IDENTITY() INSERT INTO tblPhieuLapRapChiTiet(IdPhieuLapRap,IdLinhKien,SoLuong) VALUES(@id,'SPL2',2) " &
+             "INSERT INTO tblPhieuLapRapChiTiet(IdPhieuLapRap,IdLinhKien,SoLuong) VALUES(@id,'SPL3',1) EXEC proc_HoanThanhLapRap @id", New Date(2013, 3, 25))
+        ReportTests.Phieu(920005, True, 25, "KL1", "STDV", "STKH", 500, {"SPL2", 5, 100, 0})
+    End Sub
+
+    ''' <summary>Thống kê tồn kho counts a completed assembly as Ton_kho does: in and out in its period, in the opening stock after it.</summary>
+    <Fact>
+    Public Sub StockByPeriodCountsCompletedAssemblies()
+        LapRap()
+        Dim main As New frmMain
+        main.Show()
+        Using h As New HopThoai
+            Dim f As Form = MoMenu(main, "Báo cáo kho", "Thống kê tồn kho")
+            Dim xem As Func(Of Date, String, Double()()) = Function(tuNgay, kho)
+                                                              O(f, "Date_tungay").DateTime = tuNgay
+                                                              O(f, "Date_denngay").DateTime = den
+                                                              O(f, "cmbkho").EditValue = kho
+                                                              Bam(f, "btnXem")
+                                                              Return Bang(O(f, "DataGrid1")).Rows.Cast(Of DataRow).Select(Function(r) So(r, "TONDAUKY", "SoluongN", "SoluongX", "TONCUOI")).ToArray()
+                                                          End Function
+            Assert.Equal({New Double() {10, 5, 2, 13}, New Double() {10, 0, 1, 9}}, xem(tu, "KL1"))
+            Assert.Equal({New Double() {0, 1, 0, 1}}, xem(tu, "KL2"))
+            Assert.Equal({New Double() {13, 0, 0, 13}, New Double() {9, 0, 0, 9}}, xem(New Date(2013, 3, 26), "KL1"))
+            f.Close()
+            Assert.Empty(h.ThongBao)
+        End Using
+        main.Close()
+    End Sub
+
+    ''' <summary>The stock at the end of the day before the assembly (sp_checktonkho, as the issue screen asks it) is without it.</summary>
+    <Fact>
+    Public Sub TheStockAtTheDayBeforeAnAssemblyIsWithoutIt()
+        LapRap()
+        Dim ton As Func(Of String, String, Double) = Function(kho, masp) CDbl(ManHinh.Bang("EXEC sp_checktonkho @p0, @p1, @p2", New Date(2013, 3, 24), kho, masp).Rows(0)("Toncuoi"))
+        Assert.Equal({10.0, 10.0, 0.0}, {ton("KL1", "SPL2"), ton("KL1", "SPL3"), ton("KL2", "SPL1")})
+    End Sub
 End Class

@@ -364,6 +364,17 @@ SELECT t.sophieu, t.masp, t.barcode, p.Loaiphieu AS loaiphieu, p.Huy AS huy
 FROM dbo.tb_phieuxuatnhap_bacode t
 INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = t.sophieu
 GO
+IF OBJECT_ID(N'dbo.v_TonKho_LapRap', N'V') IS NOT NULL DROP VIEW dbo.v_TonKho_LapRap
+GO
+-- The stock moves of the completed assembly slips not cancelled, on the slip's day: one product into
+-- IdKhoSanPham (Nhap), each component's SoLuong out of IdKhoLinhKien (Xuat).
+CREATE VIEW dbo.v_TonKho_LapRap AS
+SELECT l.IdKhoSanPham AS Makho, l.MaSanPham AS Masp, l.NgayLap AS Ngay, CAST(1 AS float) AS Nhap, CAST(0 AS float) AS Xuat
+FROM dbo.tblPhieuLapRap l WHERE l.IsHoanThanh = 1 AND ISNULL(l.IsHuy, 0) = 0
+UNION ALL
+SELECT l.IdKhoLinhKien, c.IdLinhKien, l.NgayLap, 0, c.SoLuong
+FROM dbo.tblPhieuLapRapChiTiet c INNER JOIN dbo.tblPhieuLapRap l ON l.Id = c.IdPhieuLapRap WHERE l.IsHoanThanh = 1 AND ISNULL(l.IsHuy, 0) = 0
+GO
 IF OBJECT_ID(N'dbo.fLocDauTiengViet', N'FN') IS NOT NULL DROP FUNCTION dbo.fLocDauTiengViet
 GO
 -- The text without Vietnamese diacritics ("Bàn phím" gives "Ban phim"), for accent-free search.
@@ -1037,7 +1048,7 @@ GO
 IF OBJECT_ID(N'dbo.fn_TonKho', N'FN') IS NOT NULL DROP FUNCTION dbo.fn_TonKho
 GO
 -- Stock of a product in a warehouse at the end of the day @ngay: Ton_kho.Toncuoi (now) less what the
--- vouchers of later days brought in, plus what they took out.
+-- vouchers and assembly slips of later days brought in, plus what they took out.
 CREATE FUNCTION dbo.fn_TonKho (@makho nvarchar(30), @masp nvarchar(30), @ngay datetime)
 RETURNS float
 AS
@@ -1048,6 +1059,7 @@ BEGIN
     SELECT @ton = @ton - ISNULL(SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE -c.Soluong END), 0)
     FROM dbo.Chi_tiet_PXN c INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
     WHERE p.Makho = @makho AND c.Masp = @masp AND ISNULL(p.Huy, 0) = 0 AND p.Ngay >= @sau
+    SELECT @ton = @ton - ISNULL(SUM(Nhap - Xuat), 0) FROM dbo.v_TonKho_LapRap WHERE Makho = @makho AND Masp = @masp AND Ngay >= @sau
     RETURN @ton
 END
 GO
@@ -1068,10 +1080,7 @@ BEGIN
            @xuat = ISNULL(SUM(CASE WHEN p.Loaiphieu = 0 THEN c.Soluong ELSE 0 END), 0)
     FROM dbo.Chi_tiet_PXN c INNER JOIN dbo.Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
     WHERE p.Makho = @makho AND c.Masp = @masp AND ISNULL(p.Huy, 0) = 0
-    SELECT @nhap = @nhap + COUNT(*) FROM dbo.tblPhieuLapRap
-    WHERE IdKhoSanPham = @makho AND MaSanPham = @masp AND IsHoanThanh = 1 AND ISNULL(IsHuy, 0) = 0
-    SELECT @xuat = @xuat + ISNULL(SUM(c.SoLuong), 0) FROM dbo.tblPhieuLapRapChiTiet c INNER JOIN dbo.tblPhieuLapRap l ON l.Id = c.IdPhieuLapRap
-    WHERE l.IdKhoLinhKien = @makho AND c.IdLinhKien = @masp AND l.IsHoanThanh = 1 AND ISNULL(l.IsHuy, 0) = 0
+    SELECT @nhap = @nhap + ISNULL(SUM(Nhap), 0), @xuat = @xuat + ISNULL(SUM(Xuat), 0) FROM dbo.v_TonKho_LapRap WHERE Makho = @makho AND Masp = @masp
     UPDATE dbo.Ton_kho SET Tondau = @dau, Nhap = @nhap, Xuat = @xuat, Toncuoi = @dau + @nhap - @xuat
     WHERE Makho = @makho AND Masp = @masp
 END
@@ -1479,7 +1488,8 @@ FROM (SELECT a.Madv, a.tenvt AS Tenvt, a.TenDv, a.Tel, ISNULL(a.Hanmucno, 0) AS 
 ORDER BY t.Madv
 GO
 -- Stock of the period per product (of one warehouse, or all): opening = Ton_KhoBackUp.Toncuoi (stock at
--- the carry-forward) + the lines before @tungay; in, out = the lines of the period; closing = opening + in - out.
+-- the carry-forward) + the lines and completed assembly slips before @tungay; in, out = those of the period;
+-- closing = opening + in - out.
 -- dongian: the latest receipt price up to @denngay (sp_tinhtonkho, _giamoi) or the average of the opening
 -- stock and the receipts up to @denngay (@giatb = 1: _TB).
 IF OBJECT_ID(N'dbo.sp_tinhtonkho') IS NOT NULL DROP PROCEDURE dbo.sp_tinhtonkho
@@ -1493,11 +1503,14 @@ SELECT t.Masp, t.Mahanghoa, t.TenSp AS Tensp, t.TenNhom AS Tennhom, t.Dau AS ton
     SELECT s.MaSP AS Masp, s.TenSp, n.TenNhom, s.Mahanghoa, s.SL_Toithieu,
         ISNULL((SELECT SUM(b.Toncuoi) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP AND (ISNULL(@makho, '') = '' OR b.Makho = @makho)), 0)
         + ISNULL((SELECT SUM(CASE WHEN p.Loaiphieu = 1 THEN c.Soluong ELSE -c.Soluong END) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Ngay < @tu AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Dau,
+            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Ngay < @tu AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0)
+        + ISNULL((SELECT SUM(l.Nhap - l.Xuat) FROM v_TonKho_LapRap l WHERE l.Masp = s.MaSP AND l.Ngay < @tu AND (ISNULL(@makho, '') = '' OR l.Makho = @makho)), 0) AS Dau,
         ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Nhap,
+            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 1 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0)
+        + ISNULL((SELECT SUM(l.Nhap) FROM v_TonKho_LapRap l WHERE l.Masp = s.MaSP AND l.Ngay >= @tu AND l.Ngay < @den AND (ISNULL(@makho, '') = '' OR l.Makho = @makho)), 0) AS Nhap,
         ISNULL((SELECT SUM(c.Soluong) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
-            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0) AS Xuat,
+            WHERE c.Masp = s.MaSP AND p.Huy = 0 AND p.Loaiphieu = 0 AND p.Ngay >= @tu AND p.Ngay < @den AND (ISNULL(@makho, '') = '' OR p.Makho = @makho)), 0)
+        + ISNULL((SELECT SUM(l.Xuat) FROM v_TonKho_LapRap l WHERE l.Masp = s.MaSP AND l.Ngay >= @tu AND l.Ngay < @den AND (ISNULL(@makho, '') = '' OR l.Makho = @makho)), 0) AS Xuat,
         CASE WHEN @giatb = 1 THEN
             ISNULL((ISNULL((SELECT SUM(b.Toncuoi * b.Dongia) FROM Ton_KhoBackUp b WHERE b.Masp = s.MaSP), 0)
                 + ISNULL((SELECT SUM(c.Soluong * c.Dongia) FROM Chi_tiet_PXN c INNER JOIN Phieu_Xuat_Nhap p ON p.IDPhieuXN = c.IDSophieu
