@@ -511,10 +511,10 @@ namespace SqlServerStandIn.Engine
                         var name = d.VariableName.Value;
                         if (d.DataType is SqlDataTypeReference sd && sd.SqlDataTypeOption == SqlDataTypeOption.Cursor)
                             throw new TsqlError(102, "Cursor variables are not supported.", 16, true);
-                        var v = cur.FindVar(name);
-                        if (v == null) v = cur.Declare(name, TType.FromDataType(d.DataType, false));
-                        else if (d.Value == null) continue;
-                        if (d.Value != null) { var e = Eval(d.Value); v.Value = Conv.Convert(e.Value, e.Type, v.Type, 0); }
+                        if (d.Value == null) continue;
+                        var v = cur.FindVar(name);   // declared when its body started (ExecBody)
+                        var e = Eval(d.Value);
+                        v.Value = Conv.Convert(e.Value, e.Type, v.Type, 0);
                     }
                     return Flow.Next;
                 case DeclareTableVariableStatement dt: DeclareTableVar(dt.Body); return Flow.Next;
