@@ -318,7 +318,7 @@ namespace DataAccess
         {
             SqlHelper.ExecuteNonQuery(Data.ConnectionString, CommandType.Text
                             , "update tbRepair set [Finish]=@F,[Edit_date]=getdate(),TinhTrang=@TinhTrang  where [RepairNo]=@RefNo"
-                            , Data.CreateParameter("RefNo", RefNo), Data.CreateParameter("F",!F)
+                            , Data.CreateParameter("RefNo", RefNo), Data.CreateParameter("F",F)
                             ,Data.CreateParameter("TinhTrang",tinhtrang));
         }
     }
