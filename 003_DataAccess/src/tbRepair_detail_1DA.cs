@@ -175,8 +175,9 @@ namespace DataAccess
                                        Data.CreateParameter("Repair_type", obj.Repair_type),
                                        Data.CreateParameter("Error_code", obj.Error_code),
                                        Data.CreateParameter("Serial_new", obj.Serial_new));
-                        	 // The fixed return of 1 does not reflect the insert, and the
-                        	 // generated ID in param_id is never copied back to obj.
+                        	 // The generated ID in param_id is copied back to obj; the
+                        	 // return value is always 1.
+                        	 obj.ID = (long)param_id.Value;
                         	 return 1;                        
                          }
                         
