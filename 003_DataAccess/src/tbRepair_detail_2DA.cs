@@ -42,10 +42,10 @@ namespace DataAccess
                                 
                                       entity.Cost = (decimal)myReader["Cost"];
                                 
-                                      // A database NULL in any of these columns arrives as DBNull,
+                                      // A database NULL in the columns above arrives as DBNull,
                                       // which cannot be cast to string, int or decimal, so
-                                      // Populate throws for any row with a NULL field.
-                                      entity.Notes = (string)myReader["Notes"];
+                                      // Populate throws for such a row; a NULL Notes becomes null.
+                                      entity.Notes = myReader["Notes"] as string;
                                 
                             
                             // Repair_time_N and Repair_date are sent by Add and Update but are
