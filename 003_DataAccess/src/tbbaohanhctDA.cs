@@ -37,22 +37,21 @@ namespace DataAccess
                                 
                                       entity.Serial = (string)myReader["Serial"];
                                 
-                                      entity.Error_code = (string)myReader["Error_code"];
+                                      entity.Error_code = myReader["Error_code"] as string;
                                 
                                       entity.Repair = (bool)myReader["Repair"];
                                 
-                                      entity.SerialNew = (string)myReader["SerialNew"];
+                                      entity.SerialNew = myReader["SerialNew"] as string;
                                 
                                       entity.Price = (decimal)myReader["Price"];
                                 
-                                      entity.RefNo_old = (string)myReader["RefNo_old"];
+                                      entity.RefNo_old = myReader["RefNo_old"] as string;
                                 
-                                      entity.Notes = (string)myReader["Notes"];
+                                      entity.Notes = myReader["Notes"] as string;
                                 
-                                      // A NULL in any column, for example an empty RefNo_old,
-                                      // arrives as DBNull and makes its cast throw, so these
-                                      // columns must be filled for Populate to work.
-                                      entity.CustomerName = (string)myReader["CustomerName"];                     
+                                      // A NULL in an optional text column, for example an empty
+                                      // RefNo_old, arrives as DBNull and is read as a null string.
+                                      entity.CustomerName = myReader["CustomerName"] as string;                     
                             return entity;
                         }
                         
