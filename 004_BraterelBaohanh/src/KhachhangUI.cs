@@ -80,11 +80,12 @@ namespace Braterel.Baohanh
         protected override int Edit()
         {
             Khach_Hang obj = new Khach_Hang();
+            obj.MaKh = txtma.Text;
             obj.TenKh = txtten.Text;
             obj.Madv = (string)cmbdonvi.EditValue;
             obj.Dia_chi = txtdiachi.Text;
             obj.Tel = txtdt.Text;
-            // Unlike Add, no code is set on obj here.
+            // Unlike Add, the code is taken from the form so the existing record is updated.
             BrateRelDatabaseFacade.GetKhachHangBL().Update(obj);
             return 1;
         }
