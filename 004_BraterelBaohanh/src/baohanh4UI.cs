@@ -1799,6 +1799,7 @@ namespace Braterel.Baohanh
                 // view.
                 int i = searchLookUpEditkhachhang.Properties.GetIndexByKeyValue(searchLookUpEditkhachhang.EditValue);
                 DataRow r = searchLookUpEditkhachhang_View.GetDataRow(i);
+                if (r == null) return;
                 txtCustomerTel.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Tel"].ToString();
                 this.txtCustomerAdd.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Dia_chi"].ToString();
                 txtCustomerName.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Tenkh"].ToString();

@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Data;
 using System.Linq;
 using System.Reflection;
+using System.Windows.Forms;
 using Braterel.Baohanh;
 using BusinessLogic;
 using BusinessObjects;
@@ -20,8 +21,8 @@ public class WarrantyTests
     }
 
     /// <summary>A customer and a supplier with a contact each, a product with 12 months of warranty, and a
-    /// new serial bought from the supplier and sold to the customer on vouchers of their own.</summary>
-    private static string SoldSerial()
+    /// new serial bought from the supplier and sold to the customer (or to the unit alone) on vouchers of their own.</summary>
+    private static string SoldSerial(string makh = "K17A")
     {
         Sql("IF NOT EXISTS (SELECT * FROM Don_Vi WHERE Madv = 'DV17') INSERT INTO Don_Vi (Madv, tenvt, TenDv, Diachi, Tel) VALUES ('DV17', 'KH17', N'Khách 17', N'Huế', '0917')");
         Sql("IF NOT EXISTS (SELECT * FROM Don_Vi WHERE Madv = 'NCC17') INSERT INTO Don_Vi (Madv, tenvt, TenDv, Diachi, Tel) VALUES ('NCC17', 'NCC17', N'Hãng 17', N'Hà Nội', '0247')");
@@ -31,7 +32,7 @@ public class WarrantyTests
         Sql("IF NOT EXISTS (SELECT * FROM Nhom_Sp WHERE MaNhom = 'N17') INSERT INTO Nhom_Sp (MaNhom, TenNhom) VALUES ('N17', N'Nhóm 17')");
         Sql("IF NOT EXISTS (SELECT * FROM San_Pham WHERE MaSP = 'SP17') INSERT INTO San_Pham (MaSP, Manhom, TenSp, DonVT, BH) VALUES ('SP17', 'N17', N'Máy in 17', N'Cái', 'BH17')");
         string serial = "SN17-" + DateTime.Now.Ticks;
-        foreach (object[] v in new[] { new object[] { true, "NCC17", "K17N", 1 }, new object[] { false, "DV17", "K17A", 0 } })
+        foreach (object[] v in new[] { new object[] { true, "NCC17", "K17N", 1 }, new object[] { false, "DV17", makh, 0 } })
         {
             long id = Convert.ToInt64(Sql("INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, MaXN, Makho, Madv, Makh, Huy) " +
                 "VALUES ((SELECT ISNULL(MAX(Sophieu), 0) + 1 FROM Phieu_Xuat_Nhap), @p0, @p1, 'X', '10', @p2, @p3, 0) SELECT CAST(SCOPE_IDENTITY() AS bigint)",
@@ -148,5 +149,22 @@ public class WarrantyTests
         var list = new CatalogJobList();
         Assert.Equal(1, Delete(list, Listed(list, "CV17", "JobID")));
         Assert.Null(Listed(new CatalogJobList(), "CV17", "JobID"));
+    }
+
+    [Fact]
+    public void SerialSoldToTheUnitAloneIsPickedOnTheReceivingSlip()
+    {
+        string serial = SoldSerial("");
+        var ui = new baohanh1UI();
+        ui.Show();
+        try
+        {
+            FieldInfo Field(string name) => typeof(baohanh4UI).GetField(name, BindingFlags.NonPublic | BindingFlags.Instance);
+            ((Control)Field("txtSerial").GetValue(ui)).Text = serial;
+            typeof(baohanh4UI).GetMethod("txtSerial_KeyDown", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(ui, new object[] { null, new KeyEventArgs(Keys.Return) });
+            Assert.Equal("Khách 17", ((Control)Field("txtCustomerName").GetValue(ui)).Text);
+            Assert.Equal(serial, ((DevExpress.XtraGrid.Views.Grid.GridView)Field("gridView1").GetValue(ui)).GetDataRow(0)["Serial"]);
+        }
+        finally { ui.Close(); }
     }
 }
