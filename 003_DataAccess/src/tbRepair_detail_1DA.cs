@@ -40,14 +40,13 @@ namespace DataAccess
                                 
                                       entity.Price = (decimal)myReader["Price"];
                                 
-                                      entity.Notes = (string)myReader["Notes"];
+                                      entity.Notes = myReader["Notes"] as string;
                                 
-                                      entity.Serial_new = (string)myReader["Serial_new"];
+                                      entity.Serial_new = myReader["Serial_new"] as string;
                                 
-                                      // A NULL in any column arrives as DBNull and makes its cast
-                                      // throw, so every column used here must be non-null for
-                                      // Populate to succeed.
-                                      entity.Error_code = (string)myReader["Error_code"];
+                                      // A NULL in the other columns arrives as DBNull and makes its
+                                      // cast throw; a NULL Notes, Serial_new or Error_code becomes null.
+                                      entity.Error_code = myReader["Error_code"] as string;
                                 
                                       entity.Repair_type = (bool)myReader["Repair_type"];
                                 
