@@ -176,9 +176,9 @@ namespace DataAccess
                                        Data.CreateParameter("Notes", obj.Notes),
                                        Data.CreateParameter("Repair_time_N", obj.Repair_time_N),
                                        Data.CreateParameter("Repair_date", obj.Repair_date));
-                        	 // The result is always 1, whatever the database did, and the new ID
-                        	 // left in param_id is not copied back to obj; callers cannot use this
-                        	 // value to tell whether a row was inserted.
+                        	 // The new ID in param_id is copied back to obj; the result is always
+                        	 // 1, whatever the database did.
+                        	 obj.ID = (long)param_id.Value;
                         	 return 1;                        
                          }
                         
