@@ -3,7 +3,7 @@ Imports Accounts
 Imports DevExpress.XtraEditors
 
 ''' <summary>
-''' The lists of the "Danh mục" menu (issue 11) worked from the main window: trading partners and their
+''' The lists of the "Danh mục" menu worked from the main window: trading partners and their
 ''' quick add, contacts, departments, stock and cash catalogues, the support-ticket catalogues and the
 ''' backup, on codes and names of their own (A11...).
 ''' </summary>

@@ -4,7 +4,7 @@ Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraTreeList.Nodes
 
 ''' <summary>
-''' Debts and sales analysis (issue 14) on ReportTests.TaoDuLieu's March-2013 vouchers: R13DV1
+''' Debts and sales analysis on ReportTests.TaoDuLieu's March-2013 vouchers: R13DV1
 ''' (contact R13KH1) owes 100 at the start, takes goods for 1,005 and 150 and pays 500 (owes 755);
 ''' R13DV2 (R13KH2) delivers 2,000 and 400 and is paid 1,000 (is owed 1,400). The carry-forward
 ''' date is put on 1 January 2013 (the day of the opening debt) while a test runs.

@@ -1,7 +1,7 @@
 Imports Accounts
 
 ''' <summary>
-''' Stock reports, debts and sales analysis (issues 13, 14) on vouchers of their own, written as the
+''' Stock reports, debts and sales analysis on vouchers of their own, written as the
 ''' voucher screens write them: in March 2013, supplier R13DV2 delivers A 10 x 100 and B 5 x 200 into
 ''' warehouse R13K1 and A 4 x 100 into R13K2 on the 2nd; customer R13DV1 (opening debt 100) takes
 ''' A 3 x 150 less 10 % and B 2 x 300 from R13K1 on the 4th (settlement 1,005) and A 1 x 150 from

@@ -4,7 +4,7 @@ Imports Accounts
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' Stock reports (issue 13) opened from the main window on ReportTests' March vouchers, plus product
+''' Stock reports opened from the main window on ReportTests' March vouchers, plus product
 ''' STA of group STG in warehouse STK (minimum stock 4): 2 x 100 received on the 20th, 3 x 200 on the
 ''' 21st, 1 x 300 issued on the 22nd to unit STDV; a receipt of 10 x 500 on the 21st, cancelled, counts nowhere.
 ''' </summary>

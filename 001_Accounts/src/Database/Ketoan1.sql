@@ -445,7 +445,7 @@ INSERT INTO dbo.Ton_quy (Maquy, Ngay, TondauUSD, ThuUSD, ChiUSD, ToncuoiUSD, Ton
     WHERE q.Maquy IN (N'1TM', N'QTG') AND NOT EXISTS (SELECT * FROM dbo.Ton_quy t WHERE t.Maquy = q.Maquy)
 GO
 
--- Fixed assets and enterprise capital (issue 18)
+-- Fixed assets and enterprise capital
 IF OBJECT_ID(N'dbo.sp_HachToanVon') IS NOT NULL DROP PROCEDURE dbo.sp_HachToanVon
 GO
 -- The capital of Hach_toan_von_DN on @Ngay (or the last day before it that has a row) and the days
@@ -463,7 +463,7 @@ FROM (SELECT ISNULL(Vonbangtien, 0) AS Vonbangtien, ISNULL(Vonhangton, 0) AS Von
 ORDER BY Ngay DESC, ID DESC
 GO
 
--- Customer care, quotations, purchase proposals and assembly (issue 15)
+-- Customer care, quotations, purchase proposals and assembly
 -- PhieuChamSocKh: the slip screen adds a blank row of 14 values by position (Id, number, Huy, staff,
 -- unit, contact, task, dates, content, result, note, % done, dealer); the table, still empty, is made
 -- again with those columns.
@@ -677,7 +677,7 @@ BEGIN
 END
 GO
 
--- Warranty slips, repair-job catalogue and serial lookup (issue 17)
+-- Warranty slips, repair-job catalogue and serial lookup
 -- Slips (tbbaohanh.Ref_type): IC received from a customer, OS sent to a supplier, IS received back
 -- from the supplier, OC returned to the customer. Each line keeps in RefNo_old the number of the
 -- document its item came from (the sale voucher for IC, the previous slip after that), so a
@@ -1012,7 +1012,7 @@ BEGIN
 END
 GO
 
--- Stock and cash vouchers (issue 12)
+-- Stock and cash vouchers
 -- Voucher types, payment terms, VAT codes and cash categories that frmPhieuXN picks by code.
 IF NOT EXISTS (SELECT * FROM dbo.DM_Xuat_Nhap WHERE MaXN = N'TC')
     INSERT INTO dbo.DM_Xuat_Nhap (MaXN, TenLoai, Loai, Tinhgiamoi) VALUES (N'TC', N'Nhập hàng trả chậm', 1, 1)
@@ -1262,7 +1262,7 @@ FROM dbo.tbserial t INNER JOIN dbo.San_Pham s ON s.MaSP = t.masp
 WHERE t.masp = @ma AND t.b_loai = 1 AND ISNULL(t.b_tt, 0) = 0 AND ISNULL(t.b_huy, 0) = 0
 GO
 
--- Stock reports, debts and sales analysis (issues 13, 14). Figures from the vouchers: Phieu_Xuat_Nhap
+-- Stock reports, debts and sales analysis. Figures from the vouchers: Phieu_Xuat_Nhap
 -- (Loaiphieu 1 receipt / 0 issue, Huy 1 cancelled, Quydoi = settlement), its lines Chi_tiet_PXN
 -- (Thanhtien = Soluong*Dongia before the Trietkhau % discount, Giathanh = unit cost), Phieu_Thu_Chi (Loaiphieu
 -- 1 receipt / 0 payment; debts count the types of DM_Thu_Chi with Congno=1 and not BH) and No_Ban_Dau.
@@ -1579,7 +1579,7 @@ SELECT t.* FROM (
     WHERE a.Makh = @makh AND a.Huy = 0 AND a.Ngay >= @tu AND a.Ngay < @den) t
 ORDER BY t.Ngay, t.Sophieu
 GO
--- Lists and opening figures (issue 11)
+-- Lists and opening figures
 -- Receipt/payment groups of frm_loaiTC (ClsLoaiTC): Kieu 1 adds (@Check = 1 when the code exists), 2 edits
 -- the row @ID (@Check = 1 when another row has the code), 3 deletes by code.
 IF OBJECT_ID(N'dbo.Pro_LoaiTC') IS NOT NULL DROP PROCEDURE dbo.Pro_LoaiTC
@@ -1616,7 +1616,7 @@ END
 IF NOT EXISTS (SELECT * FROM dbo.Bao_hanh WHERE MaBH = N'0')
     INSERT INTO dbo.Bao_hanh (MaBH, TenBH, Thoihan) VALUES (N'0', N'Không bảo hành', 0)
 GO
--- Overdue debt of the issues (issue 14, frmCongno_XN): each issue of the period still owed (Quydoi less
+-- Overdue debt of the issues (frmCongno_XN): each issue of the period still owed (Quydoi less
 -- TienTt, or nothing when Thanhtoan); due on Ngay + NgayTT days; overdue when due before @denngay.
 -- No penalty or interest rate is kept in the database: tienphat and laixuat are 0.
 IF OBJECT_ID(N'dbo.sp_thongkenolai') IS NOT NULL DROP PROCEDURE dbo.sp_thongkenolai
