@@ -546,7 +546,7 @@ namespace Braterel.Baohanh
 				this.txtSerial.EditValue = Row["Serial"];
 				// Picking a product also fills the unit, customer and contact fields from that
 				// warranty record.
-				this.lookUpEditCustomer.EditValue=(string)Row["CustomerId"].ToString();
+				this.lookUpEditCustomer.EditValue=Row["CustomerId"].ToString();
 				this.txtCustomerName.Text=Row["CustomerName"].ToString();
 				this.txtCustomerAdd.Text=Row["CustomerAdd"].ToString();
 				this.txtCustomerTel.Text=Row["CustomerTel"].ToString();
@@ -593,7 +593,7 @@ namespace Braterel.Baohanh
 					row["ID"]=0;				
 					row["stt"]=r["stt"];
 					this.txtSerial.EditValue = r["Serial"];
-					this.lookUpEditCustomer.EditValue=(string)r["CustomerId"].ToString();
+					this.lookUpEditCustomer.EditValue=r["CustomerId"].ToString();
 					this.txtCustomerName.Text=r["CustomerName"].ToString();
 					this.txtCustomerAdd.Text=r["CustomerAdd"].ToString();
 					this.txtCustomerTel.Text=r["CustomerTel"].ToString();
