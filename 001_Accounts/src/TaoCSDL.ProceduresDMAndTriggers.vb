@@ -96,7 +96,7 @@ Partial Public Class TaoCSDL
     ''' Creates trigger Tinhgia1, which copies the latest purchase price and VAT of a product from
     ''' Gia_moi into Ton_kho.
     ''' </summary>
-    Public Function Tiger_Tinhgia1()
+    Public Function Trigger_Tinhgia1()
         Dim conn As New SqlConnection
         Dim myCmd As New SqlCommand
         ' Only the TOP 1 Masp of INSERTED is handled, so one product per statement. The price and
@@ -129,7 +129,7 @@ Partial Public Class TaoCSDL
     ''' Creates trigger VonTonQuy, which keeps Vonbangtien of Hach_toan_von_DN in line with the
     ''' Ton_quy balances.
     ''' </summary>
-    Public Function Tiger_VonTonQuy()
+    Public Function Trigger_VonTonQuy()
         Dim conn As New SqlConnection
         Dim myCmd As New SqlCommand
         ' The trigger fires on UPDATE only, and the branch follows the date of the old row in
@@ -186,7 +186,7 @@ Partial Public Class TaoCSDL
     ''' Creates trigger VonTonKho on Ton_kho updates. Each Ton_kho change is carried into Vonhangton
     ''' of Hach_toan_von_DN.
     ''' </summary>
-    Public Function Tiger_VonTonKho()
+    Public Function Trigger_VonTonKho()
         Dim conn As New SqlConnection
         Dim myCmd As New SqlCommand
         ' The stock delta depends on Dongia1 of the updated row. With 2000000 it is (new Toncuoi -
@@ -255,7 +255,7 @@ Partial Public Class TaoCSDL
     ''' an earlier date updates every row from its date up to now, so the later daily totals carry
     ''' the change.
     ''' </summary>
-    Public Function Tiger_CongNo()
+    Public Function Trigger_CongNo()
         Dim conn As New SqlConnection
         Dim myCmd As New SqlCommand
         ' Rows with Madv '253' or a null Quydoi change nothing. Quydoi1 is the old amount from
@@ -352,7 +352,7 @@ Partial Public Class TaoCSDL
     ''' Creates trigger CongNo1 on Phieu_Thu_Chi. Its logic matches CongNo line for line, so a
     ''' change to one should be made in both.
     ''' </summary>
-    Public Function Tiger_CongNo1()
+    Public Function Trigger_CongNo1()
         Dim conn As New SqlConnection
         Dim myCmd As New SqlCommand
         Dim Sqlstr As String = "CREATE TRIGGER CongNo1 ON dbo.Phieu_Thu_Chi FOR INSERT, UPDATE AS Declare @Loaiphieu bit" & _

@@ -112,11 +112,11 @@ Partial Public Class TaoCSDL
         tb_rpt_ThongkeTC()
         tb_rpt_ThongKeLai()
         Tao_Script()
-        Tiger_Tinhgia1()
-        Tiger_VonTonQuy()
-        Tiger_VonTonKho()
-        Tiger_CongNo()
-        Tiger_CongNo1()
+        Trigger_Tinhgia1()
+        Trigger_VonTonQuy()
+        Trigger_VonTonKho()
+        Trigger_CongNo()
+        Trigger_CongNo1()
     End Sub
     ''' <summary>
     ''' Runs Database\Ketoan1.sql batch by batch; a line holding only GO ends a batch. A batch that
