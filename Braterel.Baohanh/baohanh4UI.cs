@@ -1800,9 +1800,9 @@ namespace Braterel.Baohanh
                 int i = searchLookUpEditkhachhang.Properties.GetIndexByKeyValue(searchLookUpEditkhachhang.EditValue);
                 DataRow r = searchLookUpEditkhachhang_View.GetDataRow(i);
                 if (r == null) return;
-                txtCustomerTel.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Tel"].ToString();
-                this.txtCustomerAdd.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Dia_chi"].ToString();
-                txtCustomerName.Text = searchLookUpEditkhachhang_View.GetDataRow(i)["Tenkh"].ToString();
+                txtCustomerTel.Text = r["Tel"].ToString();
+                this.txtCustomerAdd.Text = r["Dia_chi"].ToString();
+                txtCustomerName.Text = r["Tenkh"].ToString();
             }
             else
             {
