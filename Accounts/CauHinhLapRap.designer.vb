@@ -199,7 +199,7 @@ Partial Class CauHinhLapRap
         '
         'colTonCuoi
         '
-        Me.colTonCuoi.Caption = "Tồn cuối"
+        Me.colTonCuoi.Caption = "Đvt"
         Me.colTonCuoi.FieldName = "Donvt"
         Me.colTonCuoi.Name = "colTonCuoi"
         Me.colTonCuoi.Visible = True
