@@ -233,7 +233,7 @@ Public Class CauHinhLapRap
             Dim rowView As DataRow = GridView1.GetDataRow(e.RowHandle)
             Dim dt As New DataTable
             dt = cmbSanPham.Properties.DataSource
-            Dim masplmm As String = rowView(collinhkien.FieldName)
+            Dim masplmm As String = rowView(collinhkien.FieldName).ToString()
             ' A component may not be the product itself. The match ignores case and outer spaces,
             ' so " sp01" equals "SP01".
             If MaSanPham.Trim.ToUpper = masplmm.Trim.ToUpper Then
