@@ -25,9 +25,8 @@ Public Class ClsCongNoBanDau
         objpNgay.ParameterName = "@Ngay"
         objpNgay.DbType = DbType.DateTime
         objpNgay.Direction = ParameterDirection.Input
-        ' The date is turned into a month/day/year string, so any time of day is dropped. The
-        ' string must parse back to a date when the command runs.
-        objpNgay.Value = Format(Ngay, "MM/dd/yyyy")
+        ' Only the date part is sent, so any time of day is dropped.
+        objpNgay.Value = Ngay.Date
         cmd.Parameters.Add(objpNgay)
 
         Dim objpMadv As New SqlParameter
@@ -151,6 +150,7 @@ Public Class ClsCongNoBanDau
         cmd.Parameters.Add(objPCheck)
         Try
             cmd.ExecuteNonQuery()
+            Delete = cmd.Parameters("@Check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
