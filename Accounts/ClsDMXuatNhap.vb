@@ -121,6 +121,7 @@ Public Class ClsDMXuatNhap
         Cm.Parameters.Add(Par3)
         Try
             Cm.ExecuteNonQuery()
+            Delete = CBool(Cm.Parameters("@Check").Value)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
