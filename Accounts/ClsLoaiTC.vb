@@ -123,6 +123,7 @@ Public Class ClsLoaiTC
         cmd.Parameters.Add(ParCheck)
         Try
             cmd.ExecuteNonQuery()
+            Delete = cmd.Parameters("@Check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
