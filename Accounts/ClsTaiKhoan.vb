@@ -141,6 +141,7 @@ Public Class ClsTaiKhoan
         Cmd.Parameters.Add(SqlCheck)
         Try
             Cmd.ExecuteNonQuery()
+            Return Cmd.Parameters("@Check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
