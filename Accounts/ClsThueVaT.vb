@@ -126,6 +126,7 @@ Public Class ClsThueVaT
         Cmd.Parameters.Add(P)
         Try
             Cmd.ExecuteNonQuery()
+            Delete = CType(Cmd.Parameters.Item("@Check").Value, Boolean)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
