@@ -50,7 +50,11 @@ Public Class DungChung
     ''' </summary>
     Public Shared Function GetNumber(ByVal number As String) As Integer
         If IsNumeric(number) Then
-            Return Integer.Parse(Replace(number, ",", ""))
+            Dim result As Integer
+            If Integer.TryParse(Replace(number, ",", ""), result) Then
+                Return result
+            End If
+            Return 0
         Else
             Return 0
         End If
@@ -137,9 +141,9 @@ Public Class DungChung
         If chinhanh = ChiNhanh.TatCa Then
             chuoi = "('')"
         ElseIf chinhanh = ChiNhanh.MienBac Then
-            chuoi = "('11')"
-        ElseIf chinhanh = ChiNhanh.MienNam Then
             chuoi = "(select Makho from Kho_Hang where Makho<>'11')"
+        ElseIf chinhanh = ChiNhanh.MienNam Then
+            chuoi = "('11')"
         End If
         Return chuoi
     End Function
