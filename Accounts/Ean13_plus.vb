@@ -233,9 +233,8 @@ Public Class Ean13_plus
         g.TranslateTransform(0, 0)
         g.RotateTransform(0)
         If tenDN <> "" Then
-            ' Split receives vbCrLf converted to a single Char, so it splits on the carriage
-            ' return only.
-            Dim s() As String = tenDN.Split(vbCrLf)
+            ' Split receives vbCrLf as a whole string, so it splits on each full line break.
+            Dim s() As String = tenDN.Split(New String() {vbCrLf}, StringSplitOptions.None)
             If s.Length > 1 Then
                 ' Replace removes every occurrence of the last line's text, not just the final
                 ' line. Trim then strips the leftover line break.
@@ -248,6 +247,8 @@ Public Class Ean13_plus
         If GhiChu <> "" Then
             g.DrawString(GhiChu, fontgiasp, oBrush, New PointF(pt.X - 2 + 2 + letrai, startY + 4 + 1 + letren), sfNSX)
         End If
+        oBrush.Dispose() : fontsp.Dispose() : fontgiasp.Dispose() : FontsizeTuyChon.Dispose() : FontSizeGiasp.Dispose() : FontSizeTenDn.Dispose()
+        sfTenDN.Dispose() : sfNummay.Dispose() : sfNSX.Dispose()
         ' Restore the state
         g.Restore(state)
         ' After Restore, this also drops any transform the caller had set on g.
@@ -377,6 +378,7 @@ Public Class Ean13_plus
         If Giasp <> "" Then
             g.DrawString(Giasp, fontgiasp, oBrush, New PointF(AF + CInt(nWidth / 5) + letrai + giua2tem, nY + 1 + letren), sfNummay)
         End If
+        oBrush.Dispose() : fontsp.Dispose() : fontgiasp.Dispose()
 
         ' Restore the state
         g.Restore(state)
@@ -512,8 +514,8 @@ Public Class Ean13_plus
         sfNSX.LineAlignment = StringAlignment.Center
         Dim s As String = sMiddle.Substring(7, 5)
         ' Needs sMiddle of at least 13 characters, or Substring throws. It prints the zero-based
-        ' slices 1, 1–6, 7–11 and 12, each separated by two spaces.
-        g.DrawString(sMiddle.Substring(1, 1) + "  " + sMiddle.Substring(1, 6) + "  " + sMiddle.Substring(7, 5) + "  " + sMiddle.Substring(12, 1), fontsp, oBrush, New PointF(pt.X + CInt(nWidth / 2) - 2, startY + 19.5), sfNummay)
+        ' slices 0, 1–6, 7–11 and 12, each separated by two spaces.
+        g.DrawString(sMiddle.Substring(0, 1) + "  " + sMiddle.Substring(1, 6) + "  " + sMiddle.Substring(7, 5) + "  " + sMiddle.Substring(12, 1), fontsp, oBrush, New PointF(pt.X + CInt(nWidth / 2) - 2, startY + 19.5), sfNummay)
 
         g.ResetTransform()
         g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
@@ -539,6 +541,7 @@ Public Class Ean13_plus
         g.DrawString(tenDN, fontTenDn, oBrush, New PointF(pt.X + col, startY + 20), sfNSX)
         ' The date is taken when drawing, not from the caller.
         g.DrawString(Date.Now.ToString("dd/MM/yyyy"), fontKhoiLuong, oBrush, New PointF(pt.X + col + 22, startY + 20), sfNSX)
+        oBrush.Dispose() : fontsp.Dispose() : fontgiasp.Dispose() : fontKhoiLuong.Dispose() : fontDonGia.Dispose() : fontThanhTien.Dispose() : fontTenDn.Dispose()
         g.Restore(state)
         g.ResetTransform()
     End Sub
@@ -659,8 +662,9 @@ Public Class Ean13_plus
             g.DrawString(tenDN, fontgiasp, oBrush, New PointF(pt.X + 1 + letrai + giua2tem, pt.Y + CInt(nHeight / 3) + letren), sfTenDN)
         End If
         If Giasp <> "" Then
-            g.DrawString(Giasp, fontgiasp, oBrush, New PointF(AF + CInt(nWidth / 7) + giua2tem, nY + 1 + letren), sfNummay)
+            g.DrawString(Giasp, fontgiasp, oBrush, New PointF(AF + CInt(nWidth / 7) + letrai + giua2tem, nY + 1 + letren), sfNummay)
         End If
+        oBrush.Dispose() : fontsp.Dispose() : fontgiasp.Dispose() : sfTenDN.Dispose() : sfNummay.Dispose()
         ' Restore the state
         g.Restore(state)
     End Sub
@@ -798,6 +802,7 @@ Public Class Ean13_plus
         If GhiChu <> "" Then
             g.DrawString(GhiChu, fontgiasp, oBrush, New PointF(pt.X + CInt(nWidth / 2) - 0.7, startY + 4), sfNummay)
         End If
+        oBrush.Dispose() : fontsp.Dispose() : fontgiasp.Dispose() : fontGhiChu.Dispose() : sfTenDN.Dispose() : sfNummay.Dispose() : sfNSX.Dispose()
 
         ' Restore the state
         g.Restore(state)
@@ -813,17 +818,21 @@ Public Class Ean13_plus
         Dim newBitMap As Bitmap
         Dim g As Graphics
 
-        ' The pixel size is 100 × the millimetre size, 3729 × 2593 at the defaults. The drawing is
-        ' converted from millimetres through the bitmap's resolution, so it need not fill the
-        ' bitmap.
-        bmpWidth = Me.Width * Me.Scale * 100
-        bmpHeight = Me.Height * Me.Scale * 100
+        ' The pixel size is the millimetre size at a new bitmap's default resolution, the same
+        ' resolution the drawing converts its millimetres through.
+        Using probe As New Bitmap(1, 1)
+            bmpWidth = Me.Width * Me.Scale / 25.4F * probe.HorizontalResolution
+            bmpHeight = Me.Height * Me.Scale / 25.4F * probe.VerticalResolution
+        End Using
 
         newBitMap = New Bitmap(CInt(bmpWidth), CInt(bmpHeight))
         g = Graphics.FromImage(newBitMap)
-        ' With empty texts, only the bars and right-hand digits are drawn.
-        DrawEan13Barcode(g, New Point(0, 0), "", "", "", letrai, letren, giua2tem)
-        g.Dispose()
+        Try
+            ' With empty texts, only the bars and right-hand digits are drawn.
+            DrawEan13Barcode(g, New Point(0, 0), "", "", "", letrai, letren, giua2tem)
+        Finally
+            g.Dispose()
+        End Try
 
         ' The caller owns the returned bitmap and must dispose it.
         Return newBitMap
