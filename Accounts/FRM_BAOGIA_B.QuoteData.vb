@@ -79,7 +79,7 @@ Partial Public Class FRM_BAOGIA_B
 
         If e.Column.FieldName = "MASP" Or e.Column.FieldName = "SOLUONG" Or e.Column.FieldName = "DONGIA" Or e.Column.FieldName = "VAT" Then
             If IsNumeric(dr("SOLUONG")) And IsNumeric(dr("DONGIA")) Then
-                dr("THANHTIEN") = (dr("SOLUONG") * dr("DONGIA")) + IIf(dr("VAT") <> 0, ((dr("SOLUONG") * dr("DONGIA")) * (dr("VAT") / 100)), 0)
+                dr("THANHTIEN") = (dr("SOLUONG") * dr("DONGIA")) + If(Not IsDBNull(dr("VAT")) AndAlso dr("VAT") <> 0, ((dr("SOLUONG") * dr("DONGIA")) * (dr("VAT") / 100)), 0)
             End If
             GridView1.UpdateCurrentRow()
         End If
@@ -182,7 +182,7 @@ Partial Public Class FRM_BAOGIA_B
 
 
             Else
-                strSQL = "UPDATE BAO_GIA SET  sophieu='" & SqlText(txtSophieu.Text) & "',NGUOILAP='" & SqlText(CmbNVBH.EditValue) & "',MAKH=N'" & SqlText(cmbMakh.EditValue) & "',NGAY='" & DtpNgay.DateTime.Date & "',GIOLAPPHIEU='" & DtpNgay.EditValue & "',NGAYHIEULUC='" & dtpNgayhieuluc.DateTime.Date & "',MADV=N'" & SqlText(cmbDonvi.EditValue) & "',MATIENTE ='" & SqlText(cmbLoaitiente.EditValue) & "',macl='0',MATHUE ='" & SqlText(cmbLoaithue.EditValue) & "',SOPHIEUBGGOC ='" & SqlText(txtSophieuBGgoc.Text) & "',TINHTRANGBG =N'" & SqlText(txttinhtrangbaogia.Text) & "',TIENHANG = '" & Chuanhoa(txtTienhang.Text) & "',CHIPHIVANCHUYEN ='" & Chuanhoa(txtchiphivanchuyen.Text) & "',TONGTIEN ='" & Chuanhoa(txttongthanhtien.Text) & "',GHICHU =N'" & SqlText(txtghichu.Text) & "',GIAOHANG =N'" & SqlText(txtgiaohang.Text) & "',XUATXU =N'" & SqlText(txtxuatxu.Text) & "',THANHTOAN =N'" & SqlText(txtthanhtoan.Text) & "' WHERE SOPHIEU = '" & SqlText(txtSophieu.Text) & "' "
+                strSQL = "UPDATE BAO_GIA SET  sophieu='" & SqlText(txtSophieu.Text) & "',NGUOILAP='" & SqlText(CmbNVBH.EditValue) & "',MAKH=N'" & SqlText(cmbMakh.EditValue) & "',NGAY='" & DtpNgay.DateTime.Date & "',GIOLAPPHIEU='" & DtpNgay.EditValue & "',NGAYHIEULUC='" & dtpNgayhieuluc.DateTime.Date & "',MADV=N'" & SqlText(cmbDonvi.EditValue) & "',MATIENTE ='" & SqlText(cmbLoaitiente.EditValue) & "',macl='0',MATHUE ='" & SqlText(cmbLoaithue.EditValue) & "',SOPHIEUBGGOC ='" & SqlText(txtSophieuBGgoc.Text) & "',TINHTRANGBG =N'" & SqlText(txttinhtrangbaogia.Text) & "',TIENHANG = '" & Chuanhoa(txtTienhang.Text) & "',CHIPHIVANCHUYEN ='" & Chuanhoa(txtchiphivanchuyen.Text) & "',TONGTIEN ='" & Chuanhoa(txttongthanhtien.Text) & "',GHICHU =N'" & SqlText(txtghichu.Text) & "',GIAOHANG =N'" & SqlText(txtgiaohang.Text) & "',XUATXU =N'" & SqlText(txtxuatxu.Text) & "',THANHTOAN =N'" & SqlText(txtthanhtoan.Text) & "' WHERE SOPHIEU = '" & SqlText(SoPhieu) & "' "
 
             End If
             Command_Exc(strSQL, cnnKetoan)
