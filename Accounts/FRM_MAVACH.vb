@@ -162,7 +162,7 @@ Public Class FRM_MAVACH
         End If
 
         g = picBarcode.CreateGraphics
-        g.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        g.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
 
         Do While myStack.Count <> 0
             bc = DirectCast(myStack.Pop(), Barcode_Info) 'ép kiểu pop
