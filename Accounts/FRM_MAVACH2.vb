@@ -61,7 +61,7 @@ Public Class FRM_MAVACH2
         End If
 
         Dim gr As Graphics = picBarcode.CreateGraphics()
-        gr.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        gr.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
 
         CreateEan13()
 
@@ -179,7 +179,7 @@ Public Class FRM_MAVACH2
         Dim a As String = 0
         a = InputBox("Nhập số trang in:", "Số lượng", "")
         If IsNumeric(a) And a <> "0" Then
-            For c As Short = 1 To Short.Parse(a)
+            For c As Short = 1 To CShort(a)
                 Dim pd As New System.Drawing.Printing.PrintDocument()
                 AddHandler pd.PrintPage, AddressOf pd_PrintPage
                 pd.Print()
@@ -384,7 +384,7 @@ thoatvonglap2:
             TenDN = ""
         End If
         Dim gr As Graphics = picBarcode.CreateGraphics()
-        gr.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        gr.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
         Dim anh As Integer = 0
         'cập nhật thông tin áp dụng
         Do While myStack.Count <> 0
@@ -621,7 +621,7 @@ thoatvonglap:
         Dim gr As Graphics
         objEan13 = New Ean13
         gr = picBarcode.CreateGraphics()
-        gr.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        gr.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
         objEan13.DrawLine(gr, New Point(10, 10))
         gr.Dispose()
     End Sub
