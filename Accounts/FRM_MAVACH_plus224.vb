@@ -112,8 +112,8 @@ Public Class FRM_MAVACH_plus224
         ean13_plus.ChecksumDigit = bc.ChecksumDigit
         ' Width and height come from the selected list entry, not from typed text, so an entry
         ' must be selected; Form1_Load selects defaults.
-        ean13_plus.Width = Convert.ToSingle(Convert.ToDecimal(Cmbrong.Items(Cmbrong.SelectedIndex)))
-        ean13_plus.Height = Convert.ToSingle(Convert.ToDecimal(Cmbcao.Items(Cmbcao.SelectedIndex)))
+        ean13_plus.Width = Convert.ToSingle(Convert.ToDecimal(Cmbrong.Items(Cmbrong.SelectedIndex), System.Globalization.CultureInfo.InvariantCulture))
+        ean13_plus.Height = Convert.ToSingle(Convert.ToDecimal(Cmbcao.Items(Cmbcao.SelectedIndex), System.Globalization.CultureInfo.InvariantCulture))
     End Sub
 #End Region
 #Region "Hàm lấy thông tin"
@@ -185,7 +185,9 @@ Public Class FRM_MAVACH_plus224
         Dim g As Graphics = picBarcode.CreateGraphics
         ' Clears earlier labels first. Drawing through CreateGraphics is not kept, so a repaint of
         ' the box erases the preview.
-        g.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        Using brNen As New SolidBrush(SystemColors.Control)
+            g.FillRectangle(brNen, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        End Using
 
         While Not myStack.Count = 0
             Dim bar As Barcode_Info = myStack.Pop()
@@ -193,7 +195,7 @@ Public Class FRM_MAVACH_plus224
             ' An empty scale box falls back to scale 1.
             If Cobtyle.Text = "" Then
                 ean13_plus.Scale = 1
-            Else : ean13_plus.Scale = Convert.ToSingle(Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex)))
+            Else : ean13_plus.Scale = Convert.ToSingle(Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex), System.Globalization.CultureInfo.InvariantCulture))
             End If
             If CheckBoxgia.Checked = True Then
                 Giasp = bar.Giasp
@@ -238,7 +240,7 @@ Public Class FRM_MAVACH_plus224
 
         If Cobtyle.Text = "" Then
             ean13_plus.Scale = 1
-        Else : ean13_plus.Scale = Convert.ToSingle(Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex)))
+        Else : ean13_plus.Scale = Convert.ToSingle(Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex), System.Globalization.CultureInfo.InvariantCulture))
         End If
         ' Stops after 3 labels so the rest stay on stack_new for the next PrintDocument's page.
         While ((Not stack_new.Count = 0) AndAlso j < 3)
@@ -250,7 +252,9 @@ Public Class FRM_MAVACH_plus224
             End If
 
             sp = bar.Productname
+            Dim tyle As Single = ean13_plus.Scale
             Create_Ean13(bar)
+            ean13_plus.Scale = tyle
             ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(j * ((CInt(ean13_plus.Width * ean13_plus.Scale)) + 4) + 1, i * ((CInt((ean13_plus.Height * ean13_plus.Scale)) + 3)) + 3 + 5.5), Giasp, sp, TenDN)
             j += 1
         End While
