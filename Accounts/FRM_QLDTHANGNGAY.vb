@@ -13,7 +13,7 @@ Public Class FRM_QLDTHANGNGAY
     Dim Foundchek As Boolean = True
     Dim ThuUSD, ChiUSD, ThuVND, ChiVND As Double
     Dim ThuVND_tiengui, ChiVND_tiengui As Double
-    Dim k As Int16
+    Dim k As Integer
 
     Private foundClick As Boolean = True
     Private Style As Boolean = False
@@ -31,7 +31,7 @@ Public Class FRM_QLDTHANGNGAY
         Xuatnhap()
     End Sub
     Private Sub Thuchi()
-        Dim j As Int16
+        Dim j As Integer
         Dim ci As New System.Globalization.CultureInfo("en-US")
         ' Dates go into the query as MM/dd/yyyy, so the month-first pattern must be set before the
         ' range is formatted.
@@ -86,7 +86,7 @@ Public Class FRM_QLDTHANGNGAY
 
     End Sub
     Private Sub Xuatnhap()
-        Dim j As Int16
+        Dim j As Integer
         Dim ci As New System.Globalization.CultureInfo("en-US")
         Application.CurrentCulture = ci
         Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
