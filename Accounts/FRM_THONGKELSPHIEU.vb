@@ -30,15 +30,20 @@ Public Class FRM_THONGKELSPHIEU
 
     Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView1.DoubleClick
         Dim FRM_CT
+        Dim oldCulture As CultureInfo = Application.CurrentCulture
         Dim aCulture As New CultureInfo("en-US")
         ' The culture is switched to en-US with MM/dd/yyyy while the detail form is created and
-        ' shown, then set back to dd/MM/yyyy after Show.
+        ' shown, then the previous culture is restored after Show.
         Application.CurrentCulture = aCulture
         Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
         Dim dr As DataRowView = CType(GridView1.GetRow(GridView1.FocusedRowHandle), DataRowView)
 
         Try
             If XN_TC = 0 Then
+                If dr Is Nothing OrElse GridView1.FocusedRowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle OrElse dr.IsNew Then
+                    Application.CurrentCulture = oldCulture
+                    Exit Sub
+                End If
                 FRM_CT = New FRM_THONGKELSPHIEU_CT
                 If Not dr Is Nothing Then
                     ' This skips the auto-filter row and the new-item row at the bottom, which
@@ -64,7 +69,8 @@ Public Class FRM_THONGKELSPHIEU
             End If
 
         Catch ex As Exception
-
+            Application.CurrentCulture = oldCulture
+            Exit Sub
         End Try
 
         FRM_CT.StartPosition = FormStartPosition.CenterScreen
@@ -73,12 +79,14 @@ Public Class FRM_THONGKELSPHIEU
         For Each frm As Form In Me.OwnedForms
             If frm.Name = FRM_CT.Name Then
                 frm.Activate()
+                Application.CurrentCulture = oldCulture
                 Exit Sub
             End If
         Next
         Me.AddOwnedForm(FRM_CT)
         FRM_CT.Show()
         Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        Application.CurrentCulture = oldCulture
     End Sub
 
     Private Sub FRM_THONGKELSPHIEU_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
