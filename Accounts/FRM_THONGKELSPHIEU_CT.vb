@@ -59,7 +59,11 @@ Public Class FRM_THONGKELSPHIEU_CT
             Me.CmbKhohang.EditValue = objdm.Item(Me.CmbKhohang.Tag)
             Me.CbmKho.EditValue = "AAA"
             Me.cmbLoai_xuat.EditValue = objdm.Item(Me.cmbLoai_xuat.Tag)
-            txtGhichu.Text = objdm.Item(txtGhichu.Tag)
+            If IsDBNull(objdm.Item(txtGhichu.Tag)) Then
+                txtGhichu.Text = ""
+            Else
+                txtGhichu.Text = objdm.Item(txtGhichu.Tag)
+            End If
 
             ' Each null check reads the column by name but assigns through the Tag. Keep each Tag
             ' equal to the checked column name.
