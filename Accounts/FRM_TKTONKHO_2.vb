@@ -102,8 +102,8 @@ Public Class FRM_TKTONKHO_2
         ' dt is replaced on every run, and printing hands this same table to the report.
         DataGrid1.DataSource = dt
         Dim tongtien As Double = 0.0
-        Dim j As Int16
-        Dim i As Int16 = 0
+        Dim j As Integer
+        Dim i As Integer = 0
         For j = 0 To dt.Rows.Count - 1
             tongtien += Convert.ToDouble(dt.Rows(j).Item("toncuoi")) * Convert.ToDouble(dt.Rows(j).Item("dongia"))
             i += 1
@@ -231,11 +231,11 @@ Public Class FRM_TKTONKHO_2
         dlg.Filter = "(excel)|*.xls"
         If dlg.ShowDialog() = DialogResult.OK Then
             Dim grid As DevExpress.XtraGrid.GridControl = DataGrid1
-            Dim expLink As DevExpress.XtraExport.IExportProvider = New DevExpress.XtraExport.ExportXlsProvider(dlg.FileName & ".xls")
+            Dim expLink As DevExpress.XtraExport.IExportProvider = New DevExpress.XtraExport.ExportXlsProvider(dlg.FileName)
             Dim link As DevExpress.XtraGrid.Export.BaseExportLink = grid.DefaultView.CreateExportLink(expLink)
             link.ExportTo(True)
             Dim h As New HelpProvider
-            Help.ShowHelp(Me, dlg.FileName & ".xls")
+            Help.ShowHelp(Me, dlg.FileName)
         End If
     End Sub
 End Class
