@@ -6,6 +6,7 @@ Partial Public Class FRM_TKTONKHO_GIAMOI
 
     Dim dt As DataTable
     Private dtv As DataView
+    Private makhoDaXem As String = ""
 
     Public Sub New()
         MyBase.New()
@@ -80,6 +81,7 @@ Partial Public Class FRM_TKTONKHO_GIAMOI
         da = New SqlDataAdapter(sqlexc)
         ' Fill opens a closed connection and closes it again afterwards.
         da.Fill(dt)
+        makhoDaXem = cmbkho.EditValue & ""
         Me.DataGrid1.DataSource = dt
     End Sub
 
@@ -115,12 +117,11 @@ Partial Public Class FRM_TKTONKHO_GIAMOI
         For i As Integer = 0 To dt.Rows.Count - 1
             dongia = 0
             ' A row with no unit price writes 0.
-            If Not IsDBNull(GridView1.GetDataRow(i)("dongian")) Then dongia = GridView1.GetDataRow(i)("dongian")
+            If Not IsDBNull(dt.Rows(i)("dongian")) Then dongia = dt.Rows(i)("dongian")
             Dim sSQL As String
-            ' makho comes from the combo as it is now, which may differ from the warehouse used to
-            ' load the list.
+            ' makho is the warehouse that was used to load the list.
             sSQL = "Update Ton_kho SET dongia =" & dongia & ",ngay='" & NgaySVr() & "' " & _
-                        "WHERE  masp = '" & Replace(GridView1.GetDataRow(i)("masp") & "", "'", "''") & "' AND makho = '" & Replace(cmbkho.EditValue & "", "'", "''") & "' "
+                        "WHERE  masp = '" & Replace(dt.Rows(i)("masp") & "", "'", "''") & "' AND makho = '" & Replace(makhoDaXem, "'", "''") & "' "
             Command_Exc(sSQL, CnnKetoan)
         Next
         MsgBox("Đã cập nhật xong!")

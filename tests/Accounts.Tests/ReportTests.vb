@@ -176,8 +176,14 @@ Public Class ReportTests
             O(f, "btnXem").PerformClick()
             a = Dong(O(f, "DataGrid1"), "Masp", "R13A")
             Assert.Equal({0.0, 4.0, 1.0, 3.0}, {"tondauky", "soluongn", "soluongx", "toncuoi"}.Select(Function(c) CDbl(a(c))).ToArray())
+            ' The prices go to the warehouse the list was loaded for, whatever the box shows now.
+            Dim gia As String = "SELECT Dongia FROM Ton_kho WHERE Masp = 'R13A' AND Makho = @p0"
+            Dim truoc As Object = Bang(gia, "R13K1").Rows(0)(0)
+            O(f, "cmbkho").EditValue = "R13K1"
+            Bam(f, "btnin")
+            Assert.Equal({truoc, a("dongian")}, {Bang(gia, "R13K1").Rows(0)(0), Bang(gia, "R13K2").Rows(0)(0)})
             f.Close()
-            Assert.Empty(h.ThongBao)
+            Assert.Equal({"Đã cập nhật xong!"}, h.ThongBao)
         End Using
     End Sub
 
