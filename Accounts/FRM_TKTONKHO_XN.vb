@@ -1,6 +1,7 @@
 Public Class FRM_TKTONKHO_XN
     Dim dt As DataTable
     Dim dtv As DataView
+    Private makhoDaXem As String = ""
     Friend WithEvents ContextMenuStrip1 As New ContextMenuStrip
 
     Private Sub btnthoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnthoat.Click
@@ -49,6 +50,7 @@ Public Class FRM_TKTONKHO_XN
         End If
 
         dt = ds.Tables(0)
+        makhoDaXem = Me.cmbkho.EditValue & ""
         ' Every call builds a new table from the procedure, so adding loai again does not collide.
         ' The name must match what GridView1_RowStyle reads.
         dt.Columns.Add("loai")
@@ -171,7 +173,7 @@ Public Class FRM_TKTONKHO_XN
         Dim dgia As Double = 0
         ' Each row is updated by its own statement with no transaction. A failure partway through
         ' leaves the earlier rows already written.
-        For i As Integer = 0 To Me.dt.Rows.Count - 1
+        For i As Integer = 0 To Me.GridView1.DataRowCount - 1
             dgia = 0
             ' A null price is written as 0.
             If Not Me.GridView1.GetDataRow(i)("dongian") Is DBNull.Value Then
@@ -184,7 +186,7 @@ Public Class FRM_TKTONKHO_XN
             cmdUpdate.Parameters.AddWithValue("@dongia", dgia)
             cmdUpdate.Parameters.AddWithValue("@ngay", NgaySVr())
             cmdUpdate.Parameters.AddWithValue("@masp", Convert.ToString(Me.GridView1.GetDataRow(i)("masp")))
-            cmdUpdate.Parameters.AddWithValue("@makho", Convert.ToString(Me.cmbkho.EditValue))
+            cmdUpdate.Parameters.AddWithValue("@makho", makhoDaXem)
             ' The connection is closed again only if this code opened it, so a connection left
             ' open elsewhere stays open.
             Dim closeAfter As Boolean = (CnnKetoan.State = ConnectionState.Closed)

@@ -568,7 +568,7 @@ namespace DevExpress.XtraGrid.Views.Base
             return rowHandle >= 0 && rowHandle < rows.Count ? rows[rowHandle] : null;
         }
 
-        internal int DataRowCount { get { EnsureRows(); return rows.Count; } }
+        public int DataRowCount { get { EnsureRows(); return rows.Count; } }
         internal bool HasNewRow => newRow != null;
 
         // ---- public API ----
