@@ -65,6 +65,7 @@ Public Class FRM_TK_CHIETKHAU
     Private Sub cmbdonvi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbDon_vi.KeyDown
         If e.KeyCode = Keys.Delete Then
             cmbDon_vi.EditValue = ""
+            Me.lblten.Text = ""
             ' Clearing the unit puts back the full customer list, undoing the restriction from the
             ' unit selection.
             Call Load_ComboBox("SELECT MaKH,TenKH From Khach_Hang order by TenKH", Me.cmbKhach_hang, MDLCommon.CnnKetoan, False)
@@ -157,13 +158,13 @@ Public Class FRM_TK_CHIETKHAU
             With Me.GridControl1
 
                 Dim exporter As DevExpress.XtraExport.IExportProvider = _
-                    New DevExpress.XtraExport.ExportXlsProvider(dlg.FileName + ".xls")
+                    New DevExpress.XtraExport.ExportXlsProvider(dlg.FileName)
                 Dim link As DevExpress.XtraGrid.Export.BaseExportLink
                 link = .DefaultView.CreateExportLink(exporter)
 
                 link.ExportTo(True)
                 Dim hp As New HelpProvider
-                Help.ShowHelp(Me, dlg.FileName + ".xls")
+                Help.ShowHelp(Me, dlg.FileName)
             End With
         End If
     End Sub
