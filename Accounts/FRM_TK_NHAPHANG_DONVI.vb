@@ -25,6 +25,7 @@ Public Class FRM_TK_NHAPHANG_DONVI
     End Sub
     Private Sub Thongke()
         dt = New DataTable
+        GridControl1.DataSource = dt
         ' This changes the culture of the whole UI thread, not just this form, and runs even when
         ' a date is empty below.
         Dim c As New System.Globalization.CultureInfo("en-US")
@@ -124,13 +125,15 @@ Public Class FRM_TK_NHAPHANG_DONVI
     Private Sub cmbDon_vi_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDon_vi.EditValueChanged
         ' This local table hides the field, so the report data is left untouched.
         Dim dt As New DataTable
-        ' The label only changes when a unit is chosen; clearing the unit keeps the last name.
+        ' The label shows the chosen unit's name and is emptied when the unit is cleared.
         If cmbDon_vi.EditValue <> "" Then
             Dim cmdTen As New SqlClient.SqlCommand("SELECT Tendv From don_vi WHERE Madv=@Madv", CnnKetoan)
             cmdTen.Parameters.AddWithValue("@Madv", CStr(cmbDon_vi.EditValue))
             Dim daTen As New SqlClient.SqlDataAdapter(cmdTen)
             daTen.Fill(dt)
             If dt.Rows.Count > 0 AndAlso dt.Rows(0)("Tendv") IsNot DBNull.Value Then lblten.Text = dt.Rows(0)("Tendv")
+        Else
+            lblten.Text = ""
         End If
 
     End Sub
@@ -157,12 +160,12 @@ Public Class FRM_TK_NHAPHANG_DONVI
         If saveFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim link As DevExpress.XtraGrid.Export.BaseExportLink
             Dim EXPORT_TO As DevExpress.XtraExport.IExportProvider
-            ' The export and the open below both append ".xls", so they refer to the same file.
-            EXPORT_TO = New DevExpress.XtraExport.ExportXlsProvider(saveFileDialog1.FileName & ".xls")
+            ' The export and the open below both use the chosen file name, so they refer to the same file.
+            EXPORT_TO = New DevExpress.XtraExport.ExportXlsProvider(saveFileDialog1.FileName)
             link = GridControl1.DefaultView.CreateExportLink(EXPORT_TO)
             link.ExportTo(True)
             Dim Obj As New System.Windows.Forms.HelpProvider
-            Help.ShowHelp(Me, saveFileDialog1.FileName & ".xls")
+            Help.ShowHelp(Me, saveFileDialog1.FileName)
         End If
 
     End Sub
