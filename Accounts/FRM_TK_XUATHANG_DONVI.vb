@@ -19,6 +19,7 @@ Public Class FRM_TK_XUATHANG_DONVI
     Dim dt As DataTable
     Private Sub Thongke()
         dt = New DataTable
+        GridControl1.DataSource = dt
         '=================================================================
         'Thiết lập format ngày Ngày/tháng /Năm cho giá trị thời gian
         Dim ci As New System.Globalization.CultureInfo("en-US")
@@ -129,7 +130,7 @@ Public Class FRM_TK_XUATHANG_DONVI
         ' This local table hides the form-level dt, so looking up the name never changes the data
         ' used for printing.
         Dim dt As New DataTable
-        ' An empty unit leaves lblten showing the last name found, and the print title uses that
+        ' An empty unit clears lblten, and the print title uses that
         ' text.
         If cmbDon_vi.EditValue <> "" Then
             ' Quotes are doubled to keep the code inside the SQL literal, so O'K is sent as O''K.
@@ -137,6 +138,8 @@ Public Class FRM_TK_XUATHANG_DONVI
             If dt.Rows.Count > 0 AndAlso dt.Rows(0).Item("Tendv") IsNot DBNull.Value Then
                 lblten.Text = dt.Rows(0).Item("Tendv")
             End If
+        Else
+            lblten.Text = ""
         End If
     End Sub
 
@@ -167,14 +170,14 @@ Public Class FRM_TK_XUATHANG_DONVI
         Dim savedialog As New SaveFileDialog
         savedialog.Filter = "(excel)|*.xls"
         If savedialog.ShowDialog() = DialogResult.OK Then
-            ' ".xls" is appended here and again in ShowHelp, so the two paths must keep the same
-            ' suffix.
-            Dim provider As DevExpress.XtraExport.IExportProvider = New DevExpress.XtraExport.ExportXlsProvider(savedialog.FileName + ".xls")
+            ' The chosen name is used here and again in ShowHelp, so the two paths must keep the same
+            ' name.
+            Dim provider As DevExpress.XtraExport.IExportProvider = New DevExpress.XtraExport.ExportXlsProvider(savedialog.FileName)
             Dim link As DevExpress.XtraGrid.Export.BaseExportLink = GridControl1.DefaultView.CreateExportLink(provider)
             link.ExportTo(True)
             Dim helpProv = New HelpProvider
             ' This opens the exported file with whatever program is set to handle it.
-            Call Help.ShowHelp(Me, savedialog.FileName + ".xls")
+            Call Help.ShowHelp(Me, savedialog.FileName)
         End If
     End Sub
 End Class
