@@ -229,7 +229,12 @@ Public Class FRM_tonghophoadon
         rpt.SetParameterValue("NguoiDaiDien", NGUOI_DAI_DIEN)
         rpt.SetParameterValue("TongTien", Tong_tien)
         rpt.SetDatabaseLogon(P_Username, P_Password, P_Server, P_Database)
+        Dim oldRpt As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
         CrystalReportViewer1.ReportSource = rpt
+        If oldRpt IsNot Nothing AndAlso oldRpt IsNot rpt Then
+            oldRpt.Close()
+            oldRpt.Dispose()
+        End If
         CrystalReportViewer1.Refresh()
     End Sub
 

@@ -33,6 +33,11 @@ namespace CrystalDecisions.CrystalReports.Engine
             _fileName = filename;
         }
 
+        // Nothing is held open: the layout file is never read.
+        public void Close()
+        {
+        }
+
         // A DataTable, every table of a DataSet, or the rows of a DataView.
         public void SetDataSource(object dataSource)
         {
