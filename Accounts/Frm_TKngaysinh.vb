@@ -80,9 +80,11 @@ Public Class Frm_TKngaysinh
                 ' would throw.
                 If dau = 2 And index = 29 And Not Date.IsLeapYear(Ngay.Year) Then index = 28
                 Dim ngaysinhKH As Date = New Date(Ngay.Year, dau, index)
-                ' cuoi is the number of days from the server date to this year's birthday. For
+                ' cuoi is the number of days from the server date to the next birthday (next year's
+                ' once this year's has passed). For
                 ' example, today 10/03 and birthday 12/03 give 2, so the row is marked 1.
                 cuoi = DateDiff(DateInterval.Day, NgaySVr(), ngaysinhKH)
+                If cuoi < 0 Then cuoi = DateDiff(DateInterval.Day, NgaySVr(), ngaysinhKH.AddYears(1))
 
                 If cuoi <= 3 And cuoi >= 0 Then
 
