@@ -68,7 +68,7 @@ Public Class Frm_hotrokh
 
         Dim dt As New DataTable
 
-        Dim sqlgrid As String = "SELECT [sophieu],[TenDv],[Hoten],[dichvu],[mucUT],[linhvuc],[trangthai],[TenSp],[ngay1],[ngay2],[ykienKh],[mota],[DienThoai] FROM [View_hotro]"
+        Dim sqlgrid As String = "SELECT * FROM [View_hotro]"
         ' Only a lower date bound is applied here. The culture used for the date text is the one
         ' last set by Thongke.
         sqlgrid = sqlgrid & "  where Ngay1 >='" & Date3.DateTime & "' order by sophieu"
@@ -169,14 +169,10 @@ Public Class Frm_hotrokh
     End Function
 
     Private Sub Frm_hotrokh_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sql As String, dt As New DataTable
         Dim ngay As String = ""
-        ' The weekday name comes from the database server, but the arithmetic below uses the
-        ' client's Date.Today. DATENAME returns names in the session language, so if that language
-        ' is not English no case matches and Date3 keeps its designer value.
-        sql = "select datename(dw,getdate())"
-        dt = Load_DataTable(sql, CnnKetoan)
-        ngay = dt.Rows(0)(0)
+        ' The weekday name is taken from the client's Date.Today, the same date the arithmetic
+        ' below uses. The enum name is English whatever the session or client language is.
+        ngay = Date.Today.DayOfWeek.ToString()
 
         ' This moves Date3 back to the Monday of the current week. For example, on a Thursday,
         ' Date3 is today minus 3.
@@ -227,8 +223,8 @@ Public Class Frm_hotrokh
         ' Flag True makes Ghi insert a new row. Flag False makes Ghi update the row whose number
         ' is in txtSophieu.
         Flag = True
-        ' While this is False, clicking the grid does not overwrite the fields being typed. Only
-        ' Hủy sets it back to True.
+        ' While this is False, clicking the grid does not overwrite the fields being typed. Hủy
+        ' and Ghi set it back to True.
         click_ = False
         xoadl()
         Clear_Control(GroupBox1)
@@ -258,7 +254,8 @@ Public Class Frm_hotrokh
         Thongke()
         Ctrl_Enable(Me, Kieu.Capnhat)
         Flag = False
-        Error1.Dispose()
+        click_ = True
+        Error1.Clear()
         GroupBox2.Enabled = True
         grdDetail.Enabled = True
     End Sub
