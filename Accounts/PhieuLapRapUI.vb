@@ -103,7 +103,7 @@ Public Class PhieuLapRapUI
         End If
 
         ' Both checks always run, so both messages can show on one save.
-        If cmbSanPham.EditValue.ToString = "" Then
+        If cmbSanPham.EditValue Is Nothing OrElse cmbSanPham.EditValue.ToString = "" Then
             kiemtra = False
             MessageBox.Show("Bạn chưa chọn sản phẩm")
         End If
@@ -328,7 +328,7 @@ Public Class PhieuLapRapUI
 
 
             Dim Masanpham As String = row(collinhkien.FieldName)
-            If cmbSanPham.EditValue.ToString.Trim.ToUpper = Masanpham.Trim.ToUpper Then
+            If Convert.ToString(cmbSanPham.EditValue).Trim.ToUpper = Masanpham.Trim.ToUpper Then
                 MessageBox.Show("Linh kiện không được trùng với sản phẩm")
                 GridView1.DeleteRow(e.RowHandle)
             Else
@@ -369,15 +369,18 @@ Public Class PhieuLapRapUI
         Dim err As Integer = If(Not cmbKhoSanPham.EditValue Is Nothing AndAlso Not cmbKhoSanPham.EditValue.ToString.Trim.Length = 0, 0, 1)
         If err = 1 Then
             MsgBox("Bạn phải chọn kho sản phẩm")
+            System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
             Exit Sub
         End If
         err = If(Not cmbKhoLinhKien.EditValue Is Nothing AndAlso Not cmbKhoLinhKien.EditValue.ToString.Trim.Length = 0, 0, 1)
         If err = 1 Then
             MsgBox("Bạn phải chọn kho linh kiện")
+            System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
             Exit Sub
         End If
         If txtSerial.Text.Trim.Length = 0 Then
             MsgBox("Bạn phải gán Serial cho sản phẩm")
+            System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
             Exit Sub
         End If
         If MsgBox("Bạn muốn kết thúc lắp ráp? Khi kết thúc bạn không sửa được phiếu nữa." & vbCrLf & _
