@@ -34,6 +34,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_TaisanCDDN()
@@ -57,6 +59,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_HoachToanVDN()
@@ -75,6 +79,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_doanhso()
@@ -94,6 +100,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_congno_Sodu()
@@ -112,6 +120,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_CongNo5()
@@ -131,15 +141,17 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_CongNo4()
         Dim Conn As New SqlConnection
         Dim MyCm As New SqlCommand
         Dim sSQL As String
-        ' Tenkh is the primary key, so the table holds at most one row per customer name. A second
-        ' row with the same name fails with a key violation, and a NULL name is rejected.
-        sSQL = "Create table [rpt_CongNo4]([Tenkh][nvarchar](50) NOT NULL Primary Key,[Makh][nvarchar](10) NULL,[Ngay][Datetime] NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[Loaiphieu][Smallint] NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
+        ' Tenkh is NOT NULL, so a NULL name is rejected. The table has no primary key, so one
+        ' customer name may appear on several rows.
+        sSQL = "Create table [rpt_CongNo4]([Tenkh][nvarchar](50) NOT NULL,[Makh][nvarchar](10) NULL,[Ngay][Datetime] NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[Loaiphieu][Smallint] NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
         MyCm.CommandText = sSQL
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         Conn.Open()
@@ -151,6 +163,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_CongNo2()
@@ -158,8 +172,8 @@ Partial Public Class TaoCSDL
         Dim MyCm As New SqlCommand
         Dim sSQL As String
         ' ID has no IDENTITY, so whoever inserts must supply a distinct, non-NULL ID for every
-        ' row. Sophieu is bit, so it holds only 0, 1 or NULL.
-        sSQL = "Create table [rpt_CongNo2]([ID][int] NOT NULL Primary Key,[Ngay][Datetime] NULL,[Sophieu][bit]NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
+        ' row. Sophieu is bigint, as in the voucher tables.
+        sSQL = "Create table [rpt_CongNo2]([ID][int] NOT NULL Primary Key,[Ngay][Datetime] NULL,[Sophieu][bigint]NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
         MyCm.CommandText = sSQL
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         Conn.Open()
@@ -171,6 +185,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_CongNo1()
@@ -190,6 +206,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_rpt_CongNo()
@@ -208,6 +226,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Quoc_gia()
@@ -228,6 +248,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Phong_Ban()
@@ -246,6 +268,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Phieu_xuat_nhap()
@@ -269,6 +293,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Phieu_Thu_Chi()
@@ -292,6 +318,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Phan_Quyen()
@@ -310,6 +338,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_No_Ban_Dau()
@@ -328,6 +358,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Nhom_Sp()
@@ -346,6 +378,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Nhom_Quyen()
@@ -364,6 +398,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Nhom_NSD()
@@ -384,6 +420,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
     Public Function tb_Nguoi_Su_Dung()
@@ -402,6 +440,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             MyCm.Dispose()
+        Finally
+            Conn.Dispose()
         End Try
     End Function
 End Class
