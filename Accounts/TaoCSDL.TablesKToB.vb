@@ -33,8 +33,10 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             ' Disposing the command here and after a successful run releases it in both paths. The
-            ' connection stays open after the method returns.
+            ' connection is closed when the method returns.
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Khach_Hang()
@@ -59,6 +61,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Ket_chuyen()
@@ -79,6 +83,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Hach_toan_von_DN()
@@ -104,6 +110,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Gia_moi()
@@ -129,6 +137,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Don_Vi()
@@ -155,6 +165,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_DMQuy()
@@ -176,6 +188,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_DM_Xuat_Nhap()
@@ -201,6 +215,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_DM_Thu_Chi()
@@ -223,6 +239,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Dinh_ky_khau_hao()
@@ -244,6 +262,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_TCQuy()
@@ -266,6 +286,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_ChitietKH()
@@ -290,6 +312,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Chi_tietTSCD()
@@ -316,6 +340,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Chi_tiet_PXN()
@@ -346,6 +372,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Bangtam_Congno1()
@@ -380,6 +408,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function tb_Bangtam_Congno()
@@ -411,6 +441,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     Function Pro_ThemPXN()
@@ -427,10 +459,10 @@ Partial Public Class TaoCSDL
                                   & "@Tygia float=null,@SotienUSD float=null,@Quydoi float=null,@TkNo nvarchar(10)=null,@TkCo nvarchar(10)=null,@VAT  float=null,@Huy bit=0,@Nguoinhap nvarchar(30)=null," _
                                   & "@Kieu int,@Trung int output AS BEGIN Set @SophieuOut=0 Set @Trung=0 Declare @Sophieumoi bigint if @Kieu=0 BEGIN IF NOT EXISTS(SELECT * FROM Phieu_Xuat_Nhap WHERE Sophieu=@Sophieu and Loaiphieu= @Loaiphieu )" _
                                   & " BEGIN INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,MaXN,Ngay,Makh,Madv,TienUSD,Tygia,VAT,Makho,Ghichu ,Tkno,Tkco,Quydoi,Nguoinhap,Huy)VALUES(@Sophieu,@Loaiphieu,@maloaixn,@Ngay,@Makh,@Madv,@SotienUSD,@tygia,@VAT,@Makho,@Ghichu,@TkNo,@TkCo,@Quydoi,@Nguoinhap,@Huy)" _
-                                  & " set @IDSophieu = (Select Max(IDPhieuXn) FROM Phieu_Xuat_Nhap) End Else BEGIN SELECT  @Sophieumoi =Max(Sophieu) FROM Phieu_Xuat_Nhap  WHERE   Loaiphieu= @Loaiphieu Set  @Sophieumoi =@Sophieumoi+1 Set @SophieuOut=@Sophieumoi " _
+                                  & " set @IDSophieu = SCOPE_IDENTITY() End Else BEGIN SELECT  @Sophieumoi =Max(Sophieu) FROM Phieu_Xuat_Nhap  WHERE   Loaiphieu= @Loaiphieu Set  @Sophieumoi =@Sophieumoi+1 Set @SophieuOut=@Sophieumoi " _
                                   & "INSERT INTO Phieu_Xuat_Nhap(Sophieu,Loaiphieu,MaXN,Ngay,Makh,Madv,TienUSD,Tygia,VAT,Makho,Ghichu ,Tkno,Tkco,Quydoi,Nguoinhap,Huy)VALUES(@Sophieumoi,@Loaiphieu,@maloaixn,@Ngay,@Makh,@Madv,@SotienUSD,@tygia,@VAT,@Makho,@Ghichu,@TkNo,@TkCo,@Quydoi,@Nguoinhap,@Huy)" _
-                                  & " set @IDSophieu = (Select Max(IDPhieuXn) FROM Phieu_Xuat_Nhap) Set @Trung=1 End End Else if @Kieu=1 BEGIN Update Phieu_Xuat_Nhap Set Loaiphieu=@Loaiphieu,Ngay=@Ngay,Makh=@Makh,Madv=@Madv,TienUSD=@SotienUSD,Tygia=@Tygia,Quydoi=@Quydoi,VAT=@VAT,Ghichu=@Ghichu, Maxn=@Maloaixn , makho=@Makho,Nguoinhap=@Nguoinhap  WHERE IDPhieuXn=@Sophieu " _
-                                  & "Set @IDSophieu=@Sophieu End Else if @Kieu=2 BEGIN DELETE FROM PhieuXN WHERE ID=@Sophieu Set @IDSophieu=@Sophieu End End "
+                                  & " set @IDSophieu = SCOPE_IDENTITY() Set @Trung=1 End End Else if @Kieu=1 BEGIN Update Phieu_Xuat_Nhap Set Loaiphieu=@Loaiphieu,Ngay=@Ngay,Makh=@Makh,Madv=@Madv,TienUSD=@SotienUSD,Tygia=@Tygia,Quydoi=@Quydoi,VAT=@VAT,Ghichu=@Ghichu, Maxn=@Maloaixn , makho=@Makho,Nguoinhap=@Nguoinhap  WHERE IDPhieuXn=@Sophieu " _
+                                  & "Set @IDSophieu=@Sophieu End Else if @Kieu=2 BEGIN DELETE FROM Phieu_Xuat_Nhap WHERE IDPhieuXn=@Sophieu Set @IDSophieu=@Sophieu End End "
         cmd.CommandText = Str
         cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
         cnn.Open()
@@ -442,6 +474,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
     ''' <summary>
@@ -468,6 +502,8 @@ Partial Public Class TaoCSDL
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
+        Finally
+            cnn.Close()
         End Try
     End Function
 
