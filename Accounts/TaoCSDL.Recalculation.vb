@@ -24,7 +24,7 @@ Partial Public Class TaoCSDL
         " Declare @TondauUSD float Declare @ChiUSD float Declare @ThuUSD float Declare @ToncuoiVND float Declare @TondauVND float Declare @ChiVND float Declare @ThuVND float	" + _
         "Declare  recCTQuy Cursor For SELECT Maquy FROM CTQuy Set @i=1" + _
         " SET @Ngayketchuyen=(SELECT Ngayketchuyen FROM Ket_chuyen WHERE ID=(SELECT Max(ID)FROM Ket_chuyen)) SET @Ngaybatdau=@Ngayketchuyen Set @Songay= datediff(day,@Ngaybatdau,@Ngayketthuc) DELETE Ton_Quy" + _
-        " While @i<=@Songay BEGIN Open recCTQuy fetch next from recCTQuy into @Maquy While @@fetch_status=0 BEGIN Set @ToncuoiUSD=0 Set @ThuUSD=0 Set @ChiUSD=0 Set @ToncuoiVND=0 Set @ThuVND=0 Set @ChiVND=0  " + _
+        " While @i<=@Songay BEGIN Open recCTQuy fetch next from recCTQuy into @Maquy While @@fetch_status=0 BEGIN Set @ToncuoiUSD=0 Set @ThuUSD=0 Set @ChiUSD=0 Set @ToncuoiVND=0 Set @ThuVND=0 Set @ChiVND=0 Set @TondauUSD=0 Set @TondauVND=0  " + _
         " If @i=1 Begin SELECT @TondauUSD=ToncuoiUSD,@TondauVND=ToncuoiVND FROM Ton_quyBackup WHERE  Maquy=@Maquy and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),@Ngayketchuyen,103)	End Else" + _
         " BEGIN SELECT @TondauUSD=ToncuoiUSD,@TondauVND=ToncuoiVND FROM Ton_quy WHERE Maquy=@Maquy and  convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),@Ngaybatdau,103) End IF @TondauUSD is null Begin" + _
         " Set @TondauUSD=0 End IF @TondauVND is null Begin Set @TondauVND=0 End SET @ThuUSD=(SELECT Sum(SotienUSD)FROM Phieu_thu_chi WHERE Maquy=@Maquy and Loaiphieu=1 and convert(nvarchar(10),Ngay,103)=convert(nvarchar(10),dateadd(day,1,@Ngaybatdau),103)and Huy=0 )" + _
@@ -48,6 +48,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objcmd.Dispose()
         End Try
+        objcn.Close()
     End Function
     Public Function Tonkhocuoiky()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -66,7 +67,7 @@ Partial Public Class TaoCSDL
 " Declare CurKho Cursor For SELECT Makho FROM Kho_hang Open CurKho Fetch next From Curkho into @Makho While @@FETCH_STATUS = 0" + _
 " Begin" + _
 " Declare  recTonkho Cursor For SELECT Masp FROM San_pham WHERE Masp IN (SELECT Chi_tiet_PXN.Masp FROM Chi_tiet_PXN INNER JOIN Phieu_Xuat_Nhap ON Chi_tiet_PXN.IDSoPhieu =Phieu_Xuat_Nhap.IDPhieuXN WHERE Makho =@Makho)" + _
-" Open recTonkho Fetch next from recTonkho into @Masp	While @@FETCH_STATUS = 0 BEGIN SELECT @ToncuoiBackup = Toncuoi FROM Ton_khoBackup WHERE Makho = @Makho AND Masp = @Masp" + _
+" Open recTonkho Fetch next from recTonkho into @Masp	While @@FETCH_STATUS = 0 BEGIN SET @ToncuoiBackup = 0 SELECT @ToncuoiBackup = Toncuoi FROM Ton_khoBackup WHERE Makho = @Makho AND Masp = @Masp" + _
 " SELECT @Nhap =SUM(Soluong) FROM Chi_tiet_PXN INNER JOIN Phieu_Xuat_Nhap ON Chi_tiet_PXN.IDSoPhieu =Phieu_Xuat_Nhap.IDPhieuXN WHERE Masp = @Masp AND Loaiphieu=1 AND Huy =0 AND Makho=@Makho " + _
 " if @Nhap is null BEGIN set @Nhap=0 End SELECT @Xuat =SUM(Soluong) FROM Chi_tiet_PXN INNER JOIN Phieu_Xuat_Nhap ON Chi_tiet_PXN.IDSoPhieu =Phieu_Xuat_Nhap.IDPhieuXN WHERE Masp = @Masp  AND Loaiphieu=0 AND Huy=0 AND Makho=@Makho " + _
 " if @Xuat is null BEGIN set @Xuat=0 End UPdate Ton_kho set Nhap = @Nhap,Xuat = @Xuat,Toncuoi=@ToncuoiBackup+@Nhap- @Xuat,Dongia1=3000000 WHERE  Makho=@Makho AND Masp = @Masp fetch next from recTonkho into @Masp" + _
@@ -82,6 +83,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function TinhLaiVonhangton()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -113,6 +115,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function TinhLaiVonDuNo()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -147,6 +150,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function TinhLaiVonBangtien()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -180,6 +184,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function TinhlaicongnoTC1()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -227,6 +232,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function TinhlaicongnoNX()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -272,6 +278,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function Tinh_lai_lai()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -290,13 +297,13 @@ Partial Public Class TaoCSDL
                                 "set @Sophieu = @int_tuSophieu " + _
                                 "While @Sophieu <= @int_denSophieu Begin " + _
                                 "SELECT @int_IDSophieu= IDPhieuXN,@Loaiphieu = Loaiphieu FROM Phieu_xuat_nhap WHERE Sophieu=@Sophieu  AND Loaiphieu = 0 if @Loaiphieu = 0  Begin Declare CurSP Cursor For SELECT Masp,Dongia,Soluong,khuyenmai,VAT FROM Chi_Tiet_PXN WHERE IDSophieu=@int_IDSophieu Open CurSP Set @Tonggiathanh=0 Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT BEGIN WHILE  @@FETCH_STATUS = 0 BEGIN " + _
-                                "SELECT @Dongia=MAX(Dongia),@VAT=MAX(VAT) FROM Ton_kho WHERE Masp=@Masp  " + _
+                                "SELECT @Dongia=MAX(Dongia),@VAT=isnull(MAX(VAT),@VAT) FROM Ton_kho WHERE Masp=@Masp  " + _
                                 "If @Dongia is null Set @Dongia=@Dongiaban " + _
                                 "if left(@Masp,2)='00' Set @Dongia=@Dongiaban Set @Tonggiathanh=@Tonggiathanh+(@Dongia*@Soluong)+((@Dongia*@Soluong*@VAT)/100) " + _
                                 "Update Chi_Tiet_PXN SET Giathanh=@Dongia WHERE Masp=@Masp and IDSophieu=@int_IDSophieu" + _
                                 " Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT	End " + _
                                 "UPDATE Phieu_Xuat_Nhap SET Giavon=@Tonggiathanh WHERE IDPhieuXN=@int_IDSophieu End close CurSP deallocate CurSP" + _
-                                " set @Sophieu = @Sophieu + 1 End End"
+                                " End set @Sophieu = @Sophieu + 1 End"
         objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
@@ -307,6 +314,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function Tinh_Gia_Thanh()
         Dim objnewcn As New SqlClient.SqlConnection
@@ -327,13 +335,13 @@ Partial Public Class TaoCSDL
                                 "WHILE  @@FETCH_STATUS = 0 BEGIN if  @Tinhgiamoi = 1 BEGIN if @Khuyenmai =0 " + _
                                 " BEGIN if  exists(SELECT *  FROM   Gia_moi WHERE Masp=@Masp) BEGIN SELECT @Ngay1=Ngay  FROM   Gia_moi WHERE Masp=@Masp if @Ngay >= @Ngay1 BEGIN UPDATE Gia_moi Set Gianhap=@Dongiaban,Ngay = @ngay,VAT=@VAT WHERE Masp=@Masp" + _
                                 " End End ELSE BEGIN" + _
-                                " INSERT INTO Gia_moi (Masp,Gianhap,Ngay,VAT)Values(@Masp,@Dongiaban,@ngay,@VAT) End End End" + _
+                                " INSERT INTO Gia_moi (Masp,Gianhap,Ngay,VAT)Values(@Masp,@Dongiaban,@ngay,@VAT) End End" + _
                                 " ELSE BEGIN if not exists(SELECT *  FROM   Gia_moi WHERE Masp=@Masp)" + _
                                 " BEGIN" + _
                                 " INSERT INTO Gia_moi (Masp,Gianhap,Ngay,VAT)Values(@Masp,0,@ngay,0)" + _
-                                " End End Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT End End Else BEGIN" + _
+                                " End End End Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT End End Else BEGIN" + _
                                 " WHILE  @@FETCH_STATUS = 0" + _
-                                " BEGIN	SELECT @Dongia=MAX(Dongia),@VAT=MAX(VAT) FROM Ton_kho WHERE Masp=@Masp" + _
+                                " BEGIN	SELECT @Dongia=MAX(Dongia),@VAT=isnull(MAX(VAT),@VAT) FROM Ton_kho WHERE Masp=@Masp" + _
                                 " If @Dongia is null Set @Dongia=@Dongiaban if left(@Masp,2)='00'" + _
                                 " Set @Dongia=@Dongiaban Set @Tonggiathanh=@Tonggiathanh+(@Dongia*@Soluong)+((@Dongia*@Soluong*@VAT)/100) Update Chi_Tiet_PXN SET Giathanh=@Dongia WHERE Masp=@Masp and IDSophieu=@int_IDSophieu" + _
                                 " Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT					" + _
@@ -349,6 +357,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objnewcmd.Dispose()
         End Try
+        objnewcn.Close()
     End Function
     Function ProCongno()
         Dim objcn As New SqlClient.SqlConnection
@@ -358,9 +367,9 @@ Partial Public Class TaoCSDL
         ' duplicated Madv in Don_vi from raising a subquery error.
         objcmd.CommandText = "CREATE PROCEDURE ProCongno " + _
                             " AS" + _
-                            " Select Madv,Makh,Tenkh,(select Top 1 Tendv from Don_vi c Where a.madv=c.madv)as TenDv,isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0),0) as " + _
-                            " Tongno,isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1),0) as Tongtra,(isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0),0)-" + _
-                            " isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1),0)) as Tonno from khach_hang a"
+                            " Select Madv,Makh,Tenkh,(select Top 1 Tendv from Don_vi c Where a.madv=c.madv)as TenDv,isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0 and Huy=0),0) as " + _
+                            " Tongno,isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1 and Huy=0),0) as Tongtra,(isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0 and Huy=0),0)-" + _
+                            " isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1 and Huy=0),0)) as Tonno from khach_hang a"
         objcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         objcn.Open()
         objcmd.Connection = objcn
@@ -371,6 +380,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             objcmd.Dispose()
         End Try
+        objcn.Close()
     End Function
 
 End Class
