@@ -53,6 +53,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
         
+        conn.Close()
     End Function
     Public Function Pro_DMQuy()
         Dim conn As New SqlConnection
@@ -72,6 +73,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
     Public Function Pro_DMdoi_ung()
         Dim conn As New SqlConnection
@@ -91,6 +93,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
     ''' <summary>
     ''' Creates trigger Tinhgia1, which copies the latest purchase price and VAT of a product from
@@ -124,6 +127,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
     ''' <summary>
     ''' Creates trigger VonTonQuy, which keeps Vonbangtien of Hach_toan_von_DN in line with the
@@ -135,7 +139,7 @@ Partial Public Class TaoCSDL
         ' The trigger fires on UPDATE only, and the branch follows the date of the old row in
         ' DELETED. For today, Vonbangtien is set to SUM(ToncuoiUSD + ToncuoiVND / Tygia) over
         ' today's Ton_quy rows. For example, 100 + 2300000 / 23000 = 200. A null sum writes 0.
-        ' When today's Hach_toan_von_DN row gives no Tygia, the latest row is copied into a new
+        ' When Hach_toan_von_DN has no row for today, the latest row is copied into a new
         ' row for today with the fresh sum. For an earlier date, only that day's row is recomputed
         ' and today's row is left as it is.
         Dim Sqlstr As String = "CREATE TRIGGER [VonTonQuy] ON dbo.Ton_quy FOR UPDATE AS " & _
@@ -147,7 +151,7 @@ Partial Public Class TaoCSDL
                                     " IF EXISTS(SELECT 'true'  FROM  DELETED   WHERE Convert(nvarchar(10),Ngay,101) = Convert(nvarchar(10),getdate(),101))" & _
                                     " BEGIN " & _
                                     "SELECT @Tygia=Tygia  FROM Hach_toan_von_DN WHERE Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),getdate(),101)" & _
-                                    " if Not @Tygia is null " & _
+                                    " if EXISTS(SELECT * FROM Hach_toan_von_DN WHERE Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),getdate(),101)) " & _
                                     "BEGIN " & _
                                     "SELECT @Vonbangtien = SUM(ToncuoiUSD+ToncuoiVND/@Tygia) FROM Ton_Quy  WHERE Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),getdate(),101)" & _
                                     " If Not @Vonbangtien is null" & _
@@ -181,6 +185,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
         
+        conn.Close()
     End Function
     ''' <summary>
     ''' Creates trigger VonTonKho on Ton_kho updates. Each Ton_kho change is carried into Vonhangton
@@ -203,8 +208,9 @@ Partial Public Class TaoCSDL
                                     " Declare @Toncuoi float Declare @Ngay  Datetime" & _
                                     " Declare @ID int" & _
                                     " BEGIN" & _
-                                    " SELECT @Luongcu = Toncuoi FROM DELETED	" & _
-                                    " SELECT @luongmoi = Toncuoi, @Masp= Masp,@Dongia1=Dongia1,@Ngay=Ngay FROM  INSERTED " & _
+                                    " SELECT @Masp= Masp,@Dongia1=Dongia1,@Ngay=Ngay FROM  INSERTED " & _
+                                    " SELECT @Luongcu = SUM(Toncuoi) FROM DELETED WHERE Masp = @Masp" & _
+                                    " SELECT @luongmoi = SUM(Toncuoi) FROM INSERTED WHERE Masp = @Masp " & _
                                     "SELECT @Dongia =  Dongia  FROM Ton_kho  WHERE Masp = @Masp " & _
                                     " IF EXISTS(SELECT 'true'  FROM  INSERTED   WHERE Dongia1 <> 1000000 AND Dongia1 <> 3000000) " & _
                                     "BEGIN if  @Dongia is Null " & _
@@ -246,6 +252,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
     ''' <summary>
     ''' Creates trigger CongNo, which keeps Vonduno of Hach_toan_von_DN in line with
@@ -347,6 +354,7 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
     ''' <summary>
     ''' Creates trigger CongNo1 on Phieu_Thu_Chi. Its logic matches CongNo line for line, so a
@@ -440,5 +448,6 @@ Partial Public Class TaoCSDL
             myCmd.Dispose()
         End Try
        
+        conn.Close()
     End Function
 End Class
