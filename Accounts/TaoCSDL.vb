@@ -33,6 +33,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Ton_quyBackup()
         Dim Connection_db As New SqlConnection
@@ -43,9 +44,8 @@ Partial Public Class TaoCSDL
         st = "Create table [Ton_quyBackup]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Maquy][nvarchar](30) NULL,[Ngay][Datetime] NULL,[TondauUSD][Float] NULL, "
         st = st & "[ThuUSD][Float] NULL,[ChiUSD][Float] NULL,[ToncuoiUSD][Float] NULL,[TondauVND][Float] NULL,[ThuVND][Float] NULL,[ChiVND][Float] NULL,[ToncuoiVND][FLoat] NULL,"
         ' TygiaTT is the only column Ton_quy lacks, so copying between the two tables needs
-        ' explicit column lists. Numeric without precision is numeric(18,0), so a rate of 23450.75
-        ' is stored as 23451.
-        st = st & "[TygiaTT][Numeric] NULL)"
+        ' explicit column lists. The rate is float like the other amounts, so fractions are kept.
+        st = st & "[TygiaTT][Float] NULL)"
         Sqlcmd.CommandText = st
         ' Every table method connects to Ketoan1 on the server chosen in Tao_Database, so each one
         ' depends on that database existing.
@@ -59,6 +59,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Ton_quy()
         Dim Connection_db As New SqlConnection
@@ -77,6 +78,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Ton_KhoBackUp()
         Dim Connection_db As New SqlConnection
@@ -100,6 +102,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Ton_Kho()
         Dim Connection_db As New SqlConnection
@@ -120,6 +123,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Tien_Te()
         Dim Connection_db As New SqlConnection
@@ -137,6 +141,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Thue_VAT()
         Dim Connection_db As New SqlConnection
@@ -156,6 +161,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Thong_Ke_Login()
         Dim Connection_db As New SqlConnection
@@ -175,6 +181,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Ten_Menu_Baocao()
         Dim Connection_db As New SqlConnection
@@ -194,6 +201,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Tai_San_Co_dinh()
         Dim Connection_db As New SqlConnection
@@ -213,6 +221,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_Tai_Khoan()
         Dim Connection_db As New SqlConnection
@@ -231,6 +240,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_San_Pham()
         Dim Connection_db As New SqlConnection
@@ -251,15 +261,15 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_TonKho()
         Dim Connection_db As New SqlConnection
         Dim Sqlcmd As New SqlCommand
         Dim st As String
         st = "Create table [rpt_TonKho]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[MaSP][nvarchar](50) NULL,[TenSP][nvarchar](50) NULL,[Tondau][bigint] NULL,"
-        ' Quantities are whole bigint numbers. Dongia is numeric(18,0), so a unit price of 12.5 is
-        ' stored as 13, while Tonvon keeps fractions as float.
-        st = st & "[SLNhap][bigint]NULL,[SLXuat][bigint]NULL,[Toncuoi][bigint]NULL,[Dongia][numeric] NULL,[Tonvon][float] NULL)"
+        ' Quantities are whole bigint numbers, while Dongia and Tonvon keep fractions as float.
+        st = st & "[SLNhap][bigint]NULL,[SLXuat][bigint]NULL,[Toncuoi][bigint]NULL,[Dongia][float] NULL,[Tonvon][float] NULL)"
         Sqlcmd.CommandText = st
         Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         Connection_db.Open()
@@ -271,6 +281,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_TKtruycap()
         Dim Connection_db As New SqlConnection
@@ -289,6 +300,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_TKTon_Quy()
         Dim Connection_db As New SqlConnection
@@ -308,6 +320,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_TK_Congno_DV()
         Dim Connection_db As New SqlConnection
@@ -326,6 +339,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_ThongkeXN()
         Dim Connection_db As New SqlConnection
@@ -348,6 +362,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_ThongkeTC()
         Dim Connection_db As New SqlConnection
@@ -367,6 +382,7 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
     Public Function tb_rpt_ThongKeLai()
         Dim Connection_db As New SqlConnection
@@ -385,5 +401,6 @@ Partial Public Class TaoCSDL
             MsgBox(e.Message.ToString)
             Sqlcmd.Dispose()
         End Try
+        Connection_db.Close()
     End Function
 End Class
