@@ -81,7 +81,7 @@ Public Class ThongKePhieuChamSocKh
         ' The customer lookup is filled only after a unit is chosen. Quotes are doubled so the
         ' unit code stays inside the SQL literal.
         If cmbDonVi.EditValue <> "" Then
-            Load_ComboBox("SELECT MaKh,(TenKh+' - '+Tel) as TenKh,Tel From Khach_hang where Madv='" _
+            Load_ComboBox("SELECT MaKh,(TenKh+' - '+isnull(Tel,'')) as TenKh,Tel From Khach_hang where Madv='" _
                           & Replace(cmbDonVi.EditValue.ToString(), "'", "''") & "' order by TenKh", cmbKhachHang, CnnKetoan, False)
         End If
     End Sub
@@ -95,7 +95,7 @@ Public Class ThongKePhieuChamSocKh
         frm.strBC = frmShowReport.TenBc.ChamsocKh
         frm.Tngay = dtTuNgay.DateTime.Date
         frm.Dngay = dtDenNgay.DateTime.Date
-        If cmbNvLap.EditValue Is Nothing Then
+        If cmbNvLap.EditValue Is Nothing OrElse cmbNvLap.Properties.GetDataSourceRowByKeyValue(cmbNvLap.EditValue) Is Nothing Then
             frm.Paraval1 = ""
         Else
             frm.Paraval1 = cmbNvLap.Properties.GetDataSourceRowByKeyValue(cmbNvLap.EditValue)("Hoten")
