@@ -146,6 +146,7 @@ Public Class clsDMDoiung
         Cm.Parameters.Add(Par2)
         Try
             Cm.ExecuteNonQuery()
+            Delete = CBool(Cm.Parameters("@check").Value)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
