@@ -34,8 +34,8 @@ Public Class clsDinhKhoan
         ' Text values are wrapped in single quotes with embedded quotes doubled, so O'Neil becomes
         ' 'O''Neil'.
         strsql = "INSERT INTO DinhKhoanPXN(PHANHE,IDSOPHIEU,TKNO,TKCO,SOTIENVND,MATIEN,TYGIA) VALUES(" _
-                 & "'" & Replace(PHANHE, "'", "''") & "'" & "," & IDSOPHIEU & "," & "'" & Replace(TKNO, "'", "''") & "','" & Replace(TKCO, "'", "''") & "'," & SOTIENVND _
-                 & ",'" & Replace(MATIEN, "'", "''") & "' ," & TYGIA & ")"
+                 & "'" & Replace(PHANHE, "'", "''") & "'" & "," & IDSOPHIEU & "," & "'" & Replace(TKNO, "'", "''") & "','" & Replace(TKCO, "'", "''") & "'," & SOTIENVND.ToString(System.Globalization.CultureInfo.InvariantCulture) _
+                 & ",'" & Replace(MATIEN, "'", "''") & "' ," & TYGIA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
         Command_Exc(strsql, CnnKetoan)
     End Sub
     Public Sub Delete()
