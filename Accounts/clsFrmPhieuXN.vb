@@ -614,14 +614,14 @@ Public Class clsFrmPhieuXN
             t = frmPXN.GridView1.GetRow(I)
             Try
                 ' Promotional lines (KhuyenMai) add nothing to any of the three totals.
-                If t("KhuyenMai") = False Then
+                If IsDBNull(t("KhuyenMai")) OrElse t("KhuyenMai").ToString() = "" OrElse t("KhuyenMai") = False Then
                     If IsNumeric(t("Thanhtien")) Then
                         TT = TT + Val(t("Thanhtien"))
                         ' The discount is a per-line percentage, and VAT is charged on the amount
                         ' after discount. For example, 1,000,000 at 10% discount and 10% VAT gives
                         ' a discount of 100,000 and VAT of 90,000.
-                        CK = CK + Val(t("Thanhtien")) * Val(t("Trietkhau")) / 100
-                        vat = vat + (Val(t("Thanhtien")) - Val(t("Thanhtien")) * Val(t("Trietkhau")) / 100) * Val(t("VAT")) / 100
+                        CK = CK + Val(t("Thanhtien")) * Val(t("Trietkhau").ToString()) / 100
+                        vat = vat + (Val(t("Thanhtien")) - Val(t("Thanhtien")) * Val(t("Trietkhau").ToString()) / 100) * Val(t("VAT").ToString()) / 100
                     End If
                 End If
             Catch ex As Exception
