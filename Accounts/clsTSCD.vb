@@ -34,7 +34,7 @@ Public Class clsTSCD
 
         aParameter = New SqlClient.SqlParameter
         aParameter.ParameterName = "@Soluong"
-        aParameter.DbType = DbType.UInt16
+        aParameter.DbType = DbType.Int16
         aParameter.Direction = ParameterDirection.Input
         aParameter.Value = soluong
         addCmd.Parameters.Add(aParameter)
@@ -49,7 +49,7 @@ Public Class clsTSCD
 
         aParameter = New SqlClient.SqlParameter
         aParameter.ParameterName = "@sonamsd"
-        aParameter.DbType = DbType.UInt16
+        aParameter.DbType = DbType.Int16
         aParameter.Direction = ParameterDirection.Input
         aParameter.Value = sonamsd
         addCmd.Parameters.Add(aParameter)
@@ -156,7 +156,7 @@ Public Class clsTSCD
         Dim aParameter As SqlClient.SqlParameter
         'Parameter
         aParameter = New SqlClient.SqlParameter
-        aParameter.ParameterName = "@Masp"
+        aParameter.ParameterName = "@Mats"
         aParameter.DbType = DbType.String
         aParameter.Direction = ParameterDirection.Input
         aParameter.Value = Mats
@@ -177,6 +177,7 @@ Public Class clsTSCD
         DelCmd.Parameters.Add(aParameter)
         Try
             DelCmd.ExecuteNonQuery()
+            Delete = DelCmd.Parameters("@check").Value
         Catch ex As System.Exception
             MsgBox(ex.Message)
 
