@@ -121,6 +121,7 @@ Public Class clsThemtien
         cmd.Parameters.Add(spr)
         Try
             cmd.ExecuteNonQuery()
+            Delete = cmd.Parameters("@Check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
