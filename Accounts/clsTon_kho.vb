@@ -40,7 +40,7 @@ Public Class clsTon_kho
         para2.ParameterName = "@Ngay"
         para2.DbType = DbType.Date
         para2.Direction = ParameterDirection.Input
-        para2.Value = Format(Ngay, "MM/dd/yyyy")
+        para2.Value = Ngay.Date
         cmd.Parameters.Add(para2)
         '================================================tondau===========================================================
         Dim para7 As New SqlClient.SqlParameter
@@ -210,6 +210,7 @@ Public Class clsTon_kho
         cmd.Parameters.Add(check)
         Try
             cmd.ExecuteNonQuery()
+            Return cmd.Parameters("@check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -232,7 +233,7 @@ Public Class clsTon_kho
         para.ParameterName = "@Ngay"
         para.DbType = DbType.DateTime
         para.Direction = ParameterDirection.Input
-        para.Value = Format(Ngay, "MM/dd/yyyy")
+        para.Value = Ngay.Date
         cmd.Parameters.Add(para)
         '================================================loaihang===========================================================
         Dim para1 As New SqlClient.SqlParameter
