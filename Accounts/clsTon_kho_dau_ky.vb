@@ -179,6 +179,7 @@ Public Class clsTon_kho_dau_ky
         cmd.Parameters.Add(check)
         Try
             cmd.ExecuteNonQuery()
+            Return cmd.Parameters("@check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
