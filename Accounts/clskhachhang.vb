@@ -196,6 +196,7 @@ Public Class clskhachhang
         cmd.Parameters.Add(ParCheck)
         Try
             cmd.ExecuteNonQuery()
+            Delete = cmd.Parameters("@Check").Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
