@@ -274,6 +274,7 @@ Public Class Clstaisancodinh
         thamso.Parameters.Add(sch)
         Try
             thamso.ExecuteNonQuery()
+            Delete = CType(thamso.Parameters("@check").Value, Boolean)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -305,6 +306,7 @@ Public Class Clstaisancodinh
 
         Try
             thamso.ExecuteNonQuery()
+            UpdateVDN = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
