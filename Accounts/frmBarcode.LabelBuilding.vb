@@ -241,7 +241,9 @@ Partial Public Class frmBarcode
         Dim bc As Barcode_Info
         Dim pStart As Point
         Dim g As Graphics = Me.picBarcode.CreateGraphics()
-        g.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
+        Using br As New SolidBrush(SystemColors.Control)
+            g.FillRectangle(br, New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
+        End Using
 
         Dim i As Integer = 0
         ' The preview draws only the first two labels in total, or three for layout 3, counted
@@ -305,7 +307,7 @@ Partial Public Class frmBarcode
         _TenDN = IIf(Me.CheckBoxDN.Checked, txttenDN.Text, "")
         Dim bc As Barcode_Info
         Dim g As Graphics = Me.picBarcode.CreateGraphics()
-        g.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
+        g.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
 
         Dim i As Integer = 0
         While _myStack.Count <> 0
@@ -341,18 +343,17 @@ Partial Public Class frmBarcode
 
         Dim bc As Barcode_Info
 
-        If Me.Cobtyle.Text = "" Then
-            ean13_plus.Scale = 1
-        Else : ean13_plus.Scale = Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex))
-        End If
-
         ' Draws at most two labels per page, one per popped entry, whatever its Productnumber.
         While _stack_new.Count <> 0 AndAlso col < 2
 
             bc = CType(_stack_new.Pop(), Barcode_Info)
             _sp = bc.Productname
             Create_Ean13_TichHop(bc)
-            ean13_plus.DrawEan13Barcode_TichHop(ev.Graphics, New Point(col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8.5) + _m + 6, row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 3), _Giasp, _sp, _TenDN, "", bc.Weight, bc.Price, bc.Total, 1, col)
+            If Me.Cobtyle.Text = "" Then
+                ean13_plus.Scale = 1
+            Else : ean13_plus.Scale = Convert.ToDecimal(Cobtyle.Items(Cobtyle.SelectedIndex))
+            End If
+            ean13_plus.DrawEan13Barcode_TichHop(ev.Graphics, New Point(col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8.5) + _m + 6, row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 3), bc.Giasp, _sp, _TenDN, "", bc.Weight, bc.Price, bc.Total, 1, col)
             col += 1
         End While
 
