@@ -26,6 +26,7 @@ Public Class frmCapNhatTSCD
     Dim dtb As DataTable
     Dim foundClick As Boolean = False
     Dim stype As Boolean
+    Dim dangSua As Boolean = False
     '---------------------------
     Private Sub frmTaisanCD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadData()
@@ -83,7 +84,7 @@ Public Class frmCapNhatTSCD
                 ErrPro.SetIconAlignment(txtSoluong, ErrorIconAlignment.MiddleRight)
             End If
         End If
-        If txtNguyengia.EditValue = "" Then
+        If txtNguyengia.EditValue & "" = "" Then
             kt = False
             ErrPro.BlinkStyle = ErrorBlinkStyle.NeverBlink
             ErrPro.SetError(txtNguyengia, "Trường nguyên giá không để rỗng")
@@ -96,7 +97,7 @@ Public Class frmCapNhatTSCD
                 ErrPro.SetIconAlignment(txtNguyengia, ErrorIconAlignment.MiddleRight)
             End If
         End If
-        If txtKhauhao.EditValue = "" Then
+        If txtKhauhao.EditValue & "" = "" Then
         Else
             If Not IsNumeric(txtKhauhao.Text) Then
                 kt = False
@@ -105,7 +106,7 @@ Public Class frmCapNhatTSCD
                 ErrPro.SetIconAlignment(txtKhauhao, ErrorIconAlignment.MiddleRight)
             End If
         End If
-        If txtsothang.EditValue <> "" Then
+        If txtsothang.EditValue & "" <> "" Then
             If Not IsNumeric(txtsothang.Text) Then
                 kt = False
                 ErrPro.BlinkStyle = ErrorBlinkStyle.NeverBlink
@@ -113,7 +114,7 @@ Public Class frmCapNhatTSCD
                 ErrPro.SetIconAlignment(txtsothang, ErrorIconAlignment.MiddleRight)
             End If
         End If
-        If txtGiatriKh.EditValue <> "" Then
+        If txtGiatriKh.EditValue & "" <> "" Then
             If Not IsNumeric(txtGiatriKh.Text) Then
                 kt = False
                 ErrPro.BlinkStyle = ErrorBlinkStyle.NeverBlink
@@ -121,7 +122,7 @@ Public Class frmCapNhatTSCD
                 ErrPro.SetIconAlignment(txtGiatriKh, ErrorIconAlignment.MiddleRight)
             End If
         End If
-        If txtGiatriCL.EditValue <> "" Then
+        If txtGiatriCL.EditValue & "" <> "" Then
             If Not IsNumeric(txtGiatriCL.Text) Then
                 kt = False
                 ErrPro.BlinkStyle = ErrorBlinkStyle.NeverBlink
@@ -160,10 +161,12 @@ Public Class frmCapNhatTSCD
         If Kiem_Tra() Then insertdata()
     End Sub
     Private Sub btnSua_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSua.Click
-        If MsgBox("Bạn có thật sự muốn sửa tài sản cố định này không", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+        If Kiem_Tra() AndAlso MsgBox("Bạn có thật sự muốn sửa tài sản cố định này không", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Editing is a delete followed by a fresh insert of the form's values, and each
             ' step re-adjusts the daily balances.
+            dangSua = True
             Deletedata()
+            dangSua = False
             insertdata()
         End If
     End Sub
@@ -203,6 +206,7 @@ Public Class frmCapNhatTSCD
                 ' rate-only path passes "VN".
                 If a.Addnew(txtMats.EditValue, txtTents.EditValue, dtpNgaymua.DateTime.Date, txtSoluong.EditValue, txtNguyengia.EditValue, txtKhauhao.EditValue, IIf(txtGiatriKh.Text = "", 0, txtGiatriKh.EditValue), IIf(txtGiatriCL.Text = "", 0, txtGiatriCL.EditValue), IIf(txtsothang.Text = "", 0, txtsothang.EditValue), cmbPhongban.EditValue, "", txtGhichu.EditValue, 1) Then
                     MsgBox("Mã tài sản này đã có")
+                    txtKhauhao.EditValue = ""
                 Else
                     ' Remaining value per asset as of the purchase date: cost times quantity
                     ' minus the GTkhauhao of the ChitietKH row with the highest ID dated on or
@@ -347,8 +351,8 @@ Public Class frmCapNhatTSCD
                 Command_Exc(sqlstring, CnnKetoan)
                 k = k + 1
             End While
-            ' The form closes after the adjustment whenever a code was present.
-            Me.Close()
+            ' The form closes after the adjustment whenever a code was present, except during an edit.
+            If Not dangSua Then Me.Close()
         Else
             MsgBox("Mã tài sản không để trống", MsgBoxStyle.Critical)
         End If
