@@ -16,9 +16,9 @@ Public Class frmCongNoBanDau
     Private Sub frmCongNoBanDau_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Ctrl_QuyenForm(Me)
         Dim dtb As DataTable = Load_DataTable("select * from ket_chuyen", CnnKetoan)
-        ' This throws when ket_chuyen has no rows. The date defaults to the first row's
+        ' When ket_chuyen has rows, the date defaults to the first row's
         ' ngayketchuyen.
-        DtpNgay.DateTime = CDate(dtb.Rows(0)("ngayketchuyen")).Date
+        If dtb.Rows.Count > 0 Then DtpNgay.DateTime = CDate(dtb.Rows(0)("ngayketchuyen")).Date
         Load_ComboBox("SELECT Madv,Tenvt,Tendv From Don_vi order by Tenvt", Me.cmbDonvi, CnnKetoan, False)
 
         LoadData()
@@ -60,7 +60,7 @@ Public Class frmCongNoBanDau
 
     Private Sub btnCap_nhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCap_nhat.Click
         ' CDbl and CDate below read the current culture, so it is switched to en-US first. The
-        ' amount box shows "###,###", so "1,500,000" then parses as 1500000.
+        ' amount box shows thousands separators, so "1,500,000" then parses as 1500000.
         Dim UsCulture As New System.Globalization.CultureInfo("en-US")
         System.Windows.Forms.Application.CurrentCulture = UsCulture
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
@@ -80,7 +80,7 @@ Public Class frmCongNoBanDau
             LoadData()
             Ctrl_Enable(Me, Kieu.Capnhat)
             Flag = False
-            Me.ErrPro.Dispose()
+            Me.ErrPro.Clear()
         End If
         GridControl1.Enabled = True
         isload = True
@@ -229,9 +229,8 @@ Public Class frmCongNoBanDau
         ' empty string. Only the first matching row is used, whatever the unit.
         a = Load_DataTable("Select * from No_ban_dau WHERE Makh=N'" & Replace(cmbMakh.EditValue & "", "'", "''") & "'", CnnKetoan)
         If a.Rows.Count > 0 Then
-            ' A zero amount formats to an empty string, which Kiem_Tra then rejects as missing.
-            ' Decimals are rounded away, so 1500.6 shows as "1,501".
-            TxtNoBanDau.Text = Format(a.Rows(0)("Nobandau"), "###,###")
+            ' A zero amount formats as "0". Decimals are kept, so 1500.6 shows as "1,500.6".
+            TxtNoBanDau.Text = Format(a.Rows(0)("Nobandau"), "#,##0.##########")
         Else
             TxtNoBanDau.Text = ""
         End If
@@ -245,7 +244,7 @@ Public Class frmCongNoBanDau
                 ' isload is False only between Thêm and Lưu or Hủy, so a grid click cannot
                 ' overwrite a new entry. Sửa leaves it True.
                 If (isload) Then
-                    TxtNoBanDau.Text = Format(row("nobandau"), "###,###").ToString()
+                    TxtNoBanDau.Text = Format(row("nobandau"), "#,##0.##########").ToString()
                     cmbMakh.EditValue = row("makh")
                     ' CShort throws when ID is above 32767.
                     ID = CShort(row("ID"))
