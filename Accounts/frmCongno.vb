@@ -136,6 +136,9 @@ Public Class frmCongno
         ' the grid source.
         dtbSelect = dtbCongno.Clone
         dtbSelect.Rows.Clear()
+        ' An empty balance filter (first load, or cleared with F2 or Delete) goes back to 1
+        ' (positive balances) before the rows are filtered, so the combo and the grid agree.
+        If cmbLoai.EditValue Is Nothing OrElse cmbLoai.EditValue.ToString() = "" Then cmbLoai.EditValue = 1
         If cmbLoai.EditValue = 1 Then
             strFilter = "Tonno>0"
         ElseIf cmbLoai.EditValue = 2 Then
@@ -185,10 +188,6 @@ Public Class frmCongno
         TextTongtra.Text = Format(Val(Tongtra), "###,###")
         TextTonno.Text = Format(Val(Tongton), "###,###")
         TextTongKH.Text = m
-        ' After every load the balance filter goes back to 1 (positive balances), so the next
-        ' refresh uses it unless the user picks again. On the first load the combo is still empty,
-        ' no branch matches, and strFilter stays Nothing, which equals "" and shows every row.
-        cmbLoai.EditValue = 1
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern() = "dd/MM/yyyy"
     End Sub
     Private Sub btnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -262,9 +261,9 @@ Public Class frmCongno
             For Each f In Me.OwnedForms
                 If f.Name = frm.Name Then
                     f.Activate()
-                    ' Leaving here skips the pattern reset below, so the short date pattern stays
-                    ' MM/dd/yyyy. The new frm is dropped and the open detail screen keeps its old
-                    ' partner.
+                    ' The short date pattern is reset before leaving. The new frm is dropped and
+                    ' the open detail screen keeps its old partner.
+                    System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern() = "dd/MM/yyyy"
                     Exit Sub
                 End If
             Next

@@ -215,6 +215,10 @@ Public Class ReportTests
             Dim r As DataRow = Dong(O(f, "grdCong_no"), "Madv", "R13DV1")
             Assert.Equal({1255.0, 500.0, 755.0}, {CDbl(r("Tongno")), CDbl(r("Tongtra")), CDbl(r("Tonno"))})
             Assert.Equal("755", O(f, "TextTonno").Text)
+            ' A balance filter cleared with Delete shows the positive balances again.
+            O(f, "cmbLoai").EditValue = ""
+            O(f, "btnXem").PerformClick()
+            Assert.Equal("755", O(f, "TextTonno").Text)
             f.Close()
             Assert.Empty(h.ThongBao)
         End Using
