@@ -225,10 +225,9 @@ Public Class frmCongno2
         frmReport.strBC = frmShowReport.TenBc.CongNo3
         frmReport.dtb = dtbcongno2
         frmReport.NguoiGD = LTenkh.Text
-        ' CDate parses this month-first text correctly only because LoadData, just called, left
-        ' the culture at en-US.
-        frmReport.Tngay = CDate(Format(dtpTungay.DateTime, "MM/dd/yyyy") & " 00:00:01 AM")
-        frmReport.Dngay = CDate(Format(dtpdenNgay.DateTime, "MM/dd/yyyy") & " 23:59:59 PM")
+        ' The range runs from the first second of the from-date to the last second of the to-date.
+        frmReport.Tngay = dtpTungay.DateTime.Date.AddSeconds(1)
+        frmReport.Dngay = dtpdenNgay.DateTime.Date.AddSeconds(86399)
 
         ' Company header fields come from the first row, so Ten_menu_baocao needs at least one
         ' row.
@@ -254,7 +253,7 @@ Public Class frmCongno2
     End Sub
 
     Private Sub TreeList1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles TreeList1.DoubleClick
-        If Not IsDBNull(TreeList1.FocusedNode.GetValue("Loaiphieu").ToString) Then
+        If TreeList1.FocusedNode IsNot Nothing AndAlso Not IsDBNull(TreeList1.FocusedNode.GetValue("Loaiphieu")) Then
             If (Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 1) = "N" Or Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 1) = "X") And TreeList1.FocusedNode.GetValue("Chitiet") = 0 Then
                 Dim frmXN As New frmPhieuXN
                 Dim frm As System.Windows.Forms.Form
@@ -273,11 +272,10 @@ Public Class frmCongno2
                     frmXN.Text = "Phiếu nhập kho"
                     frmXN.blnLoaiphieu = True
                 End If
-                ' If an owned form with the same Name is already open, it is brought forward and
-                ' the new one is dropped. This happens even when a different voucher was asked
-                ' for.
+                ' If an owned form with the same Name and the same ID is already open, it is
+                ' brought forward and the new one is dropped.
                 For Each frm In Me.OwnedForms
-                    If frm.Name = frmXN.Name Then
+                    If frm.Name = frmXN.Name AndAlso TypeOf frm Is frmPhieuXN AndAlso CType(frm, frmPhieuXN).IDPhieuxuat = frmXN.IDPhieuxuat Then
                         frm.Activate()
                         Exit Sub
                     End If
@@ -293,13 +291,13 @@ Public Class frmCongno2
                 frmTC.Left = 215
                 frmTC.congno = True
                 frmTC.IDPhieuTC = TreeList1.FocusedNode.GetValue("IDPhieu")
-                ' The second character separates cash ("0" from the zero padding) from bank ("N")
-                ' vouchers.
-                If Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 2) = "T0" Then
+                ' The second character separates bank ("N") from cash (any other, for example
+                ' T000042 or T123456) vouchers.
+                If Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 1) = "T" And Mid(TreeList1.FocusedNode.GetValue("Ngay"), 2, 1) <> "N" Then
                     frmTC.Name = "frmThuTienMat"
                     frmTC.Text = "Phiếu thu tiền mặt"
                     frmTC.blnLoaiphieu = True
-                ElseIf Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 2) = "C0" Then
+                ElseIf Mid(TreeList1.FocusedNode.GetValue("Ngay"), 1, 1) = "C" And Mid(TreeList1.FocusedNode.GetValue("Ngay"), 2, 1) <> "N" Then
                     frmTC.Name = "frmChiTienMat"
                     frmTC.Text = "Phiếu chi tiền mặt"
                     frmTC.blnLoaiphieu = False
@@ -313,7 +311,7 @@ Public Class frmCongno2
                     frmTC.blnLoaiphieu = False
                 End If
                 For Each frm In Me.OwnedForms
-                    If frm.Name = frmTC.Name Then
+                    If frm.Name = frmTC.Name AndAlso TypeOf frm Is frmPhieuTC AndAlso CType(frm, frmPhieuTC).IDPhieuTC = frmTC.IDPhieuTC Then
                         frm.Activate()
                         Exit Sub
                     End If
