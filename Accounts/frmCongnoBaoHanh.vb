@@ -144,9 +144,11 @@ Public Class frmCongnoBaoHanh
         Next
         dtbSelect = dtbCongno.Clone
         dtbSelect.Rows.Clear()
-        ' On first load nothing is selected, so strFilter stays Nothing. VB treats that as empty,
-        ' and the else branch shows every row.
-        If Me.cmbLoai.EditValue = 1 Then
+        ' On first load, or after the value is cleared, nothing is selected, so strFilter is set
+        ' empty and the else branch shows every row.
+        If Convert.ToString(Me.cmbLoai.EditValue) = "" Then
+            strFilter = ""
+        ElseIf Me.cmbLoai.EditValue = 1 Then
             strFilter = "Tonno>0"
         ElseIf Me.cmbLoai.EditValue = 2 Then
             strFilter = "Tonno<0"
@@ -192,9 +194,6 @@ Public Class frmCongnoBaoHanh
         Me.TextTongtra.Text = Format(Val(Tongtra), "###,###")
         Me.TextTonno.Text = Format(Val(Tongton), "###,###")
         Me.TextTongKH.Text = m
-        ' Every load resets the balance filter to "Dương", so the next reload filters to positive
-        ' balances unless changed.
-        Me.cmbLoai.EditValue = 1
         ' Come back to original setting
         Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
     End Sub
