@@ -107,6 +107,7 @@ Public Class frmCongno_XN
         For Each tmp In Me.OwnedForms
             If tmp.Name = NewCS_Gia.Name Then
                 tmp.Activate()
+                System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
                 Exit Sub
             End If
         Next
