@@ -35,9 +35,11 @@ Public Class frmHTVonDN
         System.Windows.Forms.Application.CurrentCulture = ci
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
 
-        ' The default range is the last 15 days up to the server date.
-        DateEdit1.DateTime = NgaySVr.AddDays(-15)
-        DateEdit2.DateTime = NgaySVr
+        ' The default range is the last 15 days up to the server date, set on the first load only.
+        If Not Stype Then
+            DateEdit1.DateTime = NgaySVr.AddDays(-15)
+            DateEdit2.DateTime = NgaySVr
+        End If
         ' SUM over No_Ban_Dau returns NULL when there are no rows, and NULL is treated as 0.
         dtb = Load_DataTable("SELECT SUM(Nobandau) as Nobandau FROM No_Ban_Dau", CnnKetoan)
         If dtb.Rows.Count > 0 Then
@@ -54,6 +56,7 @@ Public Class frmHTVonDN
         Try
             tygia = CType(GetTyGiaUSDVND(), Double)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' Each day from DateEdit1 to the server date is recalculated first, so that LoadData reads
         ' the refreshed Hach_toan_von_DN rows.
@@ -71,7 +74,7 @@ Public Class frmHTVonDN
         btnXem.Enabled = True
         System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
         ' Stype becomes True only here, so on the first load the DateEdit2 assignment above does
-        ' not run the date-change query. A later load through btnXem does trigger it.
+        ' not run the date-change query. A later load through btnXem keeps the chosen dates.
         Stype = True
         loadreports()
     End Sub
@@ -97,6 +100,9 @@ Public Class frmHTVonDN
         If dtb.Rows.Count > 0 Then
             Lsv.DataSource = dtb
             Dim dr As DataRow = dtb.Rows(0)
+            For Each it As ListViewItem In lsvKetqua.Items
+                While it.SubItems.Count > 1 : it.SubItems.RemoveAt(1) : End While
+            Next
             lsvKetqua.Items(0).SubItems.Add(Format(dr("Vonbangtien"), "###,###"))
             ' The USD value is VND divided by tygia. For example, 23,000,000 / 23,000 gives
             ' 1,000.00.
@@ -139,6 +145,7 @@ Public Class frmHTVonDN
             Try
                 tygia = CType(GetTyGiaUSDVND(), Double)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
             ' The sub-items exist only after LoadData has found a row. Until then the date handler
             ' changes nothing.
