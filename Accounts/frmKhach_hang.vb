@@ -116,8 +116,9 @@ Public Class frmKhach_hang
                     chkXemKh.Enabled = True
                     btnExport.Enabled = True
                     Flag = False
-                    ErrPro.Dispose()
+                    ErrPro.Clear()
                     Key = True
+                    IDmoi = txtMa.Text.Trim
                 End If
             Else
                 ' The argument order differs from Adddnew: ID and the date come last. A True
@@ -129,8 +130,9 @@ Public Class frmKhach_hang
                     chkXemKh.Enabled = True
                     btnExport.Enabled = True
                     Flag = False
-                    ErrPro.Dispose()
+                    ErrPro.Clear()
                     Key = True
+                    IDmoi = txtMa.Text.Trim
                 End If
             End If
         End If
@@ -157,10 +159,10 @@ Public Class frmKhach_hang
 
     Private Sub frmKhach_hang_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         If Key = True Then
-            ' Key is set only after a successful add or update. IDmoi then becomes the code of the
-            ' row with the largest ID in Khach_hang, which the caller can read after the form
+            ' Key is set only after a successful add or update. IDmoi then holds the code of the
+            ' entry last saved, read back from Khach_hang, which the caller can read after the form
             ' closes.
-            dtb = Load_DataTable("Select Makh from Khach_Hang where ID = (select Max(ID) from Khach_Hang)", CnnKetoan)
+            dtb = Load_DataTable("Select Makh from Khach_Hang where Makh = '" & IDmoi.Replace("'", "''") & "'", CnnKetoan)
             If dtb.Rows.Count > 0 Then
                 IDmoi = dtb.Rows(0)("Makh")
             End If
@@ -305,9 +307,14 @@ Public Class frmKhach_hang
         If e.KeyCode = Keys.F3 Then
             Dim frm As New frmThemDonVi
             frm.ShowDialog()
-            Load_ComboBox("SELECT MaDV,TenDV From don_vi", CmbMaDV, CnnKetoan, False)
-            ' The unit code returned by frmThemDonVi is selected after the list reloads.
-            CmbMaDV.EditValue = frm.IDmoi
+            If Madv <> "" Then
+                Load_ComboBox("Select MaDV,tenvt,Tendv from Don_Vi where madv='" & Madv.Replace("'", "''") & "' order by tenvt,Tendv", CmbMaDV, CnnKetoan, False)
+            Else
+                Load_ComboBox("Select MaDV,tenvt,Tendv from Don_Vi order by tenvt,Tendv", CmbMaDV, CnnKetoan, False)
+            End If
+            ' The unit code returned by frmThemDonVi is selected after the list reloads, unless a
+            ' unit was preset or no code was returned.
+            If Madv = "" AndAlso frm.IDmoi <> "" Then CmbMaDV.EditValue = frm.IDmoi
         ElseIf e.KeyCode = Keys.Delete Then
             CmbMaDV.EditValue = ""
         End If
