@@ -76,10 +76,6 @@ Public Class frmOption
         If LoadXml() = False Then
             MessageBox.Show("File không tồn tại", "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
-        ' Any unreadable stored value disables Save.
-        If _error = True Then
-            btnLuu.Enabled = False
-        End If
         chkHangTonKho.Checked = _TonKhoDuong
         chkHthiCongNo.Checked = _HthiCongNo
         chkXnSoLe.Checked = _XnSoLe
@@ -238,7 +234,7 @@ Public Class frmOption
                                 ElseIf nd1.Name = clsOption.KhoInBill Then
                                     cmbKhoInBillPxn.SelectedItem = nd1.InnerText
                                     If cmbKhoInBillPxn.SelectedIndex < 0 Then
-                                        cmbKhoInBillPxn.SelectedIndex = 2
+                                        cmbKhoInBillPxn.SelectedIndex = 0
                                         _error = True
                                     End If
                                 ElseIf nd1.Name = clsOption.KhoInNhanh Then
