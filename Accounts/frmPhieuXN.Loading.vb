@@ -233,7 +233,7 @@ Partial Public Class frmPhieuXN
         End If
         Load_ComboBox("SELECT MaKho,TenKho From Kho_hang ", Me.CmbKhohang, CnnKetoan, False)
         Dim dtkh As New DataTable
-        dtkh = Load_DataTable("SELECT makh,(tenkh+' - '+tel) as tenkh,tel From Khach_hang", CnnKetoan)
+        dtkh = Load_DataTable("SELECT makh,(tenkh+' - '+isnull(tel,'')) as tenkh,tel From Khach_hang", CnnKetoan)
         Load_scbobox(dtkh, scbokh, "makh", "tenkh")
 
         Load_ComboBox("SELECT Username,Hoten From Nguoi_su_dung ", Me.CmbNVBH, CnnKetoan, True)
