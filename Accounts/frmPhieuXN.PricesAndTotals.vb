@@ -315,13 +315,13 @@ Partial Public Class frmPhieuXN
         ' An empty grid has nothing to compare against, so any code is accepted.
         If GridView1.RowCount = 0 Then Return True
 
-        For i As Int32 = 0 To dtvCTPXN.Count
+        For i As Int32 = 0 To dtvCTPXN.Count - 1
 
-            If dtvCTPXN(i)("Masp") = Masp And i <> rowid Then
-                Return True
+            If dtvCTPXN(i)("Masp") & "" = Masp And dtvCTPXN(i).Row IsNot GridView1.GetDataRow(rowid) Then
+                Return False
             End If
-            Return True
         Next
+        Return True
     End Function
     ''' <summary>
     ''' Returns the quantity allowed to leave the warehouse. When stock is short it shows a message
