@@ -266,9 +266,11 @@ Partial Public Class frmPhieuXN
         dt = Load_DataTable(str, CnnKetoan)
 
         ' The exchange rate is copied from the voucher with the highest IDphieuXn; on an empty
-        ' table Rows(0) throws.
+        ' table the field is left as cleared.
         dt5 = Load_DataTable("select tygia from phieu_xuat_nhap where idphieuXN=(select Max(IDphieuXn) from phieu_xuat_nhap )", CnnKetoan)
-        txtTygia.Text = dt5.Rows(0).Item("tygia")
+        If dt5.Rows.Count > 0 Then
+            txtTygia.Text = dt5.Rows(0).Item("tygia")
+        End If
 
         CbmKho.EditValue = "AAA"
         DtpNgay.DateTime = NgaySvr()
