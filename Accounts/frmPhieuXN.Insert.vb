@@ -136,12 +136,12 @@ Partial Public Class frmPhieuXN
             'insert bang detail
             dvCT = GridView1.DataSource
             dtCT = dvCT.Table
-            If Not dtCT Is Nothing Then
+            If Not dtCT Is Nothing AndAlso lngSoDu <> 0 Then
                 For i = 0 To dtCT.Rows.Count - 1
                     strSql = "select dongia from ton_kho where masp='" & Replace(Convert.ToString(dtCT.Rows(i).Item("Masp")), "'", "''") & "' and makho='" & Replace(Convert.ToString(CmbKhohang.EditValue), "'", "''") & "'"
                     Dim dtDonGia As New DataTable
                     dtDonGia = Load_DataTable(strSql, CnnKetoan)
-                    If dtCT.Rows(i).Item("dongia") = 0 Then
+                    If dtCT.Rows(i).Item("dongia") = 0 AndAlso dtDonGia.Rows.Count > 0 Then
                         strSql = "INSERT INTO Chi_Tiet_PXN(IDSophieu,Masp,Soluong,Dongia,Khuyenmai,VAT,Thanhtien,giathanh) VALUES (" & lngSoDu & ",'" & Replace(Convert.ToString(dtCT.Rows(i).Item("Masp")), "'", "''") & "'," & dtCT.Rows(i).Item("Soluong") & "," & dtCT.Rows(i).Item("Dongia") & "," & IIf(dtCT.Rows(i).Item("Khuyenmai") = True, 1, 0) & "," & dtCT.Rows(i).Item("VAT") & "," & dtCT.Rows(i).Item("Thanhtien") & ",'" & dtDonGia.Rows(0).Item(0) & "')"
                     Else
                         strSql = "INSERT INTO Chi_Tiet_PXN(IDSophieu,Masp,Soluong,Dongia,Khuyenmai,VAT,Thanhtien,giathanh) VALUES (" & lngSoDu & ",'" & Replace(Convert.ToString(dtCT.Rows(i).Item("Masp")), "'", "''") & "'," & dtCT.Rows(i).Item("Soluong") & "," & dtCT.Rows(i).Item("Dongia") & "," & IIf(dtCT.Rows(i).Item("Khuyenmai") = True, 1, 0) & "," & dtCT.Rows(i).Item("VAT") & "," & dtCT.Rows(i).Item("Thanhtien") & ",'" & dtCT.Rows(i).Item("dongia") & "')"
