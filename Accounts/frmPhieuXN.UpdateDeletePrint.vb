@@ -47,15 +47,17 @@ Partial Public Class frmPhieuXN
             For i_Row = 0 To GridView1.RowCount - 2
 
                 drv = GridView1.GetRow(i_Row)
-                tpVat = tpVat + IIf(drv.Item("VAT") <> 0, ((drv.Item("Soluong") * drv.Item("Dongia")) - ((drv.Item("Soluong") * drv.Item("Dongia")) * drv.Item("Trietkhau")) / 100) * drv.Item("VAT") / 100, 0)
+                tpVat = tpVat + IIf(Val(drv.Item("VAT") & "") <> 0, ((drv.Item("Soluong") * drv.Item("Dongia")) - ((drv.Item("Soluong") * drv.Item("Dongia")) * Val(drv.Item("Trietkhau") & "")) / 100) * Val(drv.Item("VAT") & "") / 100, 0)
             Next
             For i_Row = 0 To GridView1.RowCount - 2
 
                 drv = GridView1.GetRow(i_Row)
-                tp = tp + IIf(drv.Item("Trietkhau") <> 0, (drv.Item("Soluong") * drv.Item("Dongia")) * drv.Item("Trietkhau") / 100, 0)
+                tp = tp + IIf(Val(drv.Item("Trietkhau") & "") <> 0, (drv.Item("Soluong") * drv.Item("Dongia")) * Val(drv.Item("Trietkhau") & "") / 100, 0)
             Next
         Catch ex As Exception
-
+            Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Thông báo...")
+            Exit Sub
         End Try
 
         bg_PhieuNhap.ThemPhieu(IDPhieuxuat, blnLoaiphieu, scbokh.EditValue, scbodvi.EditValue, Chuanhoa(txtSotien.Text), Chuanhoa(txtTygia.Text), tpVat, _
@@ -359,7 +361,7 @@ Partial Public Class frmPhieuXN
             Else
                 frmXNKho.RdbPhieuXuat.Checked = True
             End If
-            frmXNKho.Show()
+            frmXNKho.ShowDialog()
             If frmXNKho.Key = True Then
                 Load_ComboBox("SELECT MaXn,TenLoai From DM_Xuat_Nhap WHERE Loai=" & IIf(blnLoaiphieu = True, 1, 0) & "", cmbLoai_xuat, Cnnketoan, False)
                 Me.cmbLoai_xuat.EditValue = frmXNKho.IDmoi
