@@ -85,7 +85,7 @@ Public Class frmPhongBan
         Call LoadData()
         Call Ctrl_Enable(Me, Kieu.Capnhat)
         Flag = False
-        ErrPro.Dispose()
+        ErrPro.Clear()
     End Sub
 
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
