@@ -161,7 +161,8 @@ Public Class frmSanPham_ThemNhanh
 
     Private Sub CmbManhom_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbManhom.EditValueChanged
         Dim Rs_SãnPhẩm As New DataTable, Rs_Canh_BáoSSản_Phẩm As New DataTable, Sql As String
-        Sql = "select max(right(masp,len(masp)-" & Len(Trim(Me.CmbManhom.EditValue)) & ")+1) as Masp from san_pham where Manhom='" & Replace(CStr(Me.CmbManhom.EditValue), "'", "''") & "' and masp like '" & Replace(CStr(Me.CmbManhom.EditValue), "'", "''") & "-'"
+        Strmasp_ = ""
+        Sql = "select max(cast(right(masp,len(masp)-" & Len(Trim(Me.CmbManhom.EditValue)) + 1 & ") as int)) as Masp from san_pham where Manhom='" & Replace(CStr(Me.CmbManhom.EditValue), "'", "''") & "' and masp like '" & Replace(CStr(Me.CmbManhom.EditValue), "'", "''") & "-%'"
 
         Rs_SãnPhẩm = Load_DataTable(Sql, CnnKetoan)
         If Rs_SãnPhẩm.Rows.Count > 0 Then
