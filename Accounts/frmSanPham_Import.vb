@@ -27,6 +27,7 @@ Public Class frmSanPham_Import
             exSheet = exApp.Workbooks.Open(txtFile.Text).ActiveSheet
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            exApp.Quit()
             Exit Sub
         End Try
         Dim sp As New clssanpham
@@ -57,6 +58,7 @@ Public Class frmSanPham_Import
             End If
             iRow += 1
         Loop
+        exApp.Quit()
         _Import = soNhap > 0
         MsgBox("Đã nhập " & soNhap & " sản phẩm, bỏ qua " & boQua & " dòng.")
     End Sub
@@ -81,7 +83,7 @@ Public Class frmSanPham_Import
     End Function
 
     ''' <summary>
-    ''' The first free code "GROUP-n" of the group, as frmSanpham proposes it.
+    ''' The first free code "GROUP-n" of the group.
     ''' </summary>
     Private Function Lay_ma_SP(ByVal manhom As String) As String
         Dim n As Integer = 1

@@ -229,7 +229,7 @@ Public Class frmSanpham
         btnExports.Enabled = True
         chkXemSP.Enabled = True
         flag = False
-        Errpro.Dispose()
+        Errpro.Clear()
         ' Key makes the Closed handler publish the newest product code in IDmoi.
         Key = True
         CmbManhom.Enabled = True
@@ -242,16 +242,16 @@ Public Class frmSanpham
         If GridView1.FocusedRowHandle < 0 Then Exit Sub
         If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Masp")) Then TxtMasp.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Masp")
         If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Manhom")) Then CmbManhom.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Manhom")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mahanghoa")) Then txtMahanghoa.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mahanghoa")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Tensp")) Then TxtTensp.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Tensp")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("DonVT")) Then TxtDonVT.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("DonVT")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mabh")) Then cmbBaohanh.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mabh")
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mahanghoa")) Then txtMahanghoa.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mahanghoa") Else txtMahanghoa.Text = ""
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Tensp")) Then TxtTensp.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Tensp") Else TxtTensp.Text = ""
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("DonVT")) Then TxtDonVT.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("DonVT") Else TxtDonVT.Text = ""
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mabh")) Then cmbBaohanh.EditValue = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Mabh") Else cmbBaohanh.EditValue = "0"
         cmbBaohanh.CancelPopup()
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("mota")) Then Txtmota.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("mota")
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("mota")) Then Txtmota.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("mota") Else Txtmota.Text = ""
         If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("ID")) Then ID = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ID")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Barcode")) Then Txtmavach.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Barcode")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("SL_Toithieu")) Then txttoithieu.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("SL_Toithieu")
-        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("finish")) Then Chk_nkd.Checked = GridView1.GetDataRow(GridView1.FocusedRowHandle)("finish")
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("Barcode")) Then Txtmavach.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("Barcode") Else Txtmavach.Text = ""
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("SL_Toithieu")) Then txttoithieu.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle)("SL_Toithieu") Else txttoithieu.Text = ""
+        If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle)("finish")) Then Chk_nkd.Checked = GridView1.GetDataRow(GridView1.FocusedRowHandle)("finish") Else Chk_nkd.Checked = False
         ' The stock and price spinners apply only when adding, so they are cleared for an existing
         ' product.
         spton.Value = 0
@@ -324,10 +324,10 @@ Public Class frmSanpham
         ' and btnThem raise BlnState while they reset the combo. Otherwise a group change only
         ' refreshes the filtered list.
         If flag And Not BlnState Then
-            ' Asks for the highest suffix after the group code, plus one, as the starting point
-            ' for lay_ma_SP. When the query yields NULL, Strmasp_ keeps whatever it held before,
-            ' and lay_ma_SP still probes forward to a free code.
-            S = "select max(right(masp,len(masp)-" & Len(Trim(CmbManhom.EditValue)) & ")+1) as Masp from san_pham where Manhom='" & SqlText(CmbManhom.EditValue) & "' and masp like '" & SqlText(CmbManhom.EditValue) & "-'"
+            ' Asks for the highest number after the group code and its dash; lay_ma_SP adds one
+            ' and probes forward to a free code. A group with no such code starts at 1.
+            Strmasp_ = ""
+            S = "select max(cast(right(masp,len(masp)-" & Len(Trim(CmbManhom.EditValue)) + 1 & ") as int)) as Masp from san_pham where Manhom='" & SqlText(CmbManhom.EditValue) & "' and masp like '" & SqlText(CmbManhom.EditValue) & "-%'"
             tbl = Load_DataTable(S, cnnKetoan)
             If tbl.Rows.Count > 0 Then
                 If Not IsDBNull(tbl.Rows(0)("Masp")) Then
@@ -483,6 +483,8 @@ Public Class frmSanpham
                 ' any rows are written.
                 exBook.SaveAs(strfilename)
             Catch ex As Exception
+                exBook.Close(False)
+                exApp.Quit()
                 Exit Sub
             End Try
 
@@ -548,6 +550,9 @@ Public Class frmSanpham
                 exApp.Visible = True
 
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+                exBook.Close(False)
+                exApp.Quit()
             Finally
                 ProgressBar1.Visible = False
             End Try

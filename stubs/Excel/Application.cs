@@ -28,6 +28,11 @@ namespace Microsoft.Office.Interop.Excel
         public Range Cells => ((Worksheet)ActiveWorkbook.ActiveSheet).Cells;
 
         internal Workbook ActiveWorkbook { get; set; }
+
+        // No Excel process to end here.
+        public void Quit()
+        {
+        }
     }
 
     public class Workbooks

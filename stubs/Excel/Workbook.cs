@@ -31,6 +31,13 @@ namespace Microsoft.Office.Interop.Excel
                 throw new InvalidOperationException("The workbook has no file yet: call SaveAs first.");
             XlsFile.Write(this, FullName);
         }
+
+        // Saves first when asked to; the workbook holds no file open.
+        public void Close(object SaveChanges = null)
+        {
+            if (SaveChanges is bool save && save)
+                Save();
+        }
     }
 
     public class Worksheet
