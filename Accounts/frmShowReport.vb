@@ -692,6 +692,7 @@ Public Class frmShowReport
         ElseIf BC = TenBc.Test Then
 
         End If
+        If crDatabase Is Nothing Then Exit Sub
         ' Every table in the loaded report gets the same server, database, user and password from
         ' the P_ values. This replaces whatever connection was saved inside the .rpt file. It runs
         ' after parameters and data sources are set, and before ReportSource is assigned, so the
