@@ -153,7 +153,9 @@ Public Class frmTen_menu_Baocao
         End With
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             With Picture_anh
-                .Image = ResizeImage(Image.FromFile(OpenFileDialog1.FileName))
+                Using src As Image = Image.FromFile(OpenFileDialog1.FileName)
+                    .Image = ResizeImage(src)
+                End Using
                 .BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Flat
             End With
             lblFilepathMP.Text = OpenFileDialog1.FileName
