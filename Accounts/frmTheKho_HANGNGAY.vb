@@ -130,12 +130,12 @@ Public Class frmTheKho_HANGNGAY
                 ' The window is opened by IDPhieuXN, not by the displayed voucher number.
                 frmPX.IDPhieuxuat = GridView1.GetDataRow(GridView1.FocusedRowHandle)("IDPhieuXN")
                 frmPX.StartPosition = FormStartPosition.CenterScreen
-                ' Owned forms are matched by form name only. An already open voucher window is
-                ' brought forward instead of opening a second one, even if it shows a different
-                ' voucher.
+                ' Owned forms are matched by form name and voucher ID. An already open window
+                ' with the same voucher is brought forward instead of opening a second one.
                 For Each frm In Me.OwnedForms
-                    If frm.Name = frmPX.Name Then
+                    If frm.Name = frmPX.Name AndAlso TypeOf frm Is frmPhieuXN AndAlso CType(frm, frmPhieuXN).IDPhieuxuat = frmPX.IDPhieuxuat Then
                         frm.Activate()
+                        System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
                         Exit Sub
                     End If
                 Next
@@ -146,8 +146,9 @@ Public Class frmTheKho_HANGNGAY
                     frmTC.IDPhieuTC = GridView1.GetDataRow(GridView1.FocusedRowHandle)("IDPhieuXN")
                     frmTC.StartPosition = FormStartPosition.CenterScreen
                     For Each frm In Me.OwnedForms
-                        If frm.Name = frmTC.Name Then
+                        If frm.Name = frmTC.Name AndAlso TypeOf frm Is frmPhieuTC AndAlso CType(frm, frmPhieuTC).IDPhieuTC = frmTC.IDPhieuTC Then
                             frm.Activate()
+                            System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
                             Exit Sub
                         End If
                     Next
@@ -203,8 +204,9 @@ Public Class frmTheKho_HANGNGAY
                 Else
                     strSQL = "Select SUM(toncuoi) FROM Ton_khobackup WHERE  Masp='" & Replace(strMasp, "'", "''") & "'"
                 End If
+                SLdau = 0
                 dtb = Load_DataTable(strSQL, CnnKetoan)
-                If dtb.Rows.Count > 0 Then
+                If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0)(0)) Then
                     SLdau = dtb.Rows(0)(0)
                 End If
 
@@ -223,8 +225,8 @@ Public Class frmTheKho_HANGNGAY
                     GenSQL("Chi_Tiet_PXN.Masp", Kieukitu.Text, "=", "AND", strMasp, "", strSQL)
                 End If
 
-                ' The date filter is added only when the balance query returned a row.
-                If dtb.Rows.Count > 0 Then
+                ' The date filter is added only when Ket_chuyen supplies a closing date.
+                If dt.Rows.Count > 0 Then
 
 
                     If Not System.Convert.ToString(Me.dtpDenngay.EditValue) = "" Then
@@ -262,8 +264,9 @@ Public Class frmTheKho_HANGNGAY
                 Else
                     strSQL = "Select SUM(toncuoi) FROM Ton_khobackup WHERE  Masp='" & Replace(strMasp, "'", "''") & "'"
                 End If
+                SLdau = 0
                 dtb = Load_DataTable(strSQL, CnnKetoan)
-                If dtb.Rows.Count > 0 Then
+                If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0)(0)) Then
                     SLdau = dtb.Rows(0)(0)
                 End If
                 strSQL = "SELECT  Phieu_Xuat_Nhap.IDPhieuXN,Phieu_Xuat_Nhap.Ngay,Sophieu= Case Loaiphieu WHEN 1 then 'N'+Right('000000'+ cast(Phieu_Xuat_Nhap.Sophieu as nvarchar),6) WHEN  0 then"
@@ -279,7 +282,7 @@ Public Class frmTheKho_HANGNGAY
                     GenSQL("Chi_Tiet_PXN.Masp", Kieukitu.Text, "=", "AND", strMasp, "", strSQL)
                 End If
 
-                If dtb.Rows.Count > 0 Then
+                If dt.Rows.Count > 0 Then
                     If Not System.Convert.ToString(Me.dtpTungay.EditValue) = "" Then
                         ' Only an upper bound is set here. Every voucher dated before the
                         ' from-date is totalled and rolled onto the backup balance to give the
