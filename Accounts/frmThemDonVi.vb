@@ -17,7 +17,7 @@ Public Class frmThemDonVi
     Dim dtb As DataTable
     Dim DtvDV As DataView
     ''' <summary>
-    ''' Set after any successful save so the Closed handler fills IDmoi.
+    ''' Set after any successful save, when IDmoi takes the saved unit's code.
     ''' </summary>
     Public Key As Boolean = False
     Dim STR As String
@@ -121,8 +121,9 @@ Public Class frmThemDonVi
                 Else
                     Ctrl_Enable(Me, Kieu.Capnhat)
                     Flag = False
-                    ErrPro.Dispose()
-                    ' Lets the Closed handler report the newest unit code.
+                    ErrPro.Clear()
+                    ' Tells the caller that a unit was saved; IDmoi holds its code.
+                    IDmoi = txtMa.Text.Trim
                     Key = True
                     ' loaikh, finish, Nganhang and Ngaysinh are not written by Adddnew or Update.
                     ' This statement sets them by madv, so it must run after the row has been
@@ -148,7 +149,8 @@ Public Class frmThemDonVi
                     Call update_tinhtrang()
                     Ctrl_Enable(Me, Kieu.Capnhat)
                     Flag = False
-                    ErrPro.Dispose()
+                    ErrPro.Clear()
+                    IDmoi = txtMa.Text.Trim
                     Key = True
 
                 End If
@@ -264,12 +266,6 @@ Public Class frmThemDonVi
 
     Private Sub frmThemDonVi_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         If Key Then
-            Dim dtb As New DataTable
-            ' The row with the highest ID is taken as the newest unit.
-            dtb = Load_DataTable("Select Madv from Don_vi where ID=(select Max(ID) from Don_vi)", CnnKetoan)
-            If dtb.Rows.Count > 0 Then
-                IDmoi = dtb.Rows(0).Item("Madv")
-            End If
             CmbTimkiem.Enabled = True
         End If
 
@@ -282,28 +278,42 @@ Public Class frmThemDonVi
         ' Negative handles mean no data row is focused, for example the auto-filter row or an
         ' empty grid.
         If GridView1.FocusedRowHandle >= 0 Then
-            ' A null column leaves the previous value in its field. Only Nganhang, Hanmucno and
-            ' Ngaysinh are reset when null.
+            ' Every field is reset when its column is null, except Capkh, which keeps the previous
+            ' tier.
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("MaDV")) Then
                 txtMa.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("MaDV")
+            Else
+                txtMa.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("tenvt")) Then
                 txtTenvt.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("tenvt")
+            Else
+                txtTenvt.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("TenDV")) Then
                 txtTen.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("TenDV")
+            Else
+                txtTen.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("DiaChi")) Then
                 TxtDiaChi.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("DiaChi")
+            Else
+                TxtDiaChi.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Tel")) Then
                 TxtTel.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Tel")
+            Else
+                TxtTel.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Fax")) Then
                 TxtFax.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Fax")
+            Else
+                TxtFax.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Email")) Then
                 TxtEmail.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Email")
+            Else
+                TxtEmail.Text = ""
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Nganhang")) Then
                 txtnganhang.Text = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Nganhang")
@@ -337,9 +347,13 @@ Public Class frmThemDonVi
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("loaikh")) Then
                 chk_ncc.Checked = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("loaikh")
+            Else
+                chk_ncc.Checked = False
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("finish")) Then
                 chk_finish.Checked = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("finish")
+            Else
+                chk_finish.Checked = False
             End If
             If Not IsDBNull(GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Ngaysinh")) Then
                 DtpNgay.DateTime = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("Ngaysinh")
