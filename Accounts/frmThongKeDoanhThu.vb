@@ -71,6 +71,7 @@ Public Class frmThongKeDoanhThu
 
         Me.GridControl1.EndUpdate()
         Me.txtSlPhieu.Text = Format(dt.Rows.Count, "###,###")
+        Me.txtTongCong.Text = ""
         If dt.Rows.Count > 0 Then
             ' The result table must contain a "Quyết toán" column for the grand total.
             Me.txtTongCong.Text = Format(dt.Compute("sum([Quyết toán])", ""), "###,###")
@@ -116,6 +117,7 @@ Public Class frmThongKeDoanhThu
                     frm._Loai = 1
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
 
             Else
                 _capKhachHang = GridView1.GetDataRow(GridView1.FocusedRowHandle)(0)
