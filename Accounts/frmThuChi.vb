@@ -64,7 +64,7 @@ Public Class frmThuChi
                 .SetIconAlignment(txtMa, ErrorIconAlignment.MiddleRight)
             End With
         End If
-        If txtTen.Text = "" Then
+        If txtTen.Text.Trim = "" Then
             Kiem_Tra = False
             With ErrPro
                 .BlinkStyle = ErrorBlinkStyle.AlwaysBlink
@@ -113,7 +113,7 @@ Public Class frmThuChi
             LoadData()
             Ctrl_Enable(Me, Kieu.Capnhat)
             Flag = False
-            ErrPro.Dispose()
+            ErrPro.Clear()
             ' Tells the Closed handler that at least one save happened.
             Key = True
         End If
