@@ -41,7 +41,7 @@ Public Class frmTonkho_dauky_B
             If cmbkho.EditValue <> "" Then
                 dtbsp = Load_DataTable("select San_pham.Masp,TT=cast(0 as bit),San_pham.Manhom," _
                          & IIf(_TenNhom_TenSp = True, "Nhom_SP.TenNhom + ' ' +", "") _
-                         & " San_pham.tensp as tensp,Ton_khoBackUp.Toncuoi,Ton_khoBackUp.Dongia,Ton_khoBackUp.Vat,Ton_khoBackUp.id from Ton_khoBackUp INNER JOIN San_pham ON Ton_khoBackUp.Masp = San_pham.Masp INNER JOIN Nhom_SP ON San_pham.MaNhom = Nhom_SP.MaNhom WHERE   Ton_khoBackUp.Makho ='" & SqlText(cmbkho.EditValue) & "' AND San_pham.MaNhom ='" & SqlText(cmbnhom.EditValue) & "'", CnnKetoan)
+                         & " San_pham.tensp as tensp,Ton_khoBackUp.Toncuoi,Ton_khoBackUp.Dongia,Ton_khoBackUp.Vat,Ton_khoBackUp.id from Ton_khoBackUp INNER JOIN San_pham ON Ton_khoBackUp.Masp = San_pham.Masp INNER JOIN Nhom_SP ON San_pham.MaNhom = Nhom_SP.MaNhom WHERE   Ton_khoBackUp.Makho ='" & SqlText(cmbkho.EditValue) & "' " & IIf(cmbnhom.EditValue & "" = "", "", "AND San_pham.MaNhom ='" & SqlText(cmbnhom.EditValue) & "'"), CnnKetoan)
                 GridControl1.DataSource = dtbsp
             Else : MsgBox("Chưa chọn kho hàng nào!")
             End If
@@ -60,6 +60,8 @@ Public Class frmTonkho_dauky_B
             ErrPro.BlinkStyle = ErrorBlinkStyle.AlwaysBlink
             ErrPro.SetError(cmbkho, "Nhập vào kho nào?")
             ErrPro.SetIconAlignment(cmbkho, ErrorIconAlignment.MiddleRight)
+        Else
+            ErrPro.SetError(cmbkho, "")
         End If
         Return ok
     End Function
@@ -101,7 +103,7 @@ Public Class frmTonkho_dauky_B
         If Kiem_Tra() Then
             ' Only ticked rows are written. TT comes back as cast(0 as bit), so every reload
             ' clears all ticks.
-            For i = 0 To dtbsp.Rows.Count - 1
+            For i As Integer = 0 To dtbsp.Rows.Count - 1
                 If dtbsp.Rows(i)("TT") = True Then
                     ' Rows are matched on the Ton_khoBackUp id loaded with them, so one row per
                     ' warehouse and product is updated.
@@ -110,12 +112,12 @@ Public Class frmTonkho_dauky_B
                 End If
             Next
             Dim sql1 As String
-            For i = 0 To dtbsp.Rows.Count - 1
+            For i As Integer = 0 To dtbsp.Rows.Count - 1
                 If dtbsp.Rows(i)("TT") = True Then
                     ' Only Ton_kho rows whose Ngay, with the time removed by style 101, is on or
                     ' before the server date, or is NULL, get the new price. Their Ngay is set to
-                    ' the closing date.
-                    sql1 = "Update Ton_kho SET  Dongia =" & dtbsp.Rows(i)("Dongia") & ",ngay= '" & d & "' WHERE  masp = '" & SqlText(dtbsp.Rows(i)("Masp")) & "' and makho = '" & SqlText(cmbkho.EditValue) & "'  and (cast(convert(char(10),Ngay,101)as datetime)<='" & NgaySVr() & "' or Ngay is NULL)"
+                    ' the closing date when ket_chuyen has one.
+                    sql1 = "Update Ton_kho SET  Dongia =" & dtbsp.Rows(i)("Dongia") & If(dt.Rows.Count > 0, ",ngay= '" & d & "'", "") & " WHERE  masp = '" & SqlText(dtbsp.Rows(i)("Masp")) & "' and makho = '" & SqlText(cmbkho.EditValue) & "'  and (cast(convert(char(10),Ngay,101)as datetime)<='" & NgaySVr() & "' or Ngay is NULL)"
                     Command_Exc(sql1, CnnKetoan)
                 End If
             Next
@@ -150,8 +152,8 @@ Public Class frmTonkho_dauky_B
         If e.Column.FieldName = "Toncuoi" Then
             Dim displayText As String = GridView1.GetRowCellDisplayText(GridView1.FocusedRowHandle, "Toncuoi")
             If displayText = String.Empty Then displayText = "0"
-            ' Writes the parsed display text back to the row. An empty cell is stored as 0.
-            GridView1.GetDataRow(GridView1.FocusedRowHandle)("Toncuoi") = Double.Parse(displayText)
+            ' An empty cell is stored as 0; other values keep what was entered.
+            If IsDBNull(e.Value) OrElse Convert.ToString(e.Value) = String.Empty Then GridView1.GetDataRow(GridView1.FocusedRowHandle)("Toncuoi") = Double.Parse(displayText)
         End If
     End Sub
 
