@@ -1,5 +1,6 @@
 Imports Microsoft.VisualBasic.Compatibility.VB6
 Imports System.Data.SqlClient
+Imports System.Globalization
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraPrintingLinks
 Imports System.Drawing.Printing
@@ -42,7 +43,7 @@ Public Class frmTonkhodauky_banle
         If Flag = True Then
             ' Without a warehouse nothing is queried and the grid keeps its old rows.
             If cmbkho.EditValue <> "" Then
-                dtbsp = Load_DataTable("select b.tenbh,san_pham.donvt,San_pham.Masp,San_pham.Manhom,Nhom_SP.TenNhom," + IIf(_TenNhom_TenSp, "Nhom_SP.TenNhom + ' ' +", "") + " San_pham.tensp tensp,Ton_kho.Toncuoi,Ton_kho.Dongia,Ton_kho.id,Ton_kho.Giabandailynoithanh,Ton_kho.Giabandailytinh,Ton_kho.Giabancongtycap1,Ton_kho.Giabancongtycap2,Ton_kho.Giabancongtycap3,Ton_kho.Giabancongtycap4,Ton_kho.Giabancongtycap5,Ton_kho.Giabankhachle from Ton_kho INNER JOIN San_pham ON Ton_kho.Masp = San_pham.Masp INNER JOIN Nhom_SP ON San_pham.MaNhom = Nhom_SP.MaNhom left join bao_hanh b on San_pham.bh=b.mabh WHERE   Ton_kho.Makho ='" & Replace(cmbkho.EditValue & "", "'", "''") & "' AND San_pham.MaNhom ='" & Replace(cmbnhom.EditValue & "", "'", "''") & "'   ", CnnKetoan)
+                dtbsp = Load_DataTable("select b.tenbh,san_pham.donvt,San_pham.Masp,San_pham.Manhom,Nhom_SP.TenNhom," + IIf(_TenNhom_TenSp, "Nhom_SP.TenNhom + ' ' +", "") + " San_pham.tensp tensp,Ton_kho.Toncuoi,Ton_kho.Dongia,Ton_kho.id,Ton_kho.Giabandailynoithanh,Ton_kho.Giabandailytinh,Ton_kho.Giabancongtycap1,Ton_kho.Giabancongtycap2,Ton_kho.Giabancongtycap3,Ton_kho.Giabancongtycap4,Ton_kho.Giabancongtycap5,Ton_kho.Giabankhachle from Ton_kho INNER JOIN San_pham ON Ton_kho.Masp = San_pham.Masp INNER JOIN Nhom_SP ON San_pham.MaNhom = Nhom_SP.MaNhom left join bao_hanh b on San_pham.bh=b.mabh WHERE   Ton_kho.Makho ='" & Replace(cmbkho.EditValue & "", "'", "''") & "' " & IIf(cmbnhom.EditValue & "" = "", "", "AND San_pham.MaNhom ='" & Replace(cmbnhom.EditValue & "", "'", "''") & "'") & "   ", CnnKetoan)
                 Lsv.DataSource = dtbsp
             Else
                 MsgBox("Chưa chọn kho hàng nào!")
@@ -97,7 +98,7 @@ Public Class frmTonkhodauky_banle
             Giabancongtycap5 = 0
             ' Each row is read through the grid by index, and all eight prices are reset first, so
             ' a row never inherits the previous row's values.
-            For i = 0 To dtbsp.Rows.Count - 1
+            For i As Integer = 0 To GridView1.DataRowCount - 1
                 Giabanxuong = 0
                 Giabandailynoithanh = 0
                 Giabandailytinh = 0
@@ -144,7 +145,7 @@ Public Class frmTonkhodauky_banle
                 ' Each product is keyed by masp plus the warehouse selected now, not the warehouse
                 ' the rows were loaded with. Text values have single quotes doubled so they stay
                 ' inside the SQL literal.
-                sql = "Update Ton_kho SET Giabankhachle =" & Giabanxuong & ",Giabandailynoithanh =" & Giabandailynoithanh & ",Giabandailytinh =" & Giabandailytinh & ",Giabancongtycap1 =" & Giabancongtycap1 & ",Giabancongtycap2 =" & Giabancongtycap2 & ",Giabancongtycap3 =" & Giabancongtycap3 & ",Giabancongtycap4 =" & Giabancongtycap4 & ",Giabancongtycap5 =" & Giabancongtycap5 & " WHERE  masp = '" & Replace(GridView1.GetDataRow(i)("masp") & "", "'", "''") & "' AND makho = '" & Replace(cmbkho.EditValue & "", "'", "''") & "' "
+                sql = "Update Ton_kho SET Giabankhachle =" & Giabanxuong.ToString(CultureInfo.InvariantCulture) & ",Giabandailynoithanh =" & Giabandailynoithanh.ToString(CultureInfo.InvariantCulture) & ",Giabandailytinh =" & Giabandailytinh.ToString(CultureInfo.InvariantCulture) & ",Giabancongtycap1 =" & Giabancongtycap1.ToString(CultureInfo.InvariantCulture) & ",Giabancongtycap2 =" & Giabancongtycap2.ToString(CultureInfo.InvariantCulture) & ",Giabancongtycap3 =" & Giabancongtycap3.ToString(CultureInfo.InvariantCulture) & ",Giabancongtycap4 =" & Giabancongtycap4.ToString(CultureInfo.InvariantCulture) & ",Giabancongtycap5 =" & Giabancongtycap5.ToString(CultureInfo.InvariantCulture) & " WHERE  masp = '" & Replace(GridView1.GetDataRow(i)("masp") & "", "'", "''") & "' AND makho = '" & Replace(cmbkho.EditValue & "", "'", "''") & "' "
                 Command_Exc(sql, CnnKetoan)
             Next
             MsgBox("Đã cập nhật xong!")
