@@ -10,7 +10,6 @@ Public Class frmXuatNhap
     Dim Flag As Boolean
     Private ID As Short
     Public IDmoi As String
-    Private dtb As DataTable
 
     Public Sub New()
         MyBase.New()
@@ -68,16 +67,6 @@ Public Class frmXuatNhap
         Return flags
     End Function
 
-    Private Sub frmXuatNhat_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' Key is set only after a successful save. IDmoi then holds the code of the row with the
-        ' largest ID, for reading after the form closes.
-        If Key Then
-            dtb = Load_DataTable("Select MaXn from DM_Xuat_Nhap where ID = (select Max(ID) from DM_Xuat_Nhap)", CnnKetoan)
-            If dtb.Rows.Count > 0 Then
-                IDmoi = dtb.Rows(0)("MaXn")
-            End If
-        End If
-    End Sub
 
     Private Sub btnSua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSua.Click
 
@@ -157,8 +146,9 @@ Public Class frmXuatNhap
             Call Ctrl_Enable(Me, Kieu.Capnhat)
             Me.Grb.Enabled = False
             Flag = False
-            ErrPro.Dispose()
-            ' Tells the Closed handler to report the newest code.
+            ErrPro.Clear()
+            ' Tells the caller that a code was saved; IDmoi holds it.
+            IDmoi = Me.txtMa.Text.Trim
             Key = True
         End If
     End Sub
