@@ -26,6 +26,7 @@ Public Class FRM_TKTONKHOBANHANG
         Me.Close()
     End Sub
     Private dtv As DataView
+    Private makhoDaXem As String = ""
     Private Sub FRM_TKTONKHO_XN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These override the designer's "###,###.##" for the four quantity columns. Footer and
         ' group summaries keep their designer formats.
@@ -68,6 +69,7 @@ Public Class FRM_TKTONKHOBANHANG
 
         ' Only the first result table is shown.
         dt = ds.Tables(0)
+        makhoDaXem = cmbkho.EditValue & ""
         DataGrid1.DataSource = dt
 
     End Sub
@@ -170,8 +172,8 @@ Public Class FRM_TKTONKHOBANHANG
         For i = 0 To dt.Rows.Count - 1
             ' Resetting to 0 for each row means a null dongian writes a price of 0.
             dg = 0
-            If IsDBNull(GridView1.GetDataRow(i).Item("dongian")) = False Then
-                dg = GridView1.GetDataRow(i).Item("dongian")
+            If IsDBNull(dt.Rows(i).Item("dongian")) = False Then
+                dg = dt.Rows(i).Item("dongian")
             End If
 
             strsql = "Update Ton_kho SET dongia = @dongia,ngay = @ngay WHERE  masp = @masp AND makho = @makho "
@@ -179,15 +181,18 @@ Public Class FRM_TKTONKHOBANHANG
             Using cmdUpdate As New SqlClient.SqlCommand(strsql, CnnKetoan)
                 cmdUpdate.Parameters.AddWithValue("@dongia", dg)
                 cmdUpdate.Parameters.AddWithValue("@ngay", MdlCommon.NgaySVr())
-                cmdUpdate.Parameters.AddWithValue("@masp", CStr(GridView1.GetDataRow(i).Item("masp") & ""))
-                ' The update is scoped to the selected warehouse. With none selected, "" is sent.
-                cmdUpdate.Parameters.AddWithValue("@makho", CStr(cmbkho.EditValue & ""))
+                cmdUpdate.Parameters.AddWithValue("@masp", CStr(dt.Rows(i).Item("masp") & ""))
+                ' The update is scoped to the warehouse the list was loaded for. With none, "" is sent.
+                cmdUpdate.Parameters.AddWithValue("@makho", makhoDaXem)
                 ' The connection is opened only if it was closed, and is returned to that state
                 ' after each row.
                 Dim wasClosed As Boolean = (CnnKetoan.State = ConnectionState.Closed)
                 If wasClosed Then CnnKetoan.Open()
-                cmdUpdate.ExecuteNonQuery()
-                If wasClosed Then CnnKetoan.Close()
+                Try
+                    cmdUpdate.ExecuteNonQuery()
+                Finally
+                    If wasClosed Then CnnKetoan.Close()
+                End Try
             End Using
 
         Next
