@@ -99,7 +99,7 @@ Public Class frm_loaiTC
         LoadData()
         Ctrl_Enable(Me, Common.MdlCommon.Kieu.Capnhat)
         Flag = False
-        ErrPro.Dispose()
+        ErrPro.Clear()
     End Sub
     Private Sub Lsv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lsv.Click
         ' Negative handles, such as the auto filter row, have no data row.
