@@ -243,7 +243,8 @@ Public Class frm_nhapserial
                         Next
                         MsgBox("Cập nhật thành công")
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
+                        Exit Sub
                     End Try
 
                 Else
@@ -277,7 +278,8 @@ Public Class frm_nhapserial
                         Next
                         MsgBox("Cập nhật thành công")
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
+                        Exit Sub
                     End Try
 
                 End If
@@ -313,7 +315,8 @@ Public Class frm_nhapserial
                             Next
                             MsgBox("Cập nhật thành công")
                         Catch ex As Exception
-
+                            MsgBox(ex.Message)
+                            Exit Sub
                         End Try
                     Else
 
@@ -346,7 +349,8 @@ Public Class frm_nhapserial
                             Next
                             MsgBox("Cập nhật thành công")
                         Catch ex As Exception
-
+                            MsgBox(ex.Message)
+                            Exit Sub
                         End Try
                     End If
                 Else
@@ -357,7 +361,7 @@ Public Class frm_nhapserial
                         If tb.Rows.Count > 0 Then
                             ' Old issue rows are cleared first so that re-saving does not insert
                             ' the chosen serials twice.
-                            mydelete()
+                            Command_Exc("delete tbserial  where IDphieuxn ='" & IDPhieuxuat & "' and masp='" & SqlText(Masp) & "'", CnnKetoan)
                             For i As Integer = 0 To GridView1.RowCount - 1 Step 1
                                 dr = GridView1.GetDataRow(i)
                                 If dr("chon") = True Then
@@ -396,6 +400,7 @@ Public Class frm_nhapserial
             Next
         End If
         ' Rebuilt after the writes so the list stored on the slip line matches what was saved.
+        Serial = ""
         load_serial()
         ' The N prefix keeps the list Unicode when it is written into ghichu.
         Dim sqlUpdate_chitiet As String = "Update chi_tiet_pxn set ghichu=N'" & SqlText(Serial) & "' where IDsophieu=" & IDPhieuxuat & " and masp='" & SqlText(Masp) & "'"
@@ -418,12 +423,12 @@ Public Class frm_nhapserial
         End If
     End Function
     ''' <summary>
-    ''' Same test against issue rows (b_loai = 0). Returns False unless b_loai is set.
+    ''' Same test against issue rows (b_loai = 0). Returns False when b_loai is set.
     ''' </summary>
     Private Function check_serial_xuat(ByVal serial As String, ByVal ID As Integer) As Boolean
         check_serial_xuat = False
 
-        If b_loai Then
+        If Not b_loai Then
             Dim tb As New DataTable
             Dim sql As String = "select t.serial from tbserial as t where b_huy=0 and b_loai=0 and t.serial<>'' and t.serial='" & SqlText(serial) & "' and t.ID <> '" & ID & "'"
             tb = Load_DataTable(sql, CnnKetoan)
@@ -474,10 +479,10 @@ Public Class frm_nhapserial
     ''' </summary>
     Function TachSo(ByVal ChuoiSo As String) As Integer
         Dim i, k, m As Integer
-        i = 0
-        k = 0
-        For m = 0 To Len(ChuoiSo)
-            If i = 0 Then
+        i = -1
+        k = Len(ChuoiSo)
+        For m = 0 To Len(ChuoiSo) - 1
+            If i = -1 Then
                 If IsNumeric(ChuoiSo.Chars(m)) Then
                     i = m
                     Continue For
