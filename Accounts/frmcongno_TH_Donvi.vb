@@ -246,12 +246,10 @@ Public Class frmcongno_TH_Donvi
                             f.blnLoaiphieu = True
                         End If
                         f.IDPhieuxuat = itID
-                        ' If an owned form with the same Name is already open, it is brought
-                        ' forward and the new form is never shown. For stock vouchers the Name
-                        ' depends only on the direction, so the open window is reused even when it
-                        ' holds a different ID.
+                        ' If an owned form with the same Name and the same ID is already open, it
+                        ' is brought forward and the new form is never shown.
                         For Each fc In Me.OwnedForms
-                            If fc.Name = f.Name Then
+                            If fc.Name = f.Name AndAlso TypeOf fc Is frmPhieuXN AndAlso CType(fc, frmPhieuXN).IDPhieuxuat = itID Then
                                 fc.Activate()
                                 Exit Sub
                             End If
@@ -265,8 +263,8 @@ Public Class frmcongno_TH_Donvi
                         f.IDPhieuTC = itID
                         f.StartPosition = FormStartPosition.CenterScreen
                         ' The second character separates deposit vouchers (TN/CN) from cash ones.
-                        ' "T0"/"C0" match only when the zero-padded number starts with 0, for
-                        ' example T000042.
+                        ' Cash vouchers are any T or C number whose second character is not N, for
+                        ' example T000042 or T123456.
                         If Mid(sSophieu, 1, 2) = "TN" And bLoaiphieu = True Then
                             f.Name = "frmThuTienGui"
                             f.Text = "Phiếu thu tiền gửi"
@@ -277,18 +275,18 @@ Public Class frmcongno_TH_Donvi
                             f.Text = "Phiếu chi tiền gửi"
                             f.blnLoaiphieu = False
                         End If
-                        If Mid(sSophieu, 1, 2) = "T0" And bLoaiphieu = True Then
+                        If Mid(sSophieu, 1, 1) = "T" And Mid(sSophieu, 2, 1) <> "N" And bLoaiphieu = True Then
                             f.Name = "frmThuTienMat"
                             f.Text = "Phiếu thu tiền mặt"
                             f.blnLoaiphieu = True
                         End If
-                        If Mid(sSophieu, 1, 2) = "C0" And bLoaiphieu = False Then
+                        If Mid(sSophieu, 1, 1) = "C" And Mid(sSophieu, 2, 1) <> "N" And bLoaiphieu = False Then
                             f.Name = "frmChiTienMat"
                             f.Text = "Phiếu chi tiền mặt"
                             f.blnLoaiphieu = False
                         End If
                         For Each fc In Me.OwnedForms
-                            If fc.Name = f.Name Then
+                            If fc.Name = f.Name AndAlso TypeOf fc Is frmPhieuTC AndAlso CType(fc, frmPhieuTC).IDPhieuTC = itID Then
                                 fc.Activate()
                                 Exit Sub
                             End If
