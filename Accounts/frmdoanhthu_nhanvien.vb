@@ -63,7 +63,7 @@ Public Class frmdoanhthu_nhanvien
         ' for cost, lai is their difference and tyle is profit over sales. For example, sales
         ' 1,000, NL 200, cost 600 and NL cost 150 give 800, 450, 350 and 43.75. Only the divisor
         ' falls back to 1 when there are no TTC/TTN rows.
-        strSql = "select b.username,b.hoten,Phong_ban.maphong, isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0) as doanhso,isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0)as giavon,((isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0))-(isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0))) as lai,((isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0))-(isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0)))*100/(isnull((" + sqlkythuat + "),1)-isnull((" + sqlkythuatnl + "),0)) as tyle from nguoi_su_dung b INNER JOIN Phong_ban ON Phong_ban.Maphong = b.Maphong "
+        strSql = "select b.username,b.hoten,Phong_ban.maphong, isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0) as doanhso,isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0)as giavon,((isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0))-(isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0))) as lai,((isnull((" + sqlkythuat + "),0)-isnull((" + sqlkythuatnl + "),0))-(isnull((" + sqlgiavontt + "),0)-isnull((" + sqlgiavonnl + "),0)))*100/nullif(isnull((" + sqlkythuat + "),1)-isnull((" + sqlkythuatnl + "),0),0) as tyle from nguoi_su_dung b INNER JOIN Phong_ban ON Phong_ban.Maphong = b.Maphong "
         If Me.cmbphong.EditValue <> "" Then
             strSql = strSql + " Where "
             GenSQL("Phong_ban.Maphong", Kieukitu.Text, "=", "AND", Me.cmbphong.EditValue, "", strSql)
