@@ -68,7 +68,7 @@ Public Class frm_Linhvuc
             Call Ctrl_Enable(Me, Kieu.Capnhat)
             ' Back to edit mode, which switches the duplicate check off.
             Flag = False
-            ErrPro.Dispose()
+            ErrPro.Clear()
         End If
     End Sub
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click

@@ -74,7 +74,7 @@ Public Class frm_Dichvu
             Ctrl_Enable(Me, Kieu.Capnhat)
             ' Cleared so that codes later loaded from the grid are not checked as duplicates.
             Flag = False
-            ErrPro.Dispose()
+            ErrPro.Clear()
         End If
     End Sub
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click

@@ -83,7 +83,7 @@ Partial Public Class frm_Mucuutien
             LoadData()
             Ctrl_Enable(Me, Kieu.Capnhat)
             Flag = False
-            ErrPro.Dispose()
+            ErrPro.Clear()
 
         End If
     End Sub

@@ -78,7 +78,7 @@ Public Class frm_trangthai
             LoadData()
             Ctrl_Enable(Me, Kieu.Capnhat)
             Flag = False
-            ErrPro.Dispose()
+            ErrPro.Clear()
         End If
     End Sub
 
