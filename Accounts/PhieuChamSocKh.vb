@@ -201,7 +201,7 @@ Public Class PhieuChamSocKh
     End Function
     Private Sub cmbDonVi_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDonVi.EditValueChanged
         If cmbDonVi.EditValue <> "" Then
-            Load_ComboBox("SELECT MaKh,(TenKh+' - '+Tel) as TenKh,Tel From Khach_hang where Madv='" & Replace(cmbDonVi.EditValue.ToString(), "'", "''") & "' order by TenKh", cmbKhachHang, CnnKetoan, False)
+            Load_ComboBox("SELECT MaKh,(TenKh+' - '+isnull(Tel,'')) as TenKh,Tel From Khach_hang where Madv='" & Replace(cmbDonVi.EditValue.ToString(), "'", "''") & "' order by TenKh", cmbKhachHang, CnnKetoan, False)
         End If
     End Sub
 

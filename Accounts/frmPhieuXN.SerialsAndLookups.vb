@@ -211,7 +211,7 @@ Partial Public Class frmPhieuXN
 
             Dim r_table As New DataTable
 
-            r_table = Load_DataTable("SELECT makh,(tenkh+' - '+tel) as tenkh,tel From Khach_hang where madv='" & Replace(scbodvi.EditValue & "", "'", "''") & "' order by tenkh ASC", CnnKetoan)
+            r_table = Load_DataTable("SELECT makh,(tenkh+' - '+isnull(tel,'')) as tenkh,tel From Khach_hang where madv='" & Replace(scbodvi.EditValue & "", "'", "''") & "' order by tenkh ASC", CnnKetoan)
             Load_scbobox(r_table, scbokh, "makh", "tenkh")
             If Me.IDPhieuxuat = 0 Then
                 If r_table.Rows.Count > 0 Then
@@ -243,10 +243,10 @@ Partial Public Class frmPhieuXN
             Dim r_table1 As New DataTable
             If frm._MaKhachHang.Trim <> "" Then
                 If scbodvi.EditValue <> "" Then
-                    r_table = Load_DataTable("SELECT makh,(tenkh+' - '+tel) as tenkh,tel From Khach_hang WHERE Madv='" & Replace(scbodvi.EditValue & "", "'", "''") & "' order by tenkh ASC", CnnKetoan)
+                    r_table = Load_DataTable("SELECT makh,(tenkh+' - '+isnull(tel,'')) as tenkh,tel From Khach_hang WHERE Madv='" & Replace(scbodvi.EditValue & "", "'", "''") & "' order by tenkh ASC", CnnKetoan)
                     Load_scbobox(r_table, scbokh, "makh", "tenkh")
                 Else
-                    r_table1 = Load_DataTable("SELECT makh,(tenkh+' - '+tel) as tenkh,tel From Khach_hang order by tenkh ASC", CnnKetoan)
+                    r_table1 = Load_DataTable("SELECT makh,(tenkh+' - '+isnull(tel,'')) as tenkh,tel From Khach_hang order by tenkh ASC", CnnKetoan)
                     Load_scbobox(r_table1, scbokh, "makh", "tenkh")
                 End If
                 scbokh.EditValue = frm._MaKhachHang
