@@ -23,6 +23,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_Tai_san_so_dinh()
         Dim Conn As New SqlConnection
@@ -51,6 +52,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
 
     Function Pro_sanpham()
@@ -74,6 +76,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_Phongban()
         ' Tao Function trả về giá trị cho thủ tục lưu trữ proc
@@ -103,6 +106,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_Nobandau()
         'Ta tạo kết nối từ chương trình đến CSDL
@@ -128,6 +132,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_NhomSP()
         Dim Conn As New SqlConnection
@@ -149,6 +154,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_NhomQuyen()
         Dim Conn As New SqlConnection
@@ -169,6 +175,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_NhomNSD()
         Dim Conn As New SqlConnection
@@ -191,6 +198,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_NguoiSD()
         Dim Conn As New SqlConnection
@@ -215,6 +223,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_Khachhang()
         'Ta tạo kết nối từ chương trình đến CSDL
@@ -243,6 +252,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_DonVi()
         Dim Conn As New SqlConnection
@@ -267,6 +277,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
     Function Pro_DMXuatNhap()
         Dim Conn As New SqlConnection
@@ -287,5 +298,6 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             Comm.Dispose()
         End Try
+        Conn.Close()
     End Function
 End Class

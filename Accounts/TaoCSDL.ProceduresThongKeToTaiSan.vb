@@ -28,6 +28,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             ins_Sql.Dispose()
         End Try
+        sqlConnect.Close()
     End Function
 
 
@@ -59,6 +60,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             ins_Sql.Dispose()
         End Try
+        sqlConnect.Close()
     End Function
 
     Function Pro_ThemPhieuTC()
@@ -138,6 +140,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             ins_Sql.Dispose()
         End Try
+        sqlConnect.Close()
     End Function
 
     Function Pro_ThemKhohang()
@@ -163,6 +166,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             ins_Sql.Dispose()
         End Try
+        sqlConnect.Close()
     End Function
 
     Function Pro_taisancodinh_VDN()
@@ -188,6 +192,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             ins_Sql.Dispose()
         End Try
+        sqlConnect.Close()
     End Function
 
 End Class

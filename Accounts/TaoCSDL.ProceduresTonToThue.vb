@@ -32,6 +32,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_ton_kho_dau_ky()
@@ -58,6 +59,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_ton_kho()
@@ -85,6 +87,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhTonquy()
@@ -118,6 +121,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhTonkho3()
@@ -142,6 +146,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhTonkho2()
@@ -168,6 +173,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhTonkho1()
@@ -191,6 +197,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhTonkho()
@@ -222,6 +229,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhCongNo5()
@@ -229,12 +237,12 @@ Partial Public Class TaoCSDL
         Dim cmdinsert As New SqlCommand()
         Dim objReturn
         Dim StrSQL As String
-        ' Writes one ledger line. @IDINPut is stored as ParentID, and @IDOutPut returns MAX(ID) of
-        ' Bangtam_Congno1 after the insert.
+        ' Writes one ledger line. @IDINPut is stored as ParentID, and @IDOutPut returns the ID this
+        ' insert generated in Bangtam_Congno1 (SCOPE_IDENTITY).
         StrSQL = "CREATE Procedure Pro_TinhCongNo5 @IDOutPut int output,@IDPhieu int,@Chitiet nvarchar(30),@PSNo float,@PSCo float,@IDINPut int,@Ngay nvarchar(100)=null,"
         StrSQL = StrSQL & " @Ngay1 datetime=null,@Makh nvarchar(30)=null,@Loaiphieu bit=Null,@lydo nvarchar(30)=Null AS BEGIN if @Ngay1 = null BEGIN set @Ngay1 = '' End"
         StrSQL = StrSQL & " INSERT INTO Bangtam_Congno1(IDPhieu,Loaiphieu,ParentID,Chitiet,PSNo,PSCo,Ngay,Makh,Ngay1,lydo) Values (@IDPhieu,@Loaiphieu,@IDINPut,@Chitiet,@PSNo,@PSCo,@Ngay,@Makh,@Ngay1,@lydo)"
-        StrSQL = StrSQL & " Set  @IDOutPut = (Select Max(ID) from Bangtam_Congno1) End "
+        StrSQL = StrSQL & " Set  @IDOutPut = SCOPE_IDENTITY() End "
         cmdinsert.CommandText = StrSQL
         conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
         conn.Open()
@@ -246,6 +254,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdinsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_TinhCongNo4()
@@ -292,6 +301,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmdInsert.Dispose()
         End Try
+        conn.Close()
         Return objReturn
     End Function
     Public Function Pro_ThueVaT()
@@ -319,6 +329,7 @@ Partial Public Class TaoCSDL
             MsgBox(ex.Message.ToString)
             cmd.Dispose()
         End Try
+        conn.Close()
         Return ob
     End Function
 End Class

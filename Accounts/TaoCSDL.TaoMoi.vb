@@ -12,8 +12,8 @@ Partial Public Class TaoCSDL
     ''' Pro_DMQuy and Pro_DMdoi_ung send an empty text and create nothing, so they are not called.
     ''' </summary>
     Public Sub TaoMoi(ByVal server As String)
-        ' Every function opens a connection and never closes it. Without pooling they do not use up
-        ' the pool of 100 connections that one connection string has.
+        ' Pooling is off so that each function's Close ends its session on the server at once;
+        ' this one-time setup leaves no idle connections behind in a pool.
         ServerNameVar = server & ";Pooling=false"
         Tao_Database()
         Pro_ThemPXN()
