@@ -137,12 +137,6 @@ Thoat:
             _TenDN = ""
         End If
 
-        If Cobtyle.Text = "" Then
-            ean13_plus.Scale = 1
-        Else
-            ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
-        End If
-
         While _stack_new.Count <> 0 AndAlso _Col < 2
 
             _myBarcode = CType(_stack_new.Pop, Barcode_Info)
@@ -151,6 +145,11 @@ Thoat:
             _sp = _myBarcode.Productname
 
             Call Create_Ean13_TichHop(_myBarcode)
+            If Cobtyle.Text = "" Then
+                ean13_plus.Scale = 1
+            Else
+                ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
+            End If
 
 
             ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 2) * _LeGiuaHaiTemp)
@@ -179,12 +178,6 @@ Thoat:
             _TenDN = ""
         End If
 
-        If Cobtyle.Text = "" Then
-            ean13_plus.Scale = 1
-        Else
-            ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
-        End If
-
         While _stack_new.Count <> 0 AndAlso _Col < 2
 
             _myBarcode = CType(_stack_new.Pop, Barcode_Info)
@@ -193,6 +186,11 @@ Thoat:
             _sp = _myBarcode.Productname
 
             Call Create_Ean13_2temkl(_myBarcode)
+            If Cobtyle.Text = "" Then
+                ean13_plus.Scale = 1
+            Else
+                ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
+            End If
 
 
             ean13_plus.DrawEan13_2temkl(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 2) * _LeGiuaHaiTemp)
@@ -221,12 +219,6 @@ Thoat:
             _TenDN = ""
         End If
 
-        If Cobtyle.Text = "" Then
-            ean13_plus.Scale = 1
-        Else
-            ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
-        End If
-
         While _stack_new.Count <> 0 AndAlso _Col < 3
 
             _myBarcode = CType(_stack_new.Pop, Barcode_Info)
@@ -235,6 +227,11 @@ Thoat:
             _sp = _myBarcode.Productname
 
             Call Create_Ean13_TichHop(_myBarcode)
+            If Cobtyle.Text = "" Then
+                ean13_plus.Scale = 1
+            Else
+                ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
+            End If
 
 
             ean13_plus.DrawEan13Barcode(ev.Graphics, New Point(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 4) + _m, CInt(_Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 5.5)), _Giasp, _sp, _TenDN, _LeTrai, _LeTren, (_Col Mod 3) * _LeGiuaHaiTemp)
@@ -265,10 +262,6 @@ Thoat:
         End If
 
 
-        ' Unlike the other layouts there is no fallback to scale 1 here, so Cobtyle must have
-        ' a selected item.
-        ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
-
         While _stack_new.Count <> 0 AndAlso _Col < 2
 
             _myBarcode = CType(_stack_new.Pop, Barcode_Info)
@@ -277,6 +270,9 @@ Thoat:
             _sp = _myBarcode.Productname
 
             Call Create_Ean13_TichHop(_myBarcode)
+            ' Unlike the other layouts there is no fallback to scale 1 here, so Cobtyle must have
+            ' a selected item.
+            ean13_plus.Scale = CType(Cobtyle.Items(Cobtyle.SelectedIndex), Decimal)
 
 
             ean13_plus.DrawEan13Barcode_TempT(ev.Graphics, New Point(CInt(_Col * (CInt(ean13_plus.Width * ean13_plus.Scale) + 8.5) + _m + 6), _Row * (CInt(ean13_plus.Height * ean13_plus.Scale) + _l) + _h + 3), _Giasp, _sp, _TenDN, txtDienThoai.Text.Trim & ControlChars.NewLine & ControlChars.NewLine & txtDiaChi.Text.Trim, 1)
@@ -489,7 +485,7 @@ Thoat:
         Dim g2 As Graphics = picBarcode.CreateGraphics()
 
 
-        g2.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
+        g2.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
 
         i = 0
         While _myStack.Count <> 0
