@@ -49,9 +49,10 @@ Public Class frmTheKho
         Else
             strSQL = "Select SUM(toncuoi) FROM Ton_khobackup WHERE  Masp='" & Replace(strMasp, "'", "''") & "'"
         End If
+        SLdau = 0
         dtb = Load_DataTable(strSQL, CnnKetoan)
-        ' SLdau is a field. When no row comes back it keeps the value from the previous load.
-        If dtb.Rows.Count > 0 Then SLdau = dtb.Rows(0).Item(0)
+        ' SLdau is a field. When no row or a null comes back it stays 0.
+        If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0).Item(0)) Then SLdau = dtb.Rows(0).Item(0)
         Txttondau.Text = SLdau
         ' Loaiphieu 1 gives an N number and 0 gives an X number, each zero-padded to six digits.
         ' For example, 42 becomes "N000042". Any other Loaiphieu yields NULL here and in both
@@ -99,14 +100,13 @@ Public Class frmTheKho
                 If StrSoPhieu = "X" Then frm.blnLoaiphieu = False Else frm.blnLoaiphieu = True
                 frm.IDPhieuxuat = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("IDPhieuXN")
                 frm.StartPosition = FormStartPosition.CenterScreen
-                ' An owned form with the same Name is activated instead, and the new one is
-                ' dropped. Only one voucher window of each kind opens at a time, even when a
-                ' different voucher was clicked.
+                ' An owned form with the same Name and the same voucher ID is activated instead,
+                ' and the new one is dropped.
                 For Each frm1 As Form In Me.OwnedForms
-                    If frm1.Name = frm.Name Then
+                    If frm1.Name = frm.Name AndAlso TypeOf frm1 Is frmPhieuXN AndAlso CType(frm1, frmPhieuXN).IDPhieuxuat = frm.IDPhieuxuat Then
                         frm1.Activate()
-                        ' This returns before the date pattern is switched back at the end of the
-                        ' method.
+                        ' The date pattern is switched back before returning.
+                        Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
                         Exit Sub
                     End If
                 Next
@@ -118,8 +118,9 @@ Public Class frmTheKho
                 frm.IDPhieuTC = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("IDPhieuXN")
                 frm.StartPosition = FormStartPosition.CenterScreen
                 For Each frm1 As Form In Me.OwnedForms
-                    If frm1.Name = frm.Name Then
+                    If frm1.Name = frm.Name AndAlso TypeOf frm1 Is frmPhieuTC AndAlso CType(frm1, frmPhieuTC).IDPhieuTC = frm.IDPhieuTC Then
                         frm1.Activate()
+                        Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
                         Exit Sub
                     End If
                 Next
@@ -177,8 +178,9 @@ Public Class frmTheKho
             Else
                 strSQL = "Select SUM(toncuoi) FROM Ton_khobackup WHERE  Masp='" & Replace(strMasp, "'", "''") & "'"
             End If
+            SLdau = 0
             dtb = Load_DataTable(strSQL, CnnKetoan)
-            If dtb.Rows.Count > 0 Then SLdau = dtb.Rows(0).Item(0)
+            If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0).Item(0)) Then SLdau = dtb.Rows(0).Item(0)
             Txttondau.Text = SLdau
             strSQL = "SELECT  Phieu_Xuat_Nhap.IDPhieuXN,Phieu_Xuat_Nhap.Ngay,Sophieu= Case Loaiphieu WHEN 1 then 'N'+Right('000000'+ cast(Phieu_Xuat_Nhap.Sophieu as nvarchar),6) WHEN  0 then"
             strSQL += " 'X'+Right('000000'+ cast(Phieu_Xuat_Nhap.Sophieu as nvarchar),6) End,"
@@ -191,9 +193,8 @@ Public Class frmTheKho
             strSQL += " Don_Vi ON Khach_Hang.Madv = Don_Vi.Madv Where Phieu_Xuat_Nhap.Huy = 0 AND "
             If strMasp <> "" Then GenSQL("Chi_Tiet_PXN.Masp", Kieukitu.Text, "=", "AND", strMasp, "", strSQL)
             If strMakho <> "" Then GenSQL("Phieu_Xuat_Nhap.Makho", Kieukitu.Text, "=", "AND", strMakho, "", strSQL)
-            If dtb.Rows.Count > 0 Then
-                ' This date filter is added only when Ton_khobackup returned a row. Without one,
-                ' vouchers of every date are listed.
+            If dtbKC.Rows.Count > 0 Then
+                ' This date filter is added only when Ket_chuyen supplies a closing date.
                 If Convert.ToString(dtpDenngay.EditValue) <> "" Then GenSQL("cast(convert(char(10),Phieu_Xuat_Nhap.Ngay,101) as datetime)", Kieukitu.Ngay, "BETWEEN", "AND", dtbKC.Rows(0).Item("Ngayketchuyen"), dtpDenngay.DateTime.Date, strSQL)
             End If
             If strSQL <> "" Then strSQL = Mid(strSQL, 1, Len(strSQL) - 4)
@@ -221,8 +222,9 @@ Public Class frmTheKho
             Else
                 strSQL = "Select SUM(toncuoi) FROM Ton_khobackup WHERE  Masp='" & Replace(strMasp, "'", "''") & "'"
             End If
+            SLdau = 0
             dtb = Load_DataTable(strSQL, CnnKetoan)
-            If dtb.Rows.Count > 0 Then SLdau = dtb.Rows(0).Item(0)
+            If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0).Item(0)) Then SLdau = dtb.Rows(0).Item(0)
             strSQL = "SELECT  Phieu_Xuat_Nhap.IDPhieuXN,Phieu_Xuat_Nhap.Ngay,Sophieu= Case Loaiphieu WHEN 1 then 'N'+Right('000000'+ cast(Phieu_Xuat_Nhap.Sophieu as nvarchar),6) WHEN  0 then"
             strSQL += " 'X'+Right('000000'+ cast(Phieu_Xuat_Nhap.Sophieu as nvarchar),6) End,"
             strSQL += " Phieu_Xuat_Nhap.MaXN,Don_Vi.TenDv,Khach_Hang.TenKh,Phieu_Xuat_Nhap.Makho,"
@@ -234,7 +236,7 @@ Public Class frmTheKho
             strSQL += " Don_Vi ON Khach_Hang.Madv = Don_Vi.Madv Where Phieu_Xuat_Nhap.Huy = 0 AND "
             If strMasp <> "" Then GenSQL("Chi_Tiet_PXN.Masp", Kieukitu.Text, "=", "AND", strMasp, "", strSQL)
             If strMakho <> "" Then GenSQL("Phieu_Xuat_Nhap.Makho", Kieukitu.Text, "=", "AND", strMakho, "", strSQL)
-            If dtb.Rows.Count > 0 Then
+            If dtbKC.Rows.Count > 0 Then
                 ' The "<" pulls in vouchers strictly before the from-date, with no lower bound.
                 ' For example, backup 100, earlier in 30 and earlier out 10 give an opening stock
                 ' of 120. In-range in 50 and out 20 then give a closing stock of 150.
