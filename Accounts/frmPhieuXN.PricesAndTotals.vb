@@ -308,10 +308,6 @@ Partial Public Class frmPhieuXN
         clsXuatnhap = Nothing
     End Sub
     Private Function Check_san_pham(ByVal Masp As String, ByVal rowid As Int32) As Boolean
-        Dim row As Object = New Object
-        row = Masp
-
-
         ' An empty grid has nothing to compare against, so any code is accepted.
         If GridView1.RowCount = 0 Then Return True
 
