@@ -85,7 +85,6 @@ Public Class FRM_THONGKELSPHIEU
         Next
         Me.AddOwnedForm(FRM_CT)
         FRM_CT.Show()
-        Application.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
         Application.CurrentCulture = oldCulture
     End Sub
 
