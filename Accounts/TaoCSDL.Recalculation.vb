@@ -286,7 +286,7 @@ Partial Public Class TaoCSDL
         ' Re-costs vouchers numbered from int_tuSophieu to int_denSophieu inclusive. Only
         ' stock-out vouchers (Loaiphieu 0) are processed. Each line's cost is the highest Ton_kho
         ' Dongia for the product across warehouses. It falls back to the sale price when there is
-        ' none or when Masp starts '00'. VAT is taken from Ton_kho, not from the line. Cost 10,
+        ' none or when Masp starts '00'. VAT is taken from Ton_kho, or from the line when Ton_kho has none. Cost 10,
         ' quantity 3 and VAT 10 add 30 + 3 = 33 to Giavon.
         objnewcmd.CommandText = "CREATE PROCEDURE Tinh_lai_lai @int_tuSophieu int,@int_denSophieu int AS Declare @Masp nvarchar(30) Declare @Dongia float	 Declare @Loaiphieu bit Declare @Soluong int " + _
                                 "Declare @Dongiaban float Declare @Tonggiathanh float " + _
