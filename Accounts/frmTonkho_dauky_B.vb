@@ -1,7 +1,6 @@
 Imports System.Globalization
 Imports DevExpress.XtraGrid.Views.Base
 Public Class frmTonkho_dauky_B
-    Dim i As Short
     Dim Flag As Boolean = False
     Dim Ngay As Date
     Dim style As Boolean

@@ -7,7 +7,6 @@ Imports System.Drawing.Printing
 Imports System.Drawing
 Imports Braterel
 Public Class frmTonkhodauky_banle
-    Dim i As Int16
     Dim Flag As Boolean = False
     Dim Ngay As Date
     Dim style As Boolean
