@@ -14,7 +14,6 @@ Public Class frmKhach_hang
     Public Madv As String
     Public IDmoi As String
     Public makh As Boolean
-    Dim dtb As DataTable
 
     Dim foundClick As Boolean = True
 
@@ -155,18 +154,6 @@ Public Class frmKhach_hang
 
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
         Me.Close()
-    End Sub
-
-    Private Sub frmKhach_hang_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If Key = True Then
-            ' Key is set only after a successful add or update. IDmoi then holds the code of the
-            ' entry last saved, read back from Khach_hang, which the caller can read after the form
-            ' closes.
-            dtb = Load_DataTable("Select Makh from Khach_Hang where Makh = '" & IDmoi.Replace("'", "''") & "'", CnnKetoan)
-            If dtb.Rows.Count > 0 Then
-                IDmoi = dtb.Rows(0)("Makh")
-            End If
-        End If
     End Sub
 
     Private Sub btnSua_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSua.Click
