@@ -12,9 +12,7 @@ Partial Public Class TaoCSDL
     ''' Pro_DMQuy and Pro_DMdoi_ung send an empty text and create nothing, so they are not called.
     ''' </summary>
     Public Sub TaoMoi(ByVal server As String)
-        ' Pooling is off so that each function's Close ends its session on the server at once;
-        ' this one-time setup leaves no idle connections behind in a pool.
-        ServerNameVar = server & ";Pooling=false"
+        ServerNameVar = server
         Tao_Database()
         Pro_ThemPXN()
         UpdateGiaMoiIntonkho()
