@@ -185,9 +185,7 @@ Public Class FRM_MAVACH_plus224
         Dim g As Graphics = picBarcode.CreateGraphics
         ' Clears earlier labels first. Drawing through CreateGraphics is not kept, so a repaint of
         ' the box erases the preview.
-        Using brNen As New SolidBrush(SystemColors.Control)
-            g.FillRectangle(brNen, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
-        End Using
+        g.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, picBarcode.Width, picBarcode.Height))
 
         While Not myStack.Count = 0
             Dim bar As Barcode_Info = myStack.Pop()

@@ -241,9 +241,7 @@ Partial Public Class frmBarcode
         Dim bc As Barcode_Info
         Dim pStart As Point
         Dim g As Graphics = Me.picBarcode.CreateGraphics()
-        Using br As New SolidBrush(SystemColors.Control)
-            g.FillRectangle(br, New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
-        End Using
+        g.FillRectangle(SystemBrushes.Control, New Rectangle(0, 0, Me.picBarcode.Width, Me.picBarcode.Height))
 
         Dim i As Integer = 0
         ' The preview draws only the first two labels in total, or three for layout 3, counted
