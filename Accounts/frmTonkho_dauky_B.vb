@@ -149,10 +149,8 @@ Public Class frmTonkho_dauky_B
 
     Private Sub GridView1_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles GridView1.CellValueChanged
         If e.Column.FieldName = "Toncuoi" Then
-            Dim displayText As String = GridView1.GetRowCellDisplayText(GridView1.FocusedRowHandle, "Toncuoi")
-            If displayText = String.Empty Then displayText = "0"
             ' An empty cell is stored as 0; other values keep what was entered.
-            If IsDBNull(e.Value) OrElse Convert.ToString(e.Value) = String.Empty Then GridView1.GetDataRow(GridView1.FocusedRowHandle)("Toncuoi") = Double.Parse(displayText)
+            If IsDBNull(e.Value) OrElse Convert.ToString(e.Value) = String.Empty Then GridView1.GetDataRow(GridView1.FocusedRowHandle)("Toncuoi") = 0
         End If
     End Sub
 
