@@ -27,7 +27,8 @@ Namespace Common
         Public clsLoginObj As New clsLogin
 
         ''' <summary>
-        ''' Logon values given to the Crystal reports.
+        ''' Logon values given to the Crystal reports and to the database creation (TaoCSDL), read from
+        ''' the settings by the start.
         ''' </summary>
         Public P_Server As String = ""
         Public P_Database As String = ""

@@ -26,8 +26,8 @@ Public Module Program
     Public Sub KetNoi(ByVal server As String)
         P_Server = server
         P_Database = "Ketoan1"
-        P_Username = "sa"
-        P_Password = ""
+        P_Username = ConfigurationManager.AppSettings("UserID")
+        P_Password = ConfigurationManager.AppSettings("Password")
         CnnKetoan.ConnectionString = "Data Source=" & P_Server & ";Initial Catalog=" & P_Database & ";User ID=" & P_Username & ";Password=" & P_Password
         DataAccess.Data.ConnectionString = CnnKetoan.ConnectionString
         Try

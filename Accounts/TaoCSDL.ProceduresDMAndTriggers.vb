@@ -38,7 +38,7 @@ Partial Public Class TaoCSDL
                             " End"
         myCmd.CommandText = Sqlstr
         ' CREATE TRIGGER fails unless the table it is attached to already exists in Ketoan1.
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         ' Open sits outside the Try, so a failed connection throws to the caller instead of
         ' showing a message box.
         conn.Open()
@@ -62,7 +62,7 @@ Partial Public Class TaoCSDL
         Sqlstr = Sqlstr & ""
         Sqlstr = Sqlstr & ""
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -82,7 +82,7 @@ Partial Public Class TaoCSDL
         Sqlstr = Sqlstr & ""
         Sqlstr = Sqlstr & ""
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -116,7 +116,7 @@ Partial Public Class TaoCSDL
                                         "UPDATE Ton_kho SET Dongia=@Dongia,VAT=@VAT,Dongia1=1000000  WHERE Masp=@Masp " & _
                                         "End"
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -174,7 +174,7 @@ Partial Public Class TaoCSDL
                                     " End " & _
                                     "End"
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -241,7 +241,7 @@ Partial Public Class TaoCSDL
                                     " UPDATE Hach_toan_von_DN SET Vonhangton=Vonhangton + @luongchenh  " & _
                                     " WHERE  Convert(nvarchar(10),Ngay,101) = Convert(nvarchar(10),getdate(),101) End End End"
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -343,7 +343,7 @@ Partial Public Class TaoCSDL
                         " End End" & _
                         " End"
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try
@@ -437,7 +437,7 @@ Partial Public Class TaoCSDL
                        " End End" & _
                        " End"
         myCmd.CommandText = Sqlstr
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         myCmd.Connection = conn
         Try

@@ -13,7 +13,7 @@ Partial Public Class TaoCSDL
                                 " BEGIN DELETE FROM Tai_Khoan WHERE MaTK=@MaTK End"
 
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -42,7 +42,7 @@ Partial Public Class TaoCSDL
                             " While @i<=@Sothang BEGIN insert into chitietKH(Mats,GTkhauhao,Ngaytrich) values (@MaTS,@i*@Soluong*@NguyenGia*@TyleKH/100,dateAdd(m,@i,@Ngaymua))" & _
                             " set @i=@i+1 End End End Else Begin Delete from Tai_san_co_dinh Where Mats=@Mats Delete ChitietKH Where Mats = @Mats End"
         Comm.CommandText = StrCreateProce
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -66,7 +66,7 @@ Partial Public Class TaoCSDL
                              " Set @check=0 End Else Begin Set @check=1 End End Else Begin Delete from san_pham Where Masp=@Masp End"
 
         Comm.CommandText = StrCreateProce
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -96,7 +96,7 @@ Partial Public Class TaoCSDL
                                 " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Phong_Ban WHERE MaPhong=@MaPhong End"
 
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -122,7 +122,7 @@ Partial Public Class TaoCSDL
                                 " UPDATE No_Ban_Dau SET MaKh= @MaKh, Ngay=ISNULL(@Ngay,Ngay), Madv=@Madv, NoBanDau =@NoBanDau  WHERE ID=@ID AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),ISNULL(@Ngay,Ngay),101)" & vbTab & "SET @Check=0" & vbTab & vbTab & _
                                 " End Else BEGIN SET @Check=1" & vbTab & "End End ELSE BEGIN DELETE FROM No_Ban_Dau WHERE MaKh=@MaKh AND Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),ISNULL(@Ngay,Ngay),101) End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -144,7 +144,7 @@ Partial Public Class TaoCSDL
                                 " UPDATE Nhom_SP SET Manhom= @Manhom, Tennhom=@Tennhom, Mota = @Mota WHERE ID=@ID SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE" & _
                                 " BEGIN DELETE FROM Nhom_SP WHERE Manhom=@Manhom End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -165,7 +165,7 @@ Partial Public Class TaoCSDL
                                 " IF NOT EXISTS(SELECT * FROM Nhom_Quyen WHERE Ma_nhom=@Ma_nhom and  ID<>@ID) BEGIN UPDATE Nhom_Quyen SET Ma_nhom= @Ma_nhom, Ma_Cn=@Ma_Cn WHERE ID=@ID" & _
                                 " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Nhom_Quyen WHERE Ma_nhom=@Ma_nhom End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -188,7 +188,7 @@ Partial Public Class TaoCSDL
                                 " BEGIN IF NOT EXISTS(SELECT * FROM Nhom_NSD WHERE Ma_nhom=@Ma_nhom and  ID<>@ID) BEGIN UPDATE Nhom_NSD SET Quyen=@Quyen WHERE ID=@ID" & _
                                 " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE  BEGIN DELETE FROM Nhom_NSD WHERE Ma_nhom=@Ma_nhom End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -213,7 +213,7 @@ Partial Public Class TaoCSDL
                              " Set @check=0 End Else Begin Set @check=1 End End Else if @Kieu=3 Begin Update Nguoi_su_dung set  Password=@Password  where ID=@ID" & _
                              " Set @check=0 End Else Begin Delete from Nguoi_su_dung Where Username=@Username End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -242,7 +242,7 @@ Partial Public Class TaoCSDL
                             " UPDATE Khach_hang SET MaKh= @MaKh, TenKh=@TenKh, Dia_Chi=@Dia_Chi, Madv=@Madv, Tel =@Tel, Ngaysinh=@Ngaysinh  WHERE ID=@ID SET @Check=0" & _
                             " End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Khach_hang WHERE MaKh=@MaKh End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -267,7 +267,7 @@ Partial Public Class TaoCSDL
                               " BEGIN UPDATE Don_Vi SET MaDV= @MaDV, Tenvt=@Tenvt,TenDV=@TenDV, DiaChi=@DiaChi, Tel = @Tel, Fax = @Fax, Email = @Email, Khoano=@Khoano, Capkh=@Capkh, Hanmucno=@Hanmucno  WHERE ID=@ID" & _
                               " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Don_Vi WHERE MaDV=@MaDV End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try
@@ -288,7 +288,7 @@ Partial Public Class TaoCSDL
                              " End Else BEGIN SET @Check=1 End End ELSE IF @Kieu=2 BEGIN IF NOT EXISTS(SELECT * FROM DM_Xuat_Nhap WHERE MaXn=@MaXn and  ID<>@ID) BEGIN " & _
                              " UPDATE DM_Xuat_Nhap SET MaXn= @MaXn, Tenloai=@Tenloai WHERE ID=@ID SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM DM_Xuat_Nhap WHERE MaXn=@MaXn End"
         Comm.CommandText = Str_CreateProc
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         Comm.Connection = Conn
         Try

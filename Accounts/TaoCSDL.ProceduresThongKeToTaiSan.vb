@@ -12,7 +12,7 @@ Partial Public Class TaoCSDL
         strSQL = strSQL & " AS IF @Kieu=1 BEGIN INSERT INTO Thong_Ke_Login VALUES(@Username,@ComputerName,@ComputerIP,getdate(),null) SET @IDGiothoat=@@Identity SET @CurrDate=getdate() End ELSE IF @Kieu=2 BEGIN UPDATE Thong_Ke_Login set  Giothoat = getdate()  WHERE ID=@ID"
         strSQL = strSQL & " End Else BEGIN DELETE FROM Thong_Ke_Login WHERE ID=@ID End"
         ins_Sql.CommandText = strSQL
-        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
+        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=" & P_Username & ";PWD=" & P_Password
         ' Open() is outside the Try, so a connection failure reaches the caller instead of the
         ' message box.
         sqlConnect.Open()
@@ -49,7 +49,7 @@ Partial Public Class TaoCSDL
 
 
         ins_Sql.CommandText = strSQL
-        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
+        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=" & P_Username & ";PWD=" & P_Password
         sqlConnect.Open()
         ins_Sql.Connection = sqlConnect
         Try
@@ -129,7 +129,7 @@ Partial Public Class TaoCSDL
         strSQL = strSQL & " End Deallocate CurID1 End ELSE BEGIN Update Ton_quy Set ThuUSD=ThuUSD+@ChechUSD,ThuVND=ThuVND+@ChechVND,ToncuoiUSD=ToncuoiUSD+@ChechUSD,ToncuoiVND=ToncuoiVND+@ChechVND  WHERE Maquy=@Maquy And Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),getdate(),101) End End End End"
 
         ins_Sql.CommandText = strSQL
-        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
+        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=" & P_Username & ";PWD=" & P_Password
         sqlConnect.Open()
         ins_Sql.Connection = sqlConnect
         Try
@@ -155,7 +155,7 @@ Partial Public Class TaoCSDL
         ' Deletion matches on the code, not on @ID.
         strSQL = strSQL & " SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM Kho_Hang WHERE MaKho=@MaKho End"
         ins_Sql.CommandText = strSQL
-        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
+        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=" & P_Username & ";PWD=" & P_Password
         sqlConnect.Open()
         ins_Sql.Connection = sqlConnect
         Try
@@ -181,7 +181,7 @@ Partial Public Class TaoCSDL
         strSQL = strSQL & " SELECT @Voncodinh = SUM(Case When a.Nguyengia*a.Soluong - k.GTkhauhao < a.Nguyengia*a.Soluong*a.TyleKH/100 then 0 else a.Nguyengia*a.Soluong - k.GTkhauhao end) FROM Tai_san_co_dinh a INNER JOIN ChitietKH k ON k.ID = (SELECT MAX(ID) FROM ChitietKH b WHERE b.Mats = a.MaTS AND b.Ngaytrich <= @Ngaybatdau)"
         strSQL = strSQL & " Update Hach_toan_von_DN SET Voncodinh = isnull(@Voncodinh,0) WHERE convert(char(10),Ngay,101) = convert(char(10),@Ngaybatdau,101) SET @Ngaybatdau = dateadd(day,1,@Ngaybatdau) End"
         ins_Sql.CommandText = strSQL
-        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=Sa;PWD="
+        sqlConnect.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1" & ";UID=" & P_Username & ";PWD=" & P_Password
         sqlConnect.Open()
         ins_Sql.Connection = sqlConnect
         Try

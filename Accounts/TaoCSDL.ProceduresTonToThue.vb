@@ -20,7 +20,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " Update Ton_quy set Maquy=@Maquy,ngay=@ngay,toncuoiUSD=@toncuoiUSD,toncuoiVND=@toncuoiVND where ID=@ID set @check=0 End Else"
         StrSQL = StrSQL & " begin delete Ton_quyBackup where Maquy=@Maquy delete Ton_quy where Maquy=@Maquy End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         ' Open runs outside the Try, so a connection failure reaches the caller. Errors from
         ' CREATE, such as an existing procedure name, only show a message box.
         conn.Open()
@@ -49,7 +49,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " End else begin  set @check=1 end End ELSE If @kieu=2 begin update Ton_kho  set  Toncuoi=@Toncuoi,dongia=@dongia,VAT=@VAT  where ID=@ID update Ton_khobackup  set  Toncuoi=@Toncuoi,dongia=@dongia,VAT=@VAT  where ID=@ID"
         StrSQL = StrSQL & " set @check=0 End Else begin Delete from Ton_kho Where Makho=@Makho and masp=@masp Delete from Ton_khobackup Where Makho=@Makho and masp=@masp End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -77,7 +77,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " update Ton_kho set Makho=@Makho,Masp=@Masp,Ngay=@Ngay,Tondau=@Tondau,Nhap=@Nhap ,Xuat=@Xuat,Toncuoi=@Toncuoi  where ID=@ID set @check=0"
         StrSQL = StrSQL & " End End Else begin Delete from Ton_kho Where Makho=@Makho End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -111,7 +111,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " BEGIN set @Ngay = dateadd(day,1,@Ngay) INSERT INTO Ton_quy(Maquy,TondauUSD,ThuUSD,ChiUSD,ToncuoiUSD,TondauVND,ThuVND,ChiVND,ToncuoiVND,Ngay)Values(@Maquy,@TondauUSD,@ThuUSD,@ChiUSD,@ToncuoiUSD,@TondauVND,@ThuVND,@ChiVND,@ToncuoiVND,@Ngay) End"
         StrSQL = StrSQL & " Fetch next From CurQuy into @Maquy End Deallocate Curquy End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -136,7 +136,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " insert  into Ton_khobackup(makho,masp,tondau,toncuoi)   select @makho,masp,0,0 from san_pham End"
         StrSQL = StrSQL & " Else begin delete from Ton_kho where makho=@makho End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -163,7 +163,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " delete from ton_kho where ID=(select max( id)  from ton_kho where (masp=@masp) and (makho=@makho)) delete from ton_khoBackup where ID=(select max( id)  from ton_khoBackup where (masp=@masp) and (makho=@makho))"
         StrSQL = StrSQL & " End Fetch next From Curkho into @Makho End Deallocate CurKho"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -187,7 +187,7 @@ Partial Public Class TaoCSDL
         StrSQL = "CREATE Procedure Pro_TinhTonkho1 AS Declare @Ngay datetime BEGIN SELECT @Ngay =  max(Ngay) FROM ton_kho if convert(char(10),@Ngay,101) <> convert(char(10),getdate(),101)"
         StrSQL = StrSQL & " BEGIN insert into ton_kho(makho,masp,ngay,tondau,toncuoi,dongia) select makho,masp,getdate(),toncuoi as tondau,toncuoi,dongia from ton_kho where convert(nvarchar(10),ngay,101)=convert(nvarchar(10),@Ngay,101) End End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -219,7 +219,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " IF @Dongia is null BEGIN SET @Dongia=0 End Set  @Nhap=0 Set  @Xuat=0 INSERT INTO Ton_Kho(Makho,Masp,Tondau,Nhap,Xuat,Toncuoi,Ngay,Dongia)Values(@Makho,@Masp,@Tondau,@Nhap,@Xuat,@Tondau,getdate(),@Dongia)"
         StrSQL = StrSQL & " End Fetch next From CurSP into @Masp End Close CurSP Fetch next From Curkho into @Makho End Deallocate CurSP Deallocate CurKho"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -244,7 +244,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " INSERT INTO Bangtam_Congno1(IDPhieu,Loaiphieu,ParentID,Chitiet,PSNo,PSCo,Ngay,Makh,Ngay1,lydo) Values (@IDPhieu,@Loaiphieu,@IDINPut,@Chitiet,@PSNo,@PSCo,@Ngay,@Makh,@Ngay1,@lydo)"
         StrSQL = StrSQL & " Set  @IDOutPut = SCOPE_IDENTITY() End "
         cmdinsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdinsert.Connection = conn
         Try
@@ -291,7 +291,7 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " select @parentID,'X'+Right('000000'+ cast(a.Sophieu as nvarchar),6)as Sophieu,a.IDPhieuXN as ID,a.makh,Convert(char(10),a.Ngay,101) as ngay,a.Maxn as Maphieu,(SELECT Top 1 Tenloai FROM DM_xuat_nhap b WHERE b.Maxn=a.Maxn)as Lydo,a.Loaiphieu, '' as PSCo,a.Quydoi as PSNo from phieu_xuat_nhap a INNER JOIN Khach_hang ON a.Makh = Khach_hang.Makh WHERE a.Huy = 0 AND a.Loaiphieu=0 AND a.madv =@madv AND Convert(Char(10),Ngay,101) = Convert(Char(10),@Ngaytinh,101) "
         StrSQL = StrSQL & " End set @ngaytinh = dateadd(day,1,@ngaytinh) End"
         cmdInsert.CommandText = StrSQL
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmdInsert.Connection = conn
         Try
@@ -319,7 +319,7 @@ Partial Public Class TaoCSDL
         strsql = strsql & " BEGIN UPDATE Thue_VaT SET Manhom= @Manhom, Tylethue=@Tylethue WHERE ID=@ID SET @Check=0" & vbTab & "End Else BEGIN SET @Check=1" & vbTab & "End End ELSE"
         strsql = strsql & " BEGIN DELETE FROM Thue_VaT WHERE Manhom=@Manhom End"
         cmd.CommandText = strsql
-        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         conn.Open()
         cmd.Connection = conn
         Try

@@ -38,7 +38,7 @@ Partial Public Class TaoCSDL
 
         ' Open() sits outside the Try, so a connection failure goes to the caller instead of the
         ' message box.
-        objcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objcn.Open()
         objcmd.Connection = objcn
         Try
@@ -73,7 +73,7 @@ Partial Public Class TaoCSDL
 " if @Xuat is null BEGIN set @Xuat=0 End UPdate Ton_kho set Nhap = @Nhap,Xuat = @Xuat,Toncuoi=@ToncuoiBackup+@Nhap- @Xuat,Dongia1=3000000 WHERE  Makho=@Makho AND Masp = @Masp fetch next from recTonkho into @Masp" + _
 " End close recTonkho Deallocate recTonkho" + _
 " Fetch next From Curkho into @Makho End close Curkho Deallocate Curkho"
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -105,7 +105,7 @@ Partial Public Class TaoCSDL
         " set @Ngaybatdau=dateadd(day,1,@Ngaybatdau)" + _
         " End" + _
         " End"
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -140,7 +140,7 @@ Partial Public Class TaoCSDL
         " set @Ngaybatdau=dateadd(day,1,@Ngaybatdau)" + _
         " End" + _
         " End"
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -174,7 +174,7 @@ Partial Public Class TaoCSDL
                                         " set @Ngaybatdau=dateadd(day,1,@Ngaybatdau) " + _
                                         " End " + _
                                         " End"
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -222,7 +222,7 @@ Partial Public Class TaoCSDL
         " End" + _
         " End"
 
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -268,7 +268,7 @@ Partial Public Class TaoCSDL
         " End" + _
         " End"
 
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -304,7 +304,7 @@ Partial Public Class TaoCSDL
                                 " Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT	End " + _
                                 "UPDATE Phieu_Xuat_Nhap SET Giavon=@Tonggiathanh WHERE IDPhieuXN=@int_IDSophieu End close CurSP deallocate CurSP" + _
                                 " End set @Sophieu = @Sophieu + 1 End"
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -347,7 +347,7 @@ Partial Public Class TaoCSDL
                                 " Fetch next FROM CurSP into @Masp,@Dongiaban,@Soluong,@Khuyenmai,@VAT					" + _
                                 " End UPDATE Phieu_Xuat_Nhap SET Giavon=@Tonggiathanh WHERE IDPhieuXN=@int_IDSophieu End close CurSP deallocate CurSP"
 
-        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objnewcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objnewcn.Open()
         objnewcmd.Connection = objnewcn
         Try
@@ -370,7 +370,7 @@ Partial Public Class TaoCSDL
                             " Select Madv,Makh,Tenkh,(select Top 1 Tendv from Don_vi c Where a.madv=c.madv)as TenDv,isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0 and Huy=0),0) as " + _
                             " Tongno,isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1 and Huy=0),0) as Tongtra,(isnull((SELECT Sum(Quydoi)FROM Phieu_xuat_nhap b WHERE a.makh=b.makh and Loaiphieu=0 and Huy=0),0)-" + _
                             " isnull((SELECT Sum(Quydoi)FROM Phieu_thu_chi b WHERE a.makh=b.makh and Loaiphieu=1 and Huy=0),0)) as Tonno from khach_hang a"
-        objcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        objcn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         objcn.Open()
         objcmd.Connection = objcn
         Try

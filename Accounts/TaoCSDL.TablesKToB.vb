@@ -21,7 +21,7 @@ Partial Public Class TaoCSDL
         cmd.CommandText = Str
         ' Every method opens its own connection to database Ketoan1, so that database must already
         ' exist on the server.
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         ' Open is outside the Try, so a connection failure is thrown to the caller instead of
         ' being shown in a message box.
         cnn.Open()
@@ -51,7 +51,7 @@ Partial Public Class TaoCSDL
                          "[Madv][nvarchar](50) NULL," & _
                          "[Tel][nvarchar](30) NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -73,7 +73,7 @@ Partial Public Class TaoCSDL
                          " Primary Key," & _
                          "[Ngayketchuyen][Datetime]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -100,7 +100,7 @@ Partial Public Class TaoCSDL
                          "[Voncodinh][FLoat] NULL," & _
                          "[Tygia][FLoat] NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -127,7 +127,7 @@ Partial Public Class TaoCSDL
                          "[Ngay][Datetime]NULL," & _
                          "[VAT][FLoat] NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -155,7 +155,7 @@ Partial Public Class TaoCSDL
                          "[Fax][nvarchar](20) NULL," & _
                          "[Email][nvarchar](50) NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -178,7 +178,7 @@ Partial Public Class TaoCSDL
                          "[Maquy][nvarchar](30) NULL," & _
                          "[Tenquy][nvarchar](50) NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -205,7 +205,7 @@ Partial Public Class TaoCSDL
                          "[Loai][bit]NULL," & _
                          "[Tinhgiamoi][bit]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -229,7 +229,7 @@ Partial Public Class TaoCSDL
                          "[TenLoaiTC][nvarchar](50) NULL," & _
                          "[Loai][bit]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -252,7 +252,7 @@ Partial Public Class TaoCSDL
                          "[MaDky][nvarchar](10) NULL," & _
                          "[TenDky][nvarchar](30) NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -276,7 +276,7 @@ Partial Public Class TaoCSDL
                          "[TenQuy][nvarchar](50) NULL," & _
                          "[NH][bit]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -302,7 +302,7 @@ Partial Public Class TaoCSDL
                          "[GTkhauhao][Numeric] NULL," & _
                          "[Ngaytrich][Datetime]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -329,7 +329,7 @@ Partial Public Class TaoCSDL
                          "[GiatriCN][Numeric] NULL," & _
                          "[Ngay][Datetime]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -362,7 +362,7 @@ Partial Public Class TaoCSDL
                          "[Giathanh][float]NULL," & _
                          "[STT][int]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -398,7 +398,7 @@ Partial Public Class TaoCSDL
                          "[Makh][nvarchar](50)NULL," & _
                          "[Lydo][nvarchar](50)NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -431,7 +431,7 @@ Partial Public Class TaoCSDL
                          "[PSCo][Float]NULL," & _
                          "[PSNo][Float]NULL)"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -464,7 +464,7 @@ Partial Public Class TaoCSDL
                                   & " set @IDSophieu = SCOPE_IDENTITY() Set @Trung=1 End End Else if @Kieu=1 BEGIN Update Phieu_Xuat_Nhap Set Loaiphieu=@Loaiphieu,Ngay=@Ngay,Makh=@Makh,Madv=@Madv,TienUSD=@SotienUSD,Tygia=@Tygia,Quydoi=@Quydoi,VAT=@VAT,Ghichu=@Ghichu, Maxn=@Maloaixn , makho=@Makho,Nguoinhap=@Nguoinhap  WHERE IDPhieuXn=@Sophieu " _
                                   & "Set @IDSophieu=@Sophieu End Else if @Kieu=2 BEGIN DELETE FROM Phieu_Xuat_Nhap WHERE IDPhieuXn=@Sophieu Set @IDSophieu=@Sophieu End End "
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try
@@ -492,7 +492,7 @@ Partial Public Class TaoCSDL
                              & " Fetch next From Curkho into @Masp,@Gianhap While @@FETCH_STATUS = 0 BEGIN Update Ton_kho Set Dongia=@Gianhap,Dongia1=1000000 Where Masp=@Masp" _
                              & " Fetch next From Curkho into @Masp,@Gianhap End Deallocate CurKho"
         cmd.CommandText = Str
-        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=Sa;" & "PWD="
+        cnn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;" & "UID=" & P_Username & ";PWD=" & P_Password
         cnn.Open()
         cmd.Connection = cnn
         Try

@@ -16,7 +16,7 @@ Partial Public Class TaoCSDL
         ' characters is rejected with a truncation error under default settings.
         sSQL += "[SLNhap][float]NULL,[SLXuat][float]NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         ' Open runs before the Try, so an unreachable server or a rejected login is not shown in a
         ' message box. The exception goes to the caller instead, and the same holds in every
         ' method below.
@@ -49,7 +49,7 @@ Partial Public Class TaoCSDL
         ' is stored and read back as 10 characters.
         sSQL += "[Mats][nvarchar](50) NULL,[Noisx][char](10) NULL,[Noisudung][char](10) NULL,[Sonamsudung][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -69,7 +69,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [rpt_HoachToanVDN]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Vonbangtien][float] NULL,[Vonhangton][float] NULL,[Vonduno][float] NULL,[Voncodinh][float] NULL,[VonUSD][float] NULL,[VonVND][float] NULL,[Tygia][float] NULL,[Ngay1][Datetime] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -90,7 +90,7 @@ Partial Public Class TaoCSDL
         ' ID is bigint IDENTITY, numbered by the server from 1, so inserts must leave it out.
         sSQL = "Create table [rpt_doanhso]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[Username][nvarchar](20) NULL,[Hoten][nvarchar](30) NULL,[doanhso][float] NULL,[giavon][float] NULL,[lai][float] NULL,[tyle][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -110,7 +110,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [rpt_congno_Sodu]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Makh][nvarchar](20) NULL,[Tenkh][nvarchar](50) NULL,[Nobandau1][float] NULL,[Tongno][float] NULL,[Tongtra][float] NULL,[Tonno][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -131,7 +131,7 @@ Partial Public Class TaoCSDL
         ' Madv is the primary key, so each value appears at most once and may not be NULL.
         sSQL = "Create table [rpt_CongNo5]([Madv][nvarchar](10) NOT NULL Primary Key,[TenVT][nvarchar](30) NULL,[Tendv][nvarchar](50) NULL,[Tongno][float] NULL,[Tongtra][float] NULL,[Tonno][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -153,7 +153,7 @@ Partial Public Class TaoCSDL
         ' customer name may appear on several rows.
         sSQL = "Create table [rpt_CongNo4]([Tenkh][nvarchar](50) NOT NULL,[Makh][nvarchar](10) NULL,[Ngay][Datetime] NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[Loaiphieu][Smallint] NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -175,7 +175,7 @@ Partial Public Class TaoCSDL
         ' row. Sophieu is bigint, as in the voucher tables.
         sSQL = "Create table [rpt_CongNo2]([ID][int] NOT NULL Primary Key,[Ngay][Datetime] NULL,[Sophieu][bigint]NULL,[maphieu][nvarchar](10) NULL,[lydo][nvarchar](50) NULL,[PSCo][float] NULL,[PSNo][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -196,7 +196,7 @@ Partial Public Class TaoCSDL
         ' MaKH is the primary key, so each value appears at most once and may not be NULL.
         sSQL = "Create table [rpt_CongNo1]([MaKH][nvarchar](10) NOT NULL Primary Key,[TenKH][nvarchar](50) NULL,[Tongno][float] NULL,[Tongtra][float] NULL,[Tonno][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -216,7 +216,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [rpt_CongNo]([ID][int] NOT NULL Primary Key,[Madv][nvarchar](10) NULL,[Tendv][nvarchar](50) NULL,[Tongno][float] NULL,[Tongtra][float] NULL,[Tonno][float] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -238,7 +238,7 @@ Partial Public Class TaoCSDL
         ' Callers choose each ID, and a duplicate fails with a key violation.
         sSQL = "Create table [Quoc_gia]([ID][int] NOT NULL Primary Key,[MaQg][nvarchar](10) NULL,[TenQg][nvarchar](50) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -258,7 +258,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [Phong_Ban]([ID][int] NOT NULL Primary Key,[MaPhong][nvarchar](10) NULL,[TenPhong][nvarchar](50) NULL,[GhiChu][nvarchar](100) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -283,7 +283,7 @@ Partial Public Class TaoCSDL
         ' Ghichu accepts up to 3000 characters, which is 6000 bytes as nvarchar.
         sSQL += "[VAT][FLoat] NULL,[Quydoi][FLoat] NULL,[Giavon][FLoat] NULL,[Nguoinhap][nvarchar](30) NULL,[Ghichu][nvarchar](3000) NULL,[Huy][bit] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -308,7 +308,7 @@ Partial Public Class TaoCSDL
         sSQL += "[Makh][nvarchar](30) NULL,[Madv][nvarchar](30) NULL,[Maquy][nvarchar](10) NULL,[SotienUSD][FLoat] NULL,[Tygia][FLoat] NULL,[SotienVND][FLoat] NULL,[Quydoi][FLoat] NULL,[NguoiNhap][nvarchar](30) NULL,"
         sSQL += "[NVTC][nvarchar](30) NULL,[Ghichu][nvarchar](3000) NULL,[Huy][bit] NULL,[TC][nvarchar](30) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -328,7 +328,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [Phan_Quyen]([ID][int] NOT NULL Primary Key,[Ma_Cn][nvarchar](30) NULL,[Ten_Cnang][nvarchar](50) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -348,7 +348,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [No_Ban_Dau]([ID][int] NOT NULL Primary Key,[Ngay][Datetime] NULL,[Madv][nvarchar](30) NULL,[Makh][nvarchar](50) NULL,[NoBanDau][FLoat] NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -368,7 +368,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [Nhom_Sp]([ID][int] NOT NULL Primary Key,[MaNhom][nvarchar](30) NULL,[TenNhom][nvarchar](50) NULL,[Mota][nvarchar](200) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -388,7 +388,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [Nhom_Quyen]([ID][int] NOT NULL Primary Key,[Ma_nhom][nvarchar](30) NULL,[Ma_Cn][nvarchar](30) NULL,[Quyen_Form][nvarchar](10) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -410,7 +410,7 @@ Partial Public Class TaoCSDL
         ' that is up to 4000 bytes.
         sSQL = "Create table [Nhom_NSD]([ID][int] NOT NULL Primary Key,[Ma_nhom][nvarchar](30) NULL,[Ten_nhom][nvarchar](50) NULL,[Quyen][nvarchar](2000) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try
@@ -430,7 +430,7 @@ Partial Public Class TaoCSDL
         Dim sSQL As String
         sSQL = "Create table [Nguoi_Su_Dung]([ID][int] NOT NULL Primary Key,[Hoten][nvarchar](50) NULL,[Username][nvarchar](30) NULL,[Password][nvarchar](100) NULL,[MaPhong][nvarchar](30) NULL,[MaNhom][nvarchar](30) NULL,[GhiChu][nvarchar](50) NULL)"
         MyCm.CommandText = sSQL
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         Try

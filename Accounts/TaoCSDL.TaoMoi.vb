@@ -124,7 +124,7 @@ Partial Public Class TaoCSDL
         Dim Conn As New SqlConnection
         Dim MyCm As New SqlCommand
         Dim sSQL As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "Ketoan1.sql"))
-        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()
         MyCm.Connection = Conn
         For Each batch As String In Regex.Split(sSQL, "^[ \t]*GO[ \t]*\r?$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)

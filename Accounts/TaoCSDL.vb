@@ -21,7 +21,7 @@ Partial Public Class TaoCSDL
         ' This fails if Ketoan1 already exists. The message is shown and the method returns
         ' normally, so the tables can still be created in the existing database.
         Sqlcmd.CommandText = "Create database Ketoan1"
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         ' Only errors from executing the statement reach the message box. The command is disposed
@@ -49,7 +49,7 @@ Partial Public Class TaoCSDL
         Sqlcmd.CommandText = st
         ' Every table method connects to Ketoan1 on the server chosen in Tao_Database, so each one
         ' depends on that database existing.
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -68,7 +68,7 @@ Partial Public Class TaoCSDL
         st = "Create table [Ton_quy]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Maquy][nvarchar](30) NULL,[Ngay][Datetime] NULL,[TondauUSD][Float] NULL, "
         st = st & "[ThuUSD][Float] NULL,[ChiUSD][Float] NULL,[ToncuoiUSD][Float] NULL,[TondauVND][Float] NULL,[ThuVND][Float] NULL,[ChiVND][Float] NULL,[ToncuoiVND][FLoat] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -92,7 +92,7 @@ Partial Public Class TaoCSDL
         st = st & "[Nhap][int] NULL,[Xuat][int] NULL,[Toncuoi][Float],[Dongia][Float] NULL,[VAT][Float] NULL,[Tonvon][FLoat] NULL)"
 
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -113,7 +113,7 @@ Partial Public Class TaoCSDL
         ' explicit column lists.
         st = st & "[Nhap][int] NULL,[Xuat][int] NULL,[Toncuoi][Float],[Dongia][Float] NULL,[VAT][Float] NULL,[Tonvon][FLoat] NULL,[Dongia1][Float] NULL,[Ngay][Datetime] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -131,7 +131,7 @@ Partial Public Class TaoCSDL
         Dim st As String
         st = "Create table [Tien_Te]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Matiente][nvarchar](30) NULL,[Tentiente][nvarchar](50) NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -151,7 +151,7 @@ Partial Public Class TaoCSDL
         ' from products cannot be stored as rates.
         st = "Create table [Thue_VAT]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Manhom][nvarchar](10) NULL,[Tylethue][Float] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -171,7 +171,7 @@ Partial Public Class TaoCSDL
         ' names.
         st = "Create table [Thong_Ke_Login]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Username][nvarchar](50) NULL,[CoputerName][nvarchar](50) NULL,[CoputerIP][nvarchar](50) NULL,[Ngay][Datetime] NULL,[Giothoat][Datetime] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -191,7 +191,7 @@ Partial Public Class TaoCSDL
         ' spaces, and values longer than 10 characters fail with a truncation error.
         st = "Create table [Ten_Menu_Baocao]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Tenct][nvarchar](200) NULL,[diachi][nvarchar](200) NULL,[Tel][char](10) NULL,[Fax][char](10) NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -211,7 +211,7 @@ Partial Public Class TaoCSDL
         st = "Create table [Tai_San_Co_dinh]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[MaTS][nvarchar](30) NULL,[TenTS][nvarchar](50) NULL,[Ngay][Datetime] NULL,[Soluong][Smallint] NULL,"
         st = st & " [Noisudung][nvarchar](30) NULL,[Sonamsd][Smallint] NULL,[NoiSX][nvarchar](30) NULL,[NguyenGia][FLoat] NULL,[TyleKH][FLoat] NULL,[GiatriKh][FLoat] NULL,[Giatriconlai][FLoat] NULL,[Diengiai][nvarchar](30) NULL,[Ngaykhhet][Datetime] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -230,7 +230,7 @@ Partial Public Class TaoCSDL
         ' CapTk is a bit, so it holds only 0, 1 or NULL.
         st = "Create table [Tai_Khoan]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[MaTk][nvarchar](50) NULL,[TenTk][nvarchar](50) NULL,[CapTk][bit] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -251,7 +251,7 @@ Partial Public Class TaoCSDL
         ' Ton_Kho. Values must be converted before arithmetic or numeric comparison.
         st = st & "[DonVT][nvarchar](30) NULL,[Mota][nvarchar](100) NULL,[Toncuoi][nvarchar](50) NULL,[Dongia][nvarchar](50) NULL,[VAT][nvarchar](50) NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -271,7 +271,7 @@ Partial Public Class TaoCSDL
         ' Quantities are whole bigint numbers, while Dongia and Tonvon keep fractions as float.
         st = st & "[SLNhap][bigint]NULL,[SLXuat][bigint]NULL,[Toncuoi][bigint]NULL,[Dongia][float] NULL,[Tonvon][float] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -290,7 +290,7 @@ Partial Public Class TaoCSDL
         st = "Create table [rpt_TKtruycap]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[Username][nvarchar](50) NULL,[ComputerIP][nvarchar](30) NULL,[NgayTruyCap][datetime] NULL,"
         st = st & "[Ngaythoat][Datetime]NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -310,7 +310,7 @@ Partial Public Class TaoCSDL
         st = "Create table [rpt_TKTon_Quy]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[Tenquy][nvarchar](50) NULL,[TondauVND][float] NULL,[ThuVND][float] NULL,"
         st = st & "[ChiVND][float]NULL,[ToncuoiVND][float]NULL,[TondauUSD][float] NULL,[ThuUSD][float]NULL,[ChiUSD][float]NULL,[ToncuoiUSD][float]NULL,[Maquy][nvarchar](50) NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -329,7 +329,7 @@ Partial Public Class TaoCSDL
         st = "Create table [rpt_TK_Congno_DV]([ID][bigint] IDENTITY (1,1) NOT NULL Primary Key,[Ngay][Datetime] NULL,[Sophieu][nvarchar](20)NULL,[Maphieu][nvarchar](20) NULL,"
         st = st & "[Tenkh][nvarchar](50) NULL,[PSNo][float]NULL,[PSCo][float] NULL,[Tonno][float]NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -352,7 +352,7 @@ Partial Public Class TaoCSDL
         ' nvarchar(50).
         st = st & "[VAT][float]NULL,[Quydoi][float]NULL,[Tienhang][float] NULL,[Hoten][nvarchar](50)NULL,Huy [bit] Null,[Tendv][nvarchar](100)NULL,[Tenkho][nvarchar](50)NULL,[Makh][char](10)NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -372,7 +372,7 @@ Partial Public Class TaoCSDL
         ' IDsophieu is int, while Sophieu is bigint.
         st = st & "[Tendv][nvarchar](50)NULL,[Tenkh][nvarchar](50)NULL,[SotienVND][float]NULL,[SotienUSD][float]NULL,[Tygia][float] NULL,[Quyettoan][float] NULL,[Quydoi][float] NULL,[Maquy][nvarchar](30)NULL,[IDsophieu][int] Null)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
@@ -391,7 +391,7 @@ Partial Public Class TaoCSDL
         st = "Create table [rpt_ThongKeLai]([ID][int] IDENTITY (1,1) NOT NULL Primary Key,[Sophieu][nvarchar](50)NULL,[Ngay][Datetime] NULL,[Tendv][nvarchar](50) NULL,[MaXN][nvarchar](50) NULL,[Username][nvarchar](50) NULL,[Makh][nvarchar](50) NULL,[Makho][nvarchar](50) NULL,"
         st = st & "[Tienhang][float]NULL,[VAT][float]NULL,[Doanh_So][float] NULL,[Nhaplai][float] NULL,[Giavon][float] NULL,[Lai][float] NULL,[VonNhapLai][float] NULL)"
         Sqlcmd.CommandText = st
-        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=Sa;PWD="
+        Connection_db.ConnectionString = "Server =" & ServerNameVar & "; Database=Ketoan1;UID=" & P_Username & ";PWD=" & P_Password
         Connection_db.Open()
         Sqlcmd.Connection = Connection_db
         Try
