@@ -54,7 +54,7 @@ Public Class ClsDMXuatNhap
             MsgBox(ex.Message.ToString)
         End Try
     End Function
-    Public Function Update(ByVal MaXn As String, ByVal Tenloai As String, ByVal Kieu As Byte, ByVal ID As Short) As Boolean
+    Public Function Update(ByVal MaXn As String, ByVal Tenloai As String, ByVal Loai As Boolean, ByVal tinhgiamoi As Boolean, ByVal Kieu As Byte, ByVal ID As Short) As Boolean
         Dim Cm As New SqlCommand
         Cm.Connection = CnnKetoan
         Cm.CommandText = "Pro_DMXuatNhap"
@@ -71,6 +71,8 @@ Public Class ClsDMXuatNhap
         Par2.Direction = ParameterDirection.Input
         Par2.Value = Tenloai
         Cm.Parameters.Add(Par2)
+        Cm.Parameters.AddWithValue("@loai", Loai)
+        Cm.Parameters.AddWithValue("@tinhgiamoi", tinhgiamoi)
         Dim Par5 As New SqlParameter
         Par5.ParameterName = "@Kieu"
         Par5.DbType = DbType.Int16

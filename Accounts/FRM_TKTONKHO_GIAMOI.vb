@@ -119,9 +119,10 @@ Partial Public Class FRM_TKTONKHO_GIAMOI
             ' A row with no unit price writes 0.
             If Not IsDBNull(dt.Rows(i)("dongian")) Then dongia = dt.Rows(i)("dongian")
             Dim sSQL As String
-            ' makho is the warehouse that was used to load the list.
+            ' makho is the warehouse that was used to load the list; with none, the list covers every
+            ' warehouse, and so does the update.
             sSQL = "Update Ton_kho SET dongia =" & dongia & ",ngay='" & NgaySVr() & "' " & _
-                        "WHERE  masp = '" & Replace(dt.Rows(i)("masp") & "", "'", "''") & "' AND makho = '" & Replace(makhoDaXem, "'", "''") & "' "
+                        "WHERE  masp = '" & Replace(dt.Rows(i)("masp") & "", "'", "''") & "' AND (makho = '" & Replace(makhoDaXem, "'", "''") & "' OR '" & Replace(makhoDaXem, "'", "''") & "' = '') "
             Command_Exc(sSQL, CnnKetoan)
         Next
         MsgBox("Đã cập nhật xong!")

@@ -180,8 +180,9 @@ Public Class FRM_TKTONKHO_XN
                 dgia = Me.GridView1.GetDataRow(i)("dongian")
 
             End If
+            ' With no warehouse chosen the list covers them all, and so does the update.
             Dim str As String = "Update Ton_kho SET dongia = @dongia, ngay = @ngay WHERE " & _
-                           " masp = @masp AND makho = @makho "
+                           " masp = @masp AND (makho = @makho OR @makho = '') "
             Dim cmdUpdate As New SqlClient.SqlCommand(str, CnnKetoan)
             cmdUpdate.Parameters.AddWithValue("@dongia", dgia)
             cmdUpdate.Parameters.AddWithValue("@ngay", NgaySVr())

@@ -72,6 +72,7 @@ Public Class frm_Linhvuc
         End If
     End Sub
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
+        Flag = False
         Grb.Enabled = False
         Call Ctrl_Enable(Me, Kieu.Huy)
     End Sub

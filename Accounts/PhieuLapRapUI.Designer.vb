@@ -370,7 +370,7 @@ Partial Class PhieuLapRapUI
         'colTonCuoi
         '
         Me.colTonCuoi.Caption = "Tồn cuối"
-        Me.colTonCuoi.FieldName = "Donvt"
+        Me.colTonCuoi.FieldName = "TonCuoi"
         Me.colTonCuoi.Name = "colTonCuoi"
         Me.colTonCuoi.Visible = True
         Me.colTonCuoi.VisibleIndex = 2

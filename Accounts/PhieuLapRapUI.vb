@@ -57,8 +57,8 @@ Public Class PhieuLapRapUI
         cmbKhoLinhKien.Properties.ValueMember = "MaKho"
         cmbKhoLinhKien.Properties.DisplayMember = "TenKho"
         ' Products with finish null or 0 feed the product picker, the component picker and the
-        ' unit column alike.
-        Dim dt2 As DataTable = DataAccess.Data.GetDataset("SELECT MaSp,TenSp,Donvt,ISNULL(BH,'')as [BH] FROM San_Pham where ISNULL(finish,0)=0", CommandType.Text, Nothing, Nothing).Tables(0)
+        ' unit column alike. TonCuoi, the closing stock of all warehouses, shows in the component list.
+        Dim dt2 As DataTable = DataAccess.Data.GetDataset("SELECT MaSp,TenSp,Donvt,ISNULL(BH,'')as [BH],ISNULL((SELECT SUM(Toncuoi) FROM Ton_kho WHERE Ton_kho.Masp=San_Pham.MaSp),0) as [TonCuoi] FROM San_Pham where ISNULL(finish,0)=0", CommandType.Text, Nothing, Nothing).Tables(0)
         cmbSanPham.Properties.DataSource = dt2
         cmbSanPham.Properties.ValueMember = "MaSp"
         cmbSanPham.Properties.DisplayMember = "TenSp"

@@ -286,7 +286,7 @@ Partial Public Class TaoCSDL
         Str_CreateProc = "CREATE PROCEDURE Pro_DMXuatNhap  @MaXn nvarchar(10),@Tenloai nvarchar(50)= null,@ID int=null,@loai bit=null,@tinhgiamoi bit=null,@Kieu tinyint,@Check bit Output" & _
                              " AS SET  @Check=0 IF @Kieu=1 BEGIN If Not Exists(SELECT * FROM DM_Xuat_Nhap WHERE MaXn=@MaXn) BEGIN INSERT INTO DM_Xuat_Nhap VALUES(@MaXn,@Tenloai,@loai,@tinhgiamoi)" & _
                              " End Else BEGIN SET @Check=1 End End ELSE IF @Kieu=2 BEGIN IF NOT EXISTS(SELECT * FROM DM_Xuat_Nhap WHERE MaXn=@MaXn and  ID<>@ID) BEGIN " & _
-                             " UPDATE DM_Xuat_Nhap SET MaXn= @MaXn, Tenloai=@Tenloai WHERE ID=@ID SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM DM_Xuat_Nhap WHERE MaXn=@MaXn End"
+                             " UPDATE DM_Xuat_Nhap SET MaXn= @MaXn, Tenloai=@Tenloai, Loai=@loai, Tinhgiamoi=@tinhgiamoi WHERE ID=@ID SET @Check=0 End Else BEGIN SET @Check=1 End End ELSE BEGIN DELETE FROM DM_Xuat_Nhap WHERE MaXn=@MaXn End"
         Comm.CommandText = Str_CreateProc
         Conn.ConnectionString = "Server =" & ServerNameVar & "; Database=" & "Ketoan1" & ";" & "UID=" & P_Username & ";PWD=" & P_Password
         Conn.Open()

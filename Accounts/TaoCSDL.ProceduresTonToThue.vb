@@ -70,10 +70,9 @@ Partial Public Class TaoCSDL
         StrSQL = "CREATE PROCEDURE Pro_ton_kho @Makho nvarchar(30),@Masp nvarchar(30)=null,@ngay datetime,@tondau bigint=null,"
         StrSQL = StrSQL & " @nhap bigint=null, @xuat bigint=null,@toncuoi bigint=null,@ID int,@kieu tinyint,@check bit Output AS" & vbTab
         StrSQL = StrSQL & " set @check=0 if @Kieu=1  BEGIN if not exists(SELECT * from  Ton_kho  where Makho=@Makho) Begin"
-        ' The positional insert must match Ton_kho's column order. The duplicate test here looks
-        ' at Makho only.
-        StrSQL = StrSQL & " insert into Ton_kho values(@Makho,@Masp , @ngay,@tondau,@nhap,@xuat,@toncuoi) End else begin  set @check=1 end"
-        StrSQL = StrSQL & " End ELSE If @kieu=2 Begin if not exists(select * from Ton_kho Where Makho=@Makho and ID=@ID) begin"
+        ' The duplicate test here looks at Makho only.
+        StrSQL = StrSQL & " insert into Ton_kho(Makho,Masp,Ngay,Tondau,Nhap,Xuat,Toncuoi) values(@Makho,@Masp , @ngay,@tondau,@nhap,@xuat,@toncuoi) End else begin  set @check=1 end"
+        StrSQL = StrSQL & " End ELSE If @kieu=2 Begin if exists(select * from Ton_kho Where Makho=@Makho and ID=@ID) begin"
         StrSQL = StrSQL & " update Ton_kho set Makho=@Makho,Masp=@Masp,Ngay=@Ngay,Tondau=@Tondau,Nhap=@Nhap ,Xuat=@Xuat,Toncuoi=@Toncuoi  where ID=@ID set @check=0"
         StrSQL = StrSQL & " End End Else begin Delete from Ton_kho Where Makho=@Makho End"
         cmdInsert.CommandText = StrSQL

@@ -11,7 +11,7 @@ Public Class clsDinhKhoan
     Private SOTIENVND As Double ' So tien quy doi
     Private MATIEN As String ' Ma ngoai te
     Private TYGIA As Double ' ty gia quy doi
-    Public IDSOPHIEU As Int16 ' So phieu nghiep vu
+    Public IDSOPHIEU As Integer ' So phieu nghiep vu
     Public GIAVON As Int16
     Public dtbDMDinhKhoan As DataTable
     Public Sub SetValues(ByVal strPHANHE As String, _

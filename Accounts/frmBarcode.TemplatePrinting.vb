@@ -410,10 +410,11 @@ Thoat:
                         ErrPro.SetIconAlignment(txtKhoiLuong, ErrorIconAlignment.MiddleRight)
                     Else
                         _number = StringToDouble(txtKhoiLuong.Text)
-                        ' The limit counts the digits of the weight without its decimal point.
-                        ' Example: 12.345 has five digits and passes, while 123.456 has six
-                        ' and fails.
-                        If Len(_number.ToString.Replace(".", "")) > 5 Then
+                        ' The code holds the weight in thousandths, in five digits, so the weight
+                        ' in thousandths must be whole and at most five digits long. Example:
+                        ' 12.345 gives 12345 and passes, while 123.45 gives 123450 and 1.2345
+                        ' gives 1234.5, and both fail.
+                        If Len((_number * 1000).ToString) > 5 Or (_number * 1000).ToString.Contains(".") Then
                             b = False
                             ErrPro.BlinkStyle = ErrorBlinkStyle.AlwaysBlink
                             ErrPro.SetError(txtKhoiLuong, "Dữ liệu không hợp lệ. Số lượng chữ số tối đa là 5")

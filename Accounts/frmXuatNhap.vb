@@ -136,7 +136,7 @@ Public Class frmXuatNhap
                     Exit Sub
                 End If
             Else
-                daTonTai = xn.Update(Me.txtMa.Text.Trim, Me.txtTen.Text.Trim, 2, ID)
+                daTonTai = xn.Update(Me.txtMa.Text.Trim, Me.txtTen.Text.Trim, Me.RdbPhieuXuat.Checked, Me.Chktinhgiamoi.Checked, 2, ID)
                 If daTonTai Then
                     MsgBox("Chú ý! Mã xuất nhập đã tồn tại", MsgBoxStyle.Critical)
                     Exit Sub

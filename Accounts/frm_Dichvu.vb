@@ -78,6 +78,7 @@ Public Class frm_Dichvu
         End If
     End Sub
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
+        Flag = False
         Grb.Enabled = False
         Ctrl_Enable(Me, Kieu.Huy)
     End Sub

@@ -89,6 +89,7 @@ Partial Public Class frm_Mucuutien
     End Sub
 
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
+        Flag = False
         Grb.Enabled = False
         Ctrl_Enable(Me, Kieu.Huy)
     End Sub

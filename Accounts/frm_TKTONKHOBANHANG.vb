@@ -176,13 +176,14 @@ Public Class FRM_TKTONKHOBANHANG
                 dg = dt.Rows(i).Item("dongian")
             End If
 
-            strsql = "Update Ton_kho SET dongia = @dongia,ngay = @ngay WHERE  masp = @masp AND makho = @makho "
+            strsql = "Update Ton_kho SET dongia = @dongia,ngay = @ngay WHERE  masp = @masp AND (makho = @makho OR @makho = '') "
 
             Using cmdUpdate As New SqlClient.SqlCommand(strsql, CnnKetoan)
                 cmdUpdate.Parameters.AddWithValue("@dongia", dg)
                 cmdUpdate.Parameters.AddWithValue("@ngay", MdlCommon.NgaySVr())
                 cmdUpdate.Parameters.AddWithValue("@masp", CStr(dt.Rows(i).Item("masp") & ""))
-                ' The update is scoped to the warehouse the list was loaded for. With none, "" is sent.
+                ' The update is scoped to the warehouse the list was loaded for. With none, "" is sent
+                ' and every warehouse's row of the product is updated, as the list covers them all.
                 cmdUpdate.Parameters.AddWithValue("@makho", makhoDaXem)
                 ' The connection is opened only if it was closed, and is returned to that state
                 ' after each row.

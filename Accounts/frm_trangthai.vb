@@ -83,6 +83,7 @@ Public Class frm_trangthai
     End Sub
 
     Private Sub btnHuy_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
+        Flag = False
         Grb.Enabled = False
         Ctrl_Enable(Me, Kieu.Huy)
     End Sub

@@ -47,10 +47,10 @@ namespace DataAccess
                                       // Populate throws for such a row; a NULL Notes becomes null.
                                       entity.Notes = myReader["Notes"] as string;
                                 
+                                      entity.Repair_time_N = (int)myReader["Repair_time_N"];
+                                
+                                      entity.Repair_date = (System.DateTime)myReader["Repair_date"];
                             
-                            // Repair_time_N and Repair_date are sent by Add and Update but are
-                            // never read back here, so an object built by Populate leaves them at
-                            // their default values.
                             return entity;
                         }
                         

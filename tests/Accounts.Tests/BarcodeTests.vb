@@ -109,6 +109,10 @@ Public Class BarcodeTests
             ' "00", code 163 in five digits, 1.25 kg in grams, check digit: 000016301250 → 6.
             Assert.Equal("0000163012506", CType(O(f, "txtBarcode13"), TextBox).Text)
             Assert.Equal("312,500", CType(O(f, "txtThanhTien"), TextBox).Text)
+            ' A weight that five digits of grams cannot hold is refused.
+            CType(O(f, "txtKhoiLuong"), TextBox).Text = "123.45"
+            Goi(f, "txtKhoiLuong_KeyUp", O(f, "txtKhoiLuong"), New KeyEventArgs(Keys.Enter))
+            Assert.Equal("0000163012506", CType(O(f, "txtBarcode13"), TextBox).Text)
             CType(O(f, "btnXemTruoc"), DevExpress.XtraEditors.SimpleButton).PerformClick()
             Dim nhan As frmBarcode.Barcode_Info = CType(O(f, "_myStack2"), Stack).Cast(Of frmBarcode.Barcode_Info)().Single()
             Assert.Equal({1.25, 250000, 312500}, {nhan.Weight, nhan.Price, nhan.Total})

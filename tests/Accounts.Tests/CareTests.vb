@@ -281,6 +281,9 @@ Public Class CareTests
                     Bam(f, "btnCap_nhat")
                     Assert.Equal({"Bạn chưa chọn linh kiện", "Bạn chưa chọn sản phẩm"}, h.ThongBao)
                 End Using
+                ' The component list's closing-stock column gives a component's stock.
+                Dim lk As DataTable = O(f, "RepositoryItemSearchLookUpEdit1").DataSource
+                Assert.Equal(CDbl(Bang("SELECT ISNULL(SUM(Toncuoi), 0) FROM Ton_Kho WHERE Masp = 'SP15B'").Rows(0)(0)), CDbl(lk.Select("MaSp = 'SP15B'")(0)(O(f, "colTonCuoi").FieldName)))
             End If
             O(f, "cmbSanPham").EditValue = "SP15A"
             Assert.Equal(3, CType(O(f, "GridView1"), GridView).RowCount)

@@ -220,6 +220,17 @@ Public Class CatalogueTests
                 "INSERT INTO Nguoi_Su_Dung (Hoten, Username, MaPhong) VALUES ('A11', 'a11', @p0)")
         DanhMuc(main, "Nghiệp vụ xuất nhập", "txtMa", "txtTen", "DM_Xuat_Nhap", "MaXn", "TenLoai", "A11X", Nothing,
                 "INSERT INTO Phieu_Xuat_Nhap (Sophieu, Loaiphieu, Ngay, MaXN, Makho, Madv, Tygia, Quydoi, Huy) VALUES (1100002, 1, '2001-01-01', @p0, 'A11', 'A11', 1, 0, 1)")
+        ' Sửa also changes the kind and the new-price mark of a voucher type.
+        Dim xn As Form = MoMenu(main, "Danh mục", "Nghiệp vụ xuất nhập")
+        ChonDong(xn, "MaXn", "A11X1")
+        Dim loai As Boolean = O(xn, "RdbPhieuXuat").Checked
+        Dim moi As Boolean = Not O(xn, "Chktinhgiamoi").Checked
+        Bam(xn, "btnSua")
+        O(xn, If(loai, "RdbPhieuNhap", "RdbPhieuXuat")).Checked = True
+        O(xn, "Chktinhgiamoi").Checked = moi
+        Bam(xn, "btnCap_nhat")
+        Assert.Equal(1, Dem("SELECT * FROM DM_Xuat_Nhap WHERE MaXn = 'A11X1' AND Loai = " & If(loai, 0, 1) & " AND Tinhgiamoi = " & If(moi, 1, 0)))
+        xn.Close()
         DanhMuc(main, "Loại thu chi", "txtMaNhom", "txtTyle", "TB_LoaiTC", "Maloai", "Tenloai", "A11L", Nothing,
                 "INSERT INTO DM_Thu_Chi (MaTC, TenLoaiTC, Loai, Kieu) VALUES ('A11LT', 'A11', 1, @p0)")
         DanhMuc(main, "Nghiệp vụ thu chi", "txtMa", "txtTen", "DM_Thu_Chi", "MaTC", "TenLoaiTC", "A11T", Sub(f) O(f, "cmbNghiep_vu").EditValue = "A11L1",
@@ -287,6 +298,9 @@ Public Class CatalogueTests
                 O(f, "txtMa").Text = so(1)
                 Assert.Equal({"Chú ý! Mã đã tồn tại"}, h.ThongBao)
                 Bam(f, "btnHuy")
+                ' After Huy, a code picked from the list is no new one.
+                ChonDong(f, "Ma", so(0))
+                Assert.Equal({"Chú ý! Mã đã tồn tại"}, h.ThongBao)
                 For Each ma As String In {so(0), so(1), "AA"}
                     ChonDong(f, "Ma", ma)
                     Bam(f, "btnXoa")

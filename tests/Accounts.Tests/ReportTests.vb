@@ -182,8 +182,14 @@ Public Class ReportTests
             O(f, "cmbkho").EditValue = "R13K1"
             Bam(f, "btnin")
             Assert.Equal({truoc, a("dongian")}, {Bang(gia, "R13K1").Rows(0)(0), Bang(gia, "R13K2").Rows(0)(0)})
+            ' With no warehouse the list covers them all, and so do the prices.
+            O(f, "cmbkho").EditValue = ""
+            O(f, "btnXem").PerformClick()
+            a = Dong(O(f, "DataGrid1"), "Masp", "R13A")
+            Bam(f, "btnin")
+            Assert.Equal({a("dongian"), a("dongian")}, {Bang(gia, "R13K1").Rows(0)(0), Bang(gia, "R13K2").Rows(0)(0)})
             f.Close()
-            Assert.Equal({"Đã cập nhật xong!"}, h.ThongBao)
+            Assert.Equal({"Đã cập nhật xong!", "Đã cập nhật xong!"}, h.ThongBao)
         End Using
     End Sub
 

@@ -73,6 +73,27 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub TheStockProcedureAddsAWarehouseRowAndEditsIt()
+        Dim ghi = Function(kieu As Integer, dong As Object, ton As Integer) As Boolean
+                      Dim c As New SqlClient.SqlCommand("Pro_ton_kho", CnnKetoan) With {.CommandType = CommandType.StoredProcedure}
+                      c.Parameters.AddWithValue("@Makho", "A39K")
+                      c.Parameters.AddWithValue("@Masp", "A39")
+                      c.Parameters.AddWithValue("@ngay", Date.Today)
+                      c.Parameters.AddWithValue("@toncuoi", ton)
+                      c.Parameters.AddWithValue("@ID", dong)
+                      c.Parameters.AddWithValue("@kieu", kieu)
+                      c.Parameters.Add("@check", SqlDbType.Bit).Direction = ParameterDirection.Output
+                      c.ExecuteNonQuery()
+                      Return CBool(c.Parameters("@check").Value)
+                  End Function
+        Assert.False(ghi(1, 0, 5))
+        Dim id As Object = Bang("SELECT ID FROM Ton_kho WHERE Makho = 'A39K'").Rows.Cast(Of DataRow).Single()(0)
+        Assert.False(ghi(2, id, 8))
+        Dim r As DataRow = Bang("SELECT Masp, Toncuoi FROM Ton_kho WHERE ID = @p0", id).Rows(0)
+        Assert.Equal({"A39", "8"}, {CStr(r("Masp")), CStr(r("Toncuoi"))})
+    End Sub
+
+    <Fact>
     Public Sub ASecondDatabaseCreationReportsWhatAlreadyExists()
         Using h As New HopThoai
             Dim tao As New TaoCSDL
