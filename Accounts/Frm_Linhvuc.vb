@@ -55,6 +55,12 @@ Public Class frm_Linhvuc
         If Kiem_Tra() Then
             Dim sSql As String
             If Flag Then
+                ' A code already in the list is refused here too, not only warned of while typing.
+                If Load_DataTable("Select Ma from Tb_Linhvuc ", CnnKetoan).Select("Ma = '" & txtMa.Text.Replace("'", "''") & "'").Length > 0 Then
+                    MsgBox("Chú ý! Mã đã tồn tại", MsgBoxStyle.Critical)
+                    txtMa.Focus()
+                    Exit Sub
+                End If
                 ' Quotes are doubled so the literals stay closed; the N prefix keeps the name as
                 ' Unicode.
                 sSql = "Insert into Tb_Linhvuc(Ma,Ten)values('" & txtMa.Text.Replace("'", "''") & "',N'" & txtTen.Text.Replace("'", "''") & "') "
@@ -90,6 +96,8 @@ Public Class frm_Linhvuc
         End If
     End Sub
     Private Sub Lsv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lsv.Click
+        ' An empty list, or its blank line for a new entry, has no row to read.
+        If Lsv.CurrentCell.RowNumber >= CType(Lsv.DataSource, DataTable).Rows.Count Then Exit Sub
         ' Grid column 0 is Ma, 1 is Ten and 2 is Id, as set by the table style.
         If Not IsDBNull(Lsv(Lsv.CurrentCell.RowNumber, 0)) Then txtMa.Text = Lsv(Lsv.CurrentCell.RowNumber, 0)
         If Not IsDBNull(Lsv(Lsv.CurrentCell.RowNumber, 1)) Then txtTen.Text = Lsv(Lsv.CurrentCell.RowNumber, 1)

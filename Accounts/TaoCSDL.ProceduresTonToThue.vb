@@ -212,9 +212,10 @@ Partial Public Class TaoCSDL
         StrSQL = StrSQL & " Open CurKho Fetch next From Curkho into @Makho While @@FETCH_STATUS = 0 Begin Open CurSP Fetch next From CurSP into @Masp" & vbTab
         ' For each warehouse and product pair without a row dated today, this adds one row. Its
         ' opening and closing balances equal the newest row's Toncuoi (highest ID), with Dongia
-        ' carried over and zero in and out.
+        ' carried over and zero in and out; a pair without any row starts at 0, not at the previous
+        ' pair's values.
         StrSQL = StrSQL & " While @@FETCH_STATUS = 0 Begin If Not Exists(SELECT * FROM Ton_kho Where Masp=@Masp and Makho=@Makho and Convert(nvarchar(10),Ngay,101)=Convert(nvarchar(10),getdate(),101))"
-        StrSQL = StrSQL & " Begin SELECT @Tondau=Toncuoi,@Dongia=Dongia  FROM  Ton_kho WHERE ID=(SELECT MAX(ID) FROM Ton_kho WHERE Makho=@Makho and  Masp=@Masp) IF @Tondau is null BEGIN  SET @Tondau=0 End"
+        StrSQL = StrSQL & " Begin Set @Tondau=null Set @Dongia=null SELECT @Tondau=Toncuoi,@Dongia=Dongia  FROM  Ton_kho WHERE ID=(SELECT MAX(ID) FROM Ton_kho WHERE Makho=@Makho and  Masp=@Masp) IF @Tondau is null BEGIN  SET @Tondau=0 End"
         StrSQL = StrSQL & " IF @Dongia is null BEGIN SET @Dongia=0 End Set  @Nhap=0 Set  @Xuat=0 INSERT INTO Ton_Kho(Makho,Masp,Tondau,Nhap,Xuat,Toncuoi,Ngay,Dongia)Values(@Makho,@Masp,@Tondau,@Nhap,@Xuat,@Tondau,getdate(),@Dongia)"
         StrSQL = StrSQL & " End Fetch next From CurSP into @Masp End Close CurSP Fetch next From Curkho into @Makho End Deallocate CurSP Deallocate CurKho"
         cmdInsert.CommandText = StrSQL
@@ -262,14 +263,15 @@ Partial Public Class TaoCSDL
         Dim objReturn
         Dim StrSQL As String
         ' Rebuilds Bangtam_congno for unit @madv. The table is emptied first, then filled one day
-        ' at a time from Ngayketchuyen in Ket_chuyen through @ngay. Days are matched on their
-        ' style-101 text (mm/dd/yyyy), so the time of day is ignored.
+        ' at a time from Ngayketchuyen in Ket_chuyen through @ngay. The loop compares days as
+        ' style-112 text (yyyymmdd), which keeps its order across years; vouchers are matched on
+        ' their style-101 text (mm/dd/yyyy). Either way the time of day is ignored.
         StrSQL = "CREATE proc Pro_TinhCongNo4 @ngay datetime, @madv nvarchar(10) as declare @makh nvarchar(10) declare @parentID int declare @psCo1 float declare @psCo2 float"
         StrSQL = StrSQL & " declare @psCo float declare @psNo float declare @psNo1 float declare @psNo2  float declare @ngaytinh datetime Delete Bangtam_congno select @ngaytinh = Ngayketchuyen FROM Ket_chuyen"
         ' SUM over no matching rows returns NULL, and NULL plus a number stays NULL. Each EXISTS
         ' test sets the part to 0 instead, so the day totals and the header test stay numeric. For
         ' example, receipts of 500 and no vouchers give @psCo = 500 + 0 = 500.
-        StrSQL = StrSQL & " While convert(char(10),@ngaytinh,101) <= convert(char(10),@ngay,101) begin If  Exists( select Quydoi  from phieu_xuat_nhap   WHERE Huy = 0  and Loaiphieu=1 AND madv =@madv  AND Convert(Char(10),Ngay,101) =convert(char(10),@ngaytinh,101) )"
+        StrSQL = StrSQL & " While convert(char(8),@ngaytinh,112) <= convert(char(8),@ngay,112) begin If  Exists( select Quydoi  from phieu_xuat_nhap   WHERE Huy = 0  and Loaiphieu=1 AND madv =@madv  AND Convert(Char(10),Ngay,101) =convert(char(10),@ngaytinh,101) )"
         StrSQL = StrSQL & " BEGIN select  @psCo2=sum(Quydoi) from phieu_xuat_nhap   WHERE Huy = 0  and Loaiphieu=1  AND madv =@madv  AND Convert(Char(10),Ngay,101) =convert(char(10),@ngaytinh,101) End ELSE BEGIN set @psCo2=0 End"
         StrSQL = StrSQL & " IF EXISTS( select Quydoi  from phieu_thu_chi  WHERE Huy = 0  and  Loaiphieu=1  AND madv =@madv  AND Convert(Char(10),Ngay,101) =convert(char(10),@ngaytinh,101))BEGIN select @psCo1= sum(Quydoi) from phieu_thu_chi WHERE Huy = 0  and  Loaiphieu=1  AND madv =@madv  AND Convert(Char(10),Ngay,101) =convert(char(10),@ngaytinh,101)       "
         ' Credit (@psCo) is phieu_thu_chi plus phieu_xuat_nhap rows with Loaiphieu=1. Debit

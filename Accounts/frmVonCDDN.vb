@@ -46,7 +46,7 @@ Public Class frmVonCDDN
         If dtbTscd.Rows.Count > 0 Then
 
             For i As Integer = 0 To dtbTscd.Rows.Count - 1
-                If (Not IsDBNull(dtbTscd.Rows(i)("soluong") * dtbTscd.Rows(i)("Nguyengia"))) Then
+                If Not IsDBNull(dtbTscd.Rows(i)("soluong")) AndAlso Not IsDBNull(dtbTscd.Rows(i)("Nguyengia")) Then
                     Tongbandau = Tongbandau + dtbTscd.Rows(i)("soluong") * dtbTscd.Rows(i)("Nguyengia")
                 End If
                 ' Rows with null values are left out of the totals.

@@ -65,6 +65,12 @@ Public Class frm_Dichvu
             ' An update changes only the name and finds the row by its code, so a code cannot be
             ' renamed here.
             If Flag = True Then
+                ' A code already in the list is refused here too, not only warned of while typing.
+                If Load_DataTable("Select Ma from Tb_Dichvu ", CnnKetoan).Select("Ma = '" & Replace(txtMa.Text, "'", "''") & "'").Length > 0 Then
+                    MsgBox("Chú ý! Mã đã tồn tại", MsgBoxStyle.Critical)
+                    txtMa.Focus()
+                    Exit Sub
+                End If
                 Strsql = "Insert into Tb_Dichvu(Ma,Ten)values('" & Replace(txtMa.Text, "'", "''") & "',N'" & Replace(txtTen.Text, "'", "''") & "') "
             Else
                 Strsql = "Update Tb_Dichvu set ten=N'" & Replace(txtTen.Text, "'", "''") & "' Where ma='" & Replace(txtMa.Text.Trim, "'", "''") & "'"
@@ -97,6 +103,8 @@ Public Class frm_Dichvu
         End If
     End Sub
     Private Sub Lsv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lsv.Click
+        ' An empty list, or its blank line for a new entry, has no row to read.
+        If Lsv.CurrentCell.RowNumber >= CType(Lsv.DataSource, DataTable).Rows.Count Then Exit Sub
         ' Null cells are skipped, leaving the previous text in the box.
         If Not IsDBNull(Lsv(Lsv.CurrentCell.RowNumber, 0)) Then
             txtMa.Text = Lsv(Lsv.CurrentCell.RowNumber, 0)

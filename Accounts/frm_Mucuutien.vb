@@ -71,6 +71,12 @@ Partial Public Class frm_Mucuutien
         If Kiem_Tra() Then
             Dim strSQL As String
             If Flag = True Then
+                ' A code already in the list is refused here too, not only warned of while typing.
+                If Load_DataTable("Select Ma from Tb_Mucuutien ", CnnKetoan).Select("Ma = '" & txtMa.Text.Replace("'", "''") & "'").Length > 0 Then
+                    MsgBox("Chú ý! Mã đã tồn tại", MsgBoxStyle.Critical)
+                    txtMa.Focus()
+                    Exit Sub
+                End If
                 ' Single quotes are doubled so they stay inside the SQL literal. N keeps Unicode
                 ' names intact.
                 strSQL = "Insert into Tb_Mucuutien(Ma,Ten)" & "values('" & txtMa.Text.Replace("'", "''") & "',N'" & txtTen.Text.Replace("'", "''") & "') "
@@ -110,6 +116,8 @@ Partial Public Class frm_Mucuutien
     End Sub
 
     Private Sub Lsv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lsv.Click
+        ' An empty list, or its blank line for a new entry, has no row to read.
+        If Lsv.CurrentCell.RowNumber >= CType(Lsv.DataSource, DataTable).Rows.Count Then Exit Sub
         ' Indexes 0, 1 and 2 follow the Ma, Ten, ID order of the SELECT and the grid columns. ID
         ' sits in a zero-width column.
         If IsDBNull(Lsv(Lsv.CurrentCell.RowNumber, 0)) = False Then

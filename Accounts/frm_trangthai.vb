@@ -69,6 +69,12 @@ Public Class frm_trangthai
         If Kiem_Tra() = True Then
             Dim StrCommand As String
             If Flag = True Then
+                ' A code already in the list is refused here too, not only warned of while typing.
+                If Load_DataTable("Select Ma from Tb_Trangthai ", CnnKetoan).Select("Ma = '" & Replace(txtMa.Text, "'", "''") & "'").Length > 0 Then
+                    MsgBox("Chú ý! Mã đã tồn tại", MsgBoxStyle.Critical)
+                    txtMa.Focus()
+                    Exit Sub
+                End If
                 StrCommand = "Insert into Tb_Trangthai(Ma,Ten)values('" & Replace(txtMa.Text, "'", "''") & "',N'" & Replace(txtTen.Text, "'", "''") & "') "
             Else
                 ' Rows are matched by code, not by ID, when editing.
@@ -108,6 +114,8 @@ Public Class frm_trangthai
     ''' hidden; a null cell keeps the previous value.
     ''' </summary>
     Private Sub Lsv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lsv.Click
+        ' An empty list, or its blank line for a new entry, has no row to read.
+        If Lsv.CurrentCell.RowNumber >= CType(Lsv.DataSource, DataTable).Rows.Count Then Exit Sub
         If Not IsDBNull(Lsv.Item(Lsv.CurrentCell.RowNumber, 0)) Then
             txtMa.Text = Lsv.Item(Lsv.CurrentCell.RowNumber, 0)
         End If

@@ -297,10 +297,15 @@ Public Class CatalogueTests
                 Bam(f, "btnThem")
                 O(f, "txtMa").Text = so(1)
                 Assert.Equal({"Chú ý! Mã đã tồn tại"}, h.ThongBao)
+                ' Saved all the same, the taken code is refused.
+                O(f, "txtTen").Text = muc & " A11 lần hai"
+                Bam(f, "btnCap_nhat")
+                Assert.Equal({"Chú ý! Mã đã tồn tại", "Chú ý! Mã đã tồn tại"}, h.ThongBao)
+                Assert.Single(Luoi(f).Select("Ma = '" & so(1) & "'"))
                 Bam(f, "btnHuy")
                 ' After Huy, a code picked from the list is no new one.
                 ChonDong(f, "Ma", so(0))
-                Assert.Equal({"Chú ý! Mã đã tồn tại"}, h.ThongBao)
+                Assert.Equal({"Chú ý! Mã đã tồn tại", "Chú ý! Mã đã tồn tại"}, h.ThongBao)
                 For Each ma As String In {so(0), so(1), "AA"}
                     ChonDong(f, "Ma", ma)
                     Bam(f, "btnXoa")
